@@ -1,0 +1,4 @@
+Partial Class f_opzioni
+    Inherits System.Windows.Forms.Form
+
+End Class

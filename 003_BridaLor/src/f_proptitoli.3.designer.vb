@@ -1,0 +1,4 @@
+Partial Class f_proptitoli
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,49 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Orario As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents StoriciToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DatiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PortafogliToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GraficiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AnalisiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AllarmiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_PreferenzeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CompattaIlDatabaseCorrenteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SvuotaCompletamenteIlDatabaseCorrenteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ScaricaDaYahooToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImportaStoriciDaFileMetastockToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WizardImportExportToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator35 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents EditDiTuttiIDatiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OperazioniAvanzateDiCancellazioneDeiDatiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PreferenzeSuiDatiOdierniToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ScaricaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RipetiCiclicamenteIlDownloadToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ApriUnPortafoglioListaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ArchivioDeiPortafogliEListeTitoliToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AcquistaOVendiUnTitoloDelPortafoglioCorrenteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ListaDiTutteLeOperazioniDiAcquistoOVenditaDelPortafoglioCorrenteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator38 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ApriUnGraficoPerLAnalisiTecnicaAvanzataToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ApriUnGraficoDaFileMetastockToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ApriUnGraficoLineareMultiploToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PreferenzeDeiGraficiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator40 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ApriUnaTabellaPerLAnalisiAvanzataToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ScansioneAvanzataDeiTitoliPerIlTradingToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatisticheSuiRendimentiDelPortafoglioToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator41 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents VisualizzaLaListaDiTuttiGliAllarmiScattatiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ReimpostaGliAllarmiStopLossToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TestSugliAllarmiStopLossETakeProfitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TestDegliAllarmiDiPerforazioneTrendlineToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TestDegliAllarmiSuiTradingSystemsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator42 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator44 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents EliminaTuttiGliAllarmiScattatiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator43 As System.Windows.Forms.ToolStripSeparator
+End Class
