@@ -909,7 +909,7 @@ Module MMS2Mom
                         ' Ticker3 gets the cleaned symbol with ".MI" appended.
                         sticker = Trim(ClearPercent(ClearNPC(fndFile.Info.Symbol))) & ".MI"
                         cmdsql = "INSERT INTO Titoli (Nome, Tipo, Paniere, Ticker" & Trim(Str(nticker)) & ", TipoMetastock, FileMetastock, Ticker3) VALUES (%s, %s, %s, %s, %b, %s, %s) "
-                        Call SetParSQL(cmdsql, {Trim(ClearPercent(ClearNPC(fndFile.Info.Name))), stitle, ticker, Trim(ClearPercent(ClearNPC(fndFile.Info.Symbol))), sind, snf, sticker})
+                        Call SetParSQL(cmdsql, New String() {Trim(ClearPercent(ClearNPC(fndFile.Info.Name))), stitle, ticker, Trim(ClearPercent(ClearNPC(fndFile.Info.Symbol))), sind, snf, sticker})
                         Dim dbCmdIns As New OleDbCommand
                         With dbCmdIns
                             .Connection = DBConnessione2
@@ -949,7 +949,7 @@ Module MMS2Mom
                     ' changed here.
                     If rntitolo <> 0 And PreferenzeGenerali.MetastockImportDescrizione <> 0 Then
                         cmdsql = "UPDATE Titoli SET Nome=%s, Tipo=%s, Paniere=%s, TipoMetastock=%b, FileMetastock=%s WHERE RN=%n "
-                        Call SetParSQL(cmdsql, {CheckBlankSQL(Trim(ClearPercent(ClearNPC(fndFile.Info.Name)))), stitle, ticker, sind, snf, rntitolo})
+                        Call SetParSQL(cmdsql, New String() {CheckBlankSQL(Trim(ClearPercent(ClearNPC(fndFile.Info.Name)))), stitle, ticker, sind, snf, rntitolo})
                         Dim dbCmdIns As New OleDbCommand
                         With dbCmdIns
                             .Connection = DBConnessione2
@@ -999,7 +999,7 @@ Module MMS2Mom
                                 dbExeCmd.Connection = DBConnessione2
                                 dbExeCmd.CommandType = CommandType.Text
                                 cmdsql = "SELECT RN, Chiusura FROM Valori WHERE RNTitolo=%n AND Data=%d "
-                                Call SetParSQL(cmdsql, {rntitolo, MSDati2(1).Data})
+                                Call SetParSQL(cmdsql, New String() {rntitolo, MSDati2(1).Data})
                                 dbExeCmd.CommandText = cmdsql
                                 objAdapt = New OleDbDataAdapter
                                 objAdapt.SelectCommand = dbExeCmd
@@ -1049,7 +1049,7 @@ Module MMS2Mom
                                     ' The stored Differenza is read here so that an update of the
                                     ' first record can keep it.
                                     cmdsql = "SELECT RN, Differenza FROM Valori WHERE RNTitolo=%n AND Data=%d "
-                                    Call SetParSQL(cmdsql, {rntitolo, MSDati2(nf).Data})
+                                    Call SetParSQL(cmdsql, New String() {rntitolo, MSDati2(nf).Data})
                                     dbExeCmd.CommandText = cmdsql
                                     objAdapt = New OleDbDataAdapter
                                     objAdapt.SelectCommand = dbExeCmd
@@ -1078,7 +1078,7 @@ Module MMS2Mom
                                             End If
                                         End If
                                         cmdsql = "INSERT INTO Valori (RNTitolo, Data, Apertura, Minimo, Massimo, Chiusura, Volume, Differenza) VALUES (%n, %d, %n, %n, %n, %n, %n, %n) "
-                                        Call SetParSQL(cmdsql, {rntitolo, MSDati2(nf).Data, MSDati2(nf).Open, MSDati2(nf).low, MSDati2(nf).high, MSDati2(nf).Close, MSDati2(nf).Volume, vdiv})
+                                        Call SetParSQL(cmdsql, New String() {rntitolo, MSDati2(nf).Data, MSDati2(nf).Open, MSDati2(nf).low, MSDati2(nf).high, MSDati2(nf).Close, MSDati2(nf).Volume, vdiv})
                                         Dim dbCmdIns As New OleDbCommand
                                         With dbCmdIns
                                             .Connection = DBConnessione2
@@ -1096,7 +1096,7 @@ Module MMS2Mom
                                             If MSDati2(nf - 1).Close <> 0 Then vdiv = MSDati2(nf).Close / MSDati2(nf - 1).Close * 100 - 100
                                         End If
                                         cmdsql = "UPDATE Valori SET Apertura=%n, Minimo=%n, Massimo=%n, Chiusura=%n, Volume=%n, Differenza=%n WHERE RN=%n "
-                                        Call SetParSQL(cmdsql, {MSDati2(nf).Open, MSDati2(nf).low, MSDati2(nf).high, MSDati2(nf).Close, MSDati2(nf).Volume, vdiv, rnvalore})
+                                        Call SetParSQL(cmdsql, New String() {MSDati2(nf).Open, MSDati2(nf).low, MSDati2(nf).high, MSDati2(nf).Close, MSDati2(nf).Volume, vdiv, rnvalore})
                                         Dim dbCmdupd As New OleDbCommand
                                         With dbCmdupd
                                             .Connection = DBConnessione2
@@ -1125,7 +1125,7 @@ Module MMS2Mom
                                     dbExeCmd.Connection = DBConnessione2
                                     dbExeCmd.CommandType = CommandType.Text
                                     cmdsql = "SELECT RN, Differenza FROM Valori WHERE RNTitolo=%n AND Data=%d "
-                                    Call SetParSQL(cmdsql, {rntitolo, MSDati2(nf).Data})
+                                    Call SetParSQL(cmdsql, New String() {rntitolo, MSDati2(nf).Data})
                                     dbExeCmd.CommandText = cmdsql
                                     objAdapt = New OleDbDataAdapter
                                     objAdapt.SelectCommand = dbExeCmd
@@ -1150,7 +1150,7 @@ Module MMS2Mom
                                             End If
                                         End If
                                         cmdsql = "INSERT INTO Valori (RNTitolo, Data, Apertura, Minimo, Massimo, Chiusura, Volume, Differenza) VALUES (%n, %d, %n, %n, %n, %n, %n, %n) "
-                                        Call SetParSQL(cmdsql, {rntitolo, MSDati2(nf).Data, MSDati2(nf).Open, MSDati2(nf).low, MSDati2(nf).high, MSDati2(nf).Close, MSDati2(nf).Volume, vdiv})
+                                        Call SetParSQL(cmdsql, New String() {rntitolo, MSDati2(nf).Data, MSDati2(nf).Open, MSDati2(nf).low, MSDati2(nf).high, MSDati2(nf).Close, MSDati2(nf).Volume, vdiv})
                                         Dim dbCmdIns As New OleDbCommand
                                         With dbCmdIns
                                             .Connection = DBConnessione2
@@ -1166,7 +1166,7 @@ Module MMS2Mom
                                             If MSDati2(nf - 1).Close <> 0 Then vdiv = MSDati2(nf).Close / MSDati2(nf - 1).Close * 100 - 100
                                         End If
                                         cmdsql = "UPDATE Valori SET Apertura=%n, Minimo=%n, Massimo=%n, Chiusura=%n, Volume=%n, Differenza=%n WHERE RN=%n "
-                                        Call SetParSQL(cmdsql, {MSDati2(nf).Open, MSDati2(nf).low, MSDati2(nf).high, MSDati2(nf).Close, MSDati2(nf).Volume, vdiv, rnvalore})
+                                        Call SetParSQL(cmdsql, New String() {MSDati2(nf).Open, MSDati2(nf).low, MSDati2(nf).high, MSDati2(nf).Close, MSDati2(nf).Volume, vdiv, rnvalore})
                                         Dim dbCmdupd As New OleDbCommand
                                         With dbCmdupd
                                             .Connection = DBConnessione2
@@ -1292,7 +1292,7 @@ Module MMS2Mom
                         If creatit Then
                             sticker = Trim(ClearPercent(ClearNPC(MSMaster2(nf).Ticker))) & ".MI"
                             cmdsql = "INSERT INTO Titoli (Nome, Tipo, Paniere, Ticker" & Trim(Str(nticker)) & ", TipoMetastock, FileMetastock, Ticker3) VALUES (%s, %s, %s, %s, %b, %s, %s) "
-                            Call SetParSQL(cmdsql, {Trim(ClearPercent(ClearNPC(MSMaster2(nf).NomeTitolo))), stitle, ticker, Trim(ClearPercent(ClearNPC(MSMaster2(nf).Ticker))), sind, snf, sticker})
+                            Call SetParSQL(cmdsql, New String() {Trim(ClearPercent(ClearNPC(MSMaster2(nf).NomeTitolo))), stitle, ticker, Trim(ClearPercent(ClearNPC(MSMaster2(nf).Ticker))), sind, snf, sticker})
                             Dim dbCmdIns As New OleDbCommand
                             With dbCmdIns
                                 .Connection = DBConnessione2
@@ -1327,7 +1327,7 @@ Module MMS2Mom
                     Else
                         If rntitolo <> 0 And PreferenzeGenerali.MetastockImportDescrizione <> 0 Then
                             cmdsql = "UPDATE Titoli SET Nome=%s, Tipo=%s, Paniere=%s, TipoMetastock=%b, FileMetastock=%s WHERE RN=%n "
-                            Call SetParSQL(cmdsql, {CheckBlankSQL(Trim(ClearPercent(ClearNPC(MSMaster2(nf).NomeTitolo)))), stitle, ticker, sind, snf, rntitolo})
+                            Call SetParSQL(cmdsql, New String() {CheckBlankSQL(Trim(ClearPercent(ClearNPC(MSMaster2(nf).NomeTitolo)))), stitle, ticker, sind, snf, rntitolo})
                             Dim dbCmdIns As New OleDbCommand
                             With dbCmdIns
                                 .Connection = DBConnessione2
@@ -1365,7 +1365,7 @@ Module MMS2Mom
                                     dbExeCmd.Connection = DBConnessione2
                                     dbExeCmd.CommandType = CommandType.Text
                                     cmdsql = "SELECT RN, Chiusura FROM Valori WHERE RNTitolo=%n AND Data=%d "
-                                    Call SetParSQL(cmdsql, {rntitolo, MSDati2(1).Data})
+                                    Call SetParSQL(cmdsql, New String() {rntitolo, MSDati2(1).Data})
                                     dbExeCmd.CommandText = cmdsql
                                     objAdapt = New OleDbDataAdapter
                                     objAdapt.SelectCommand = dbExeCmd
@@ -1408,7 +1408,7 @@ Module MMS2Mom
                                         dbExeCmd.Connection = DBConnessione2
                                         dbExeCmd.CommandType = CommandType.Text
                                         cmdsql = "SELECT RN, Differenza FROM Valori WHERE RNTitolo=%n AND Data=%d "
-                                        Call SetParSQL(cmdsql, {rntitolo, MSDati2(i).Data})
+                                        Call SetParSQL(cmdsql, New String() {rntitolo, MSDati2(i).Data})
                                         dbExeCmd.CommandText = cmdsql
                                         objAdapt = New OleDbDataAdapter
                                         objAdapt.SelectCommand = dbExeCmd
@@ -1433,7 +1433,7 @@ Module MMS2Mom
                                                 End If
                                             End If
                                             cmdsql = "INSERT INTO Valori (RNTitolo, Data, Apertura, Minimo, Massimo, Chiusura, Volume, Differenza) VALUES (%n, %d, %n, %n, %n, %n, %n, %n) "
-                                            Call SetParSQL(cmdsql, {rntitolo, MSDati2(i).Data, MSDati2(i).Open, MSDati2(i).low, MSDati2(i).high, MSDati2(i).Close, MSDati2(i).Volume, vdiv})
+                                            Call SetParSQL(cmdsql, New String() {rntitolo, MSDati2(i).Data, MSDati2(i).Open, MSDati2(i).low, MSDati2(i).high, MSDati2(i).Close, MSDati2(i).Volume, vdiv})
                                             Dim dbCmdIns As New OleDbCommand
                                             With dbCmdIns
                                                 .Connection = DBConnessione2
@@ -1449,7 +1449,7 @@ Module MMS2Mom
                                                 If MSDati2(i - 1).Close <> 0 Then vdiv = MSDati2(i).Close / MSDati2(i - 1).Close * 100 - 100
                                             End If
                                             cmdsql = "UPDATE Valori SET Apertura=%n, Minimo=%n, Massimo=%n, Chiusura=%n, Volume=%n, Differenza=%n WHERE RN=%n "
-                                            Call SetParSQL(cmdsql, {MSDati2(i).Open, MSDati2(i).low, MSDati2(i).high, MSDati2(i).Close, MSDati2(i).Volume, vdiv, rnvalore})
+                                            Call SetParSQL(cmdsql, New String() {MSDati2(i).Open, MSDati2(i).low, MSDati2(i).high, MSDati2(i).Close, MSDati2(i).Volume, vdiv, rnvalore})
                                             Dim dbCmdupd As New OleDbCommand
                                             With dbCmdupd
                                                 .Connection = DBConnessione2
@@ -1475,7 +1475,7 @@ Module MMS2Mom
                                         dbExeCmd.Connection = DBConnessione2
                                         dbExeCmd.CommandType = CommandType.Text
                                         cmdsql = "SELECT RN, Differenza FROM Valori WHERE RNTitolo=%n AND Data=%d "
-                                        Call SetParSQL(cmdsql, {rntitolo, MSDati2(i).Data})
+                                        Call SetParSQL(cmdsql, New String() {rntitolo, MSDati2(i).Data})
                                         dbExeCmd.CommandText = cmdsql
                                         objAdapt = New OleDbDataAdapter
                                         objAdapt.SelectCommand = dbExeCmd
@@ -1500,7 +1500,7 @@ Module MMS2Mom
                                                 End If
                                             End If
                                             cmdsql = "INSERT INTO Valori (RNTitolo, Data, Apertura, Minimo, Massimo, Chiusura, Volume, Differenza) VALUES (%n, %d, %n, %n, %n, %n, %n, %n) "
-                                            Call SetParSQL(cmdsql, {rntitolo, MSDati2(i).Data, MSDati2(i).Open, MSDati2(i).low, MSDati2(i).high, MSDati2(i).Close, MSDati2(i).Volume, vdiv})
+                                            Call SetParSQL(cmdsql, New String() {rntitolo, MSDati2(i).Data, MSDati2(i).Open, MSDati2(i).low, MSDati2(i).high, MSDati2(i).Close, MSDati2(i).Volume, vdiv})
                                             Dim dbCmdIns As New OleDbCommand
                                             With dbCmdIns
                                                 .Connection = DBConnessione2
@@ -1516,7 +1516,7 @@ Module MMS2Mom
                                                 If MSDati2(i - 1).Close <> 0 Then vdiv = MSDati2(i).Close / MSDati2(i - 1).Close * 100 - 100
                                             End If
                                             cmdsql = "UPDATE Valori SET Apertura=%n, Minimo=%n, Massimo=%n, Chiusura=%n, Volume=%n, Differenza=%n WHERE RN=%n "
-                                            Call SetParSQL(cmdsql, {MSDati2(i).Open, MSDati2(i).low, MSDati2(i).high, MSDati2(i).Close, MSDati2(i).Volume, vdiv, rnvalore})
+                                            Call SetParSQL(cmdsql, New String() {MSDati2(i).Open, MSDati2(i).low, MSDati2(i).high, MSDati2(i).Close, MSDati2(i).Volume, vdiv, rnvalore})
                                             Dim dbCmdupd As New OleDbCommand
                                             With dbCmdupd
                                                 .Connection = DBConnessione2
@@ -1804,7 +1804,7 @@ Module MMS2Mom
                 '
                 If rntitolo = 0 Then
                     cmdsql = "INSERT INTO Titoli (Nome, Tipo, Paniere, Ticker1, TipoMetastock, FileMetastock) VALUES (%s, %s, %s, %s, %b, %s) "
-                    Call SetParSQL(cmdsql, {Trim(ClearPercent(ClearNPC(MSMaster2(nf).NomeTitolo))), "TITOLO", ClearPercent(PartPathMS(Trim(pathdir), 1)), Trim(ClearPercent(ClearNPC(MSMaster2(nf).Ticker))), 0, " "})
+                    Call SetParSQL(cmdsql, New String() {Trim(ClearPercent(ClearNPC(MSMaster2(nf).NomeTitolo))), "TITOLO", ClearPercent(PartPathMS(Trim(pathdir), 1)), Trim(ClearPercent(ClearNPC(MSMaster2(nf).Ticker))), 0, " "})
                     Dim dbCmdIns As New OleDbCommand
                     With dbCmdIns
                         .Connection = DBConnessione2
@@ -1837,7 +1837,7 @@ Module MMS2Mom
 
                 If rntitolo <> 0 And PreferenzeGenerali.MetastockImportDescrizione <> 0 Then
                     cmdsql = "UPDATE Titoli SET Nome=%s, Tipo=%s, Paniere=%s, TipoMetastock=%b, FileMetastock=%s WHERE RN=%n "
-                    Call SetParSQL(cmdsql, {CheckBlankSQL(Trim(ClearPercent(ClearNPC(MSMaster2(nf).NomeTitolo)))), "TITOLO", ClearPercent(PartPathMS(Trim(pathdir), 1)), 0, " ", rntitolo})
+                    Call SetParSQL(cmdsql, New String() {CheckBlankSQL(Trim(ClearPercent(ClearNPC(MSMaster2(nf).NomeTitolo)))), "TITOLO", ClearPercent(PartPathMS(Trim(pathdir), 1)), 0, " ", rntitolo})
                     Dim dbCmdIns As New OleDbCommand
                     With dbCmdIns
                         .Connection = DBConnessione2
@@ -1864,7 +1864,7 @@ Module MMS2Mom
                                 dbExeCmd.Connection = DBConnessione2
                                 dbExeCmd.CommandType = CommandType.Text
                                 cmdsql = "SELECT RN, Chiusura FROM Valori WHERE RNTitolo=%n AND Data=%d "
-                                Call SetParSQL(cmdsql, {rntitolo, MSDati2(1).Data})
+                                Call SetParSQL(cmdsql, New String() {rntitolo, MSDati2(1).Data})
                                 dbExeCmd.CommandText = cmdsql
                                 objAdapt = New OleDbDataAdapter
                                 objAdapt.SelectCommand = dbExeCmd
@@ -1906,7 +1906,7 @@ Module MMS2Mom
                                     dbExeCmd.Connection = DBConnessione2
                                     dbExeCmd.CommandType = CommandType.Text
                                     cmdsql = "SELECT RN, Differenza FROM Valori WHERE RNTitolo=%n AND Data=%d "
-                                    Call SetParSQL(cmdsql, {rntitolo, MSDati2(i).Data})
+                                    Call SetParSQL(cmdsql, New String() {rntitolo, MSDati2(i).Data})
                                     dbExeCmd.CommandText = cmdsql
                                     objAdapt = New OleDbDataAdapter
                                     objAdapt.SelectCommand = dbExeCmd
@@ -1931,7 +1931,7 @@ Module MMS2Mom
                                             End If
                                         End If
                                         cmdsql = "INSERT INTO Valori (RNTitolo, Data, Apertura, Minimo, Massimo, Chiusura, Volume, Differenza) VALUES (%n, %d, %n, %n, %n, %n, %n, %n) "
-                                        Call SetParSQL(cmdsql, {rntitolo, MSDati2(i).Data, MSDati2(i).Open, MSDati2(i).low, MSDati2(i).high, MSDati2(i).Close, MSDati2(i).Volume, vdiv})
+                                        Call SetParSQL(cmdsql, New String() {rntitolo, MSDati2(i).Data, MSDati2(i).Open, MSDati2(i).low, MSDati2(i).high, MSDati2(i).Close, MSDati2(i).Volume, vdiv})
                                         Dim dbCmdIns As New OleDbCommand
                                         With dbCmdIns
                                             .Connection = DBConnessione2
@@ -1947,7 +1947,7 @@ Module MMS2Mom
                                             If MSDati2(i - 1).Close <> 0 Then vdiv = MSDati2(i).Close / MSDati2(i - 1).Close * 100 - 100
                                         End If
                                         cmdsql = "UPDATE Valori SET Apertura=%n, Minimo=%n, Massimo=%n, Chiusura=%n, Volume=%n, Differenza=%n WHERE RN=%n "
-                                        Call SetParSQL(cmdsql, {MSDati2(i).Open, MSDati2(i).low, MSDati2(i).high, MSDati2(i).Close, MSDati2(i).Volume, vdiv, rivalore})
+                                        Call SetParSQL(cmdsql, New String() {MSDati2(i).Open, MSDati2(i).low, MSDati2(i).high, MSDati2(i).Close, MSDati2(i).Volume, vdiv, rivalore})
                                         Dim dbCmdupd As New OleDbCommand
                                         With dbCmdupd
                                             .Connection = DBConnessione2
@@ -1976,7 +1976,7 @@ Module MMS2Mom
                                     dbExeCmd.Connection = DBConnessione2
                                     dbExeCmd.CommandType = CommandType.Text
                                     cmdsql = "SELECT RN, Differenza FROM Valori WHERE RNTitolo=%n AND Data=%d "
-                                    Call SetParSQL(cmdsql, {rntitolo, MSDati2(i).Data})
+                                    Call SetParSQL(cmdsql, New String() {rntitolo, MSDati2(i).Data})
                                     dbExeCmd.CommandText = cmdsql
                                     objAdapt = New OleDbDataAdapter
                                     objAdapt.SelectCommand = dbExeCmd
@@ -2001,7 +2001,7 @@ Module MMS2Mom
                                             End If
                                         End If
                                         cmdsql = "INSERT INTO Valori (RNTitolo, Data, Apertura, Minimo, Massimo, Chiusura, Volume, Differenza) VALUES (%n, %d, %n, %n, %n, %n, %n, %n) "
-                                        Call SetParSQL(cmdsql, {rntitolo, MSDati2(i).Data, MSDati2(i).Open, MSDati2(i).low, MSDati2(i).high, MSDati2(i).Close, MSDati2(i).Volume, vdiv})
+                                        Call SetParSQL(cmdsql, New String() {rntitolo, MSDati2(i).Data, MSDati2(i).Open, MSDati2(i).low, MSDati2(i).high, MSDati2(i).Close, MSDati2(i).Volume, vdiv})
                                         Dim dbCmdIns As New OleDbCommand
                                         With dbCmdIns
                                             .Connection = DBConnessione2
@@ -2017,7 +2017,7 @@ Module MMS2Mom
                                             If MSDati2(i - 1).Close <> 0 Then vdiv = MSDati2(i).Close / MSDati2(i - 1).Close * 100 - 100
                                         End If
                                         cmdsql = "UPDATE Valori SET Apertura=%n, Minimo=%n, Massimo=%n, Chiusura=%n, Volume=%n, Differenza=%n WHERE RN=%n "
-                                        Call SetParSQL(cmdsql, {MSDati2(i).Open, MSDati2(i).low, MSDati2(i).high, MSDati2(i).Close, MSDati2(i).Volume, vdiv, rivalore})
+                                        Call SetParSQL(cmdsql, New String() {MSDati2(i).Open, MSDati2(i).low, MSDati2(i).high, MSDati2(i).Close, MSDati2(i).Volume, vdiv, rivalore})
                                         Dim dbCmdupd As New OleDbCommand
                                         With dbCmdupd
                                             .Connection = DBConnessione2

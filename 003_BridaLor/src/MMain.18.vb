@@ -175,6 +175,9 @@ Partial Module MMain
     End Structure
 
     Public Structure StructGraficoAvanzato
+        Dim GaussCoefficient As Integer
+        Dim StDFlaT3 As Integer
+        Dim AMA_Inverse As Boolean
         Dim AreaPercentualeYGrafico As Single
         Dim AreaPercentualeYIndicatore As Single
         Dim AreaPercentualeYVolume As Single
@@ -396,6 +399,11 @@ Partial Module MMain
     End Structure
 
     Public Structure StructLista2Download
+        Dim MarketInx As Integer
+        Dim Market As String
+        Dim GrpInx As Integer
+        Dim SGrpInx As Integer
+        Dim InfoTicker As String
         Dim Ticker As String
         Dim Descrizione As String
         Dim Lista As String
@@ -403,6 +411,11 @@ Partial Module MMain
 
 
     Public Structure StructPreferenzeGenerali
+        Dim ProxyUser As String
+        Dim ProxyServer As String
+        Dim ProxyPwd As String
+        Dim ProxyPort As Integer
+        Dim PrecisDownHist As Integer
         ' dati relativi al database e alle posizioni finanziarie aperte e storico
         Dim GeneraleAperturaUltimoDB As Integer
         Dim GeneraleNomeUltimoDB As String

@@ -80,31 +80,11 @@ Partial Module MMain
     Public str_chkFields0 As String
 
     'struct strutture
-    Public Structure StructPreferenzeGenerali
-        Dim ProxyUser As String
-        Dim ProxyServer As String
-        Dim ProxyPwd As String
-        Dim ProxyPort As Integer
-        Dim PrecisDownHist As Integer
-    End Structure
     Public PreferenzeGenerali As StructPreferenzeGenerali
-    Public Structure StructLista2Download
-        Dim MarketInx As Integer
-        Dim Market As String
-        Dim GrpInx As Integer
-        Dim SGrpInx As Integer
-        Dim InfoTicker As String
-    End Structure
     Public Lista2DownloadStorici() As StructLista2Download
     Public NumTitoliStorici As Integer
     Public Lista2DownloadEOD() As StructLista2Download
     Public NumTitoliEOD As Integer
-    Public Structure StructGraficoAvanzato
-        Dim GaussCoefficient As Integer
-        Dim StDFlaT3 As Integer
-        Dim AMA_Inverse As Boolean
-
-    End Structure
     Public OptGraficoAvanzato As StructGraficoAvanzato
 
     Public scanlistpar As String

@@ -986,24 +986,24 @@ Partial Public Class f_grafse
                 If PreferenzeGenerali.GraficoScreenDefault = 1 Then
                     ' This is the indicator share as a percentage of the area height: posyscroll
                     ' 90 with yarea 600 gives 90 / 6 = 15. Shares under 3 are raised to 3.
-                    AreaPercentualeYIndicatore = (posyscroll / (yarea / 100))
+                    GraficoAvanzato.AreaPercentualeYIndicatore = (posyscroll / (yarea / 100))
 
-                    If AreaPercentualeYIndicatore < 3 Then AreaPercentualeYIndicatore = 3
-                    PreferenzeGenerali.GraficoTitoli.AreaPercentualeYIndicatore = AreaPercentualeYIndicatore
+                    If GraficoAvanzato.AreaPercentualeYIndicatore < 3 Then GraficoAvanzato.AreaPercentualeYIndicatore = 3
+                    PreferenzeGenerali.GraficoTitoli.AreaPercentualeYIndicatore = GraficoAvanzato.AreaPercentualeYIndicatore
 
                     ' The price pane takes whatever the other two leave: indicator 15 and volume
                     ' 10 leave 75.
-                    AreaPercentualeYGrafico = 100 - AreaPercentualeYIndicatore - AreaPercentualeYVolume
-                    PreferenzeGenerali.GraficoTitoli.AreaPercentualeYGrafico = AreaPercentualeYGrafico
+                    GraficoAvanzato.AreaPercentualeYGrafico = 100 - GraficoAvanzato.AreaPercentualeYIndicatore - GraficoAvanzato.AreaPercentualeYVolume
+                    PreferenzeGenerali.GraficoTitoli.AreaPercentualeYGrafico = GraficoAvanzato.AreaPercentualeYGrafico
 
                 ElseIf PreferenzeGenerali.GraficoScreenDefault = 2 Then
 
-                    AreaPercentualeYIndicatore = (posyscroll / (yarea / 100))
-                    If AreaPercentualeYIndicatore < 3 Then AreaPercentualeYIndicatore = 3
-                    PreferenzeGenerali.GraficoFondi.AreaPercentualeYIndicatore = AreaPercentualeYIndicatore
+                    GraficoAvanzato.AreaPercentualeYIndicatore = (posyscroll / (yarea / 100))
+                    If GraficoAvanzato.AreaPercentualeYIndicatore < 3 Then GraficoAvanzato.AreaPercentualeYIndicatore = 3
+                    PreferenzeGenerali.GraficoFondi.AreaPercentualeYIndicatore = GraficoAvanzato.AreaPercentualeYIndicatore
 
-                    AreaPercentualeYGrafico = 100 - AreaPercentualeYIndicatore - AreaPercentualeYVolume
-                    PreferenzeGenerali.GraficoFondi.AreaPercentualeYGrafico = AreaPercentualeYGrafico
+                    GraficoAvanzato.AreaPercentualeYGrafico = 100 - GraficoAvanzato.AreaPercentualeYIndicatore - GraficoAvanzato.AreaPercentualeYVolume
+                    PreferenzeGenerali.GraficoFondi.AreaPercentualeYGrafico = GraficoAvanzato.AreaPercentualeYGrafico
 
                 End If
 
@@ -1013,17 +1013,17 @@ Partial Public Class f_grafse
                 If PreferenzeGenerali.GraficoScreenDefault = 1 Then
                     ' The volume share is measured from the divider to the bottom: posyscroll 540
                     ' with yarea 600 gives 60 / 6 = 10.
-                    AreaPercentualeYVolume = ((yarea - posyscroll) / (yarea / 100))
-                    If AreaPercentualeYVolume < 3 Then AreaPercentualeYVolume = 3
-                    PreferenzeGenerali.GraficoTitoli.AreaPercentualeYVolume = AreaPercentualeYVolume
-                    AreaPercentualeYGrafico = 100 - AreaPercentualeYIndicatore - AreaPercentualeYVolume
-                    PreferenzeGenerali.GraficoTitoli.AreaPercentualeYGrafico = AreaPercentualeYGrafico
+                    GraficoAvanzato.AreaPercentualeYVolume = ((yarea - posyscroll) / (yarea / 100))
+                    If GraficoAvanzato.AreaPercentualeYVolume < 3 Then GraficoAvanzato.AreaPercentualeYVolume = 3
+                    PreferenzeGenerali.GraficoTitoli.AreaPercentualeYVolume = GraficoAvanzato.AreaPercentualeYVolume
+                    GraficoAvanzato.AreaPercentualeYGrafico = 100 - GraficoAvanzato.AreaPercentualeYIndicatore - GraficoAvanzato.AreaPercentualeYVolume
+                    PreferenzeGenerali.GraficoTitoli.AreaPercentualeYGrafico = GraficoAvanzato.AreaPercentualeYGrafico
                 ElseIf PreferenzeGenerali.GraficoScreenDefault = 2 Then
-                    AreaPercentualeYVolume = ((yarea - posyscroll) / (yarea / 100))
-                    If AreaPercentualeYVolume < 3 Then AreaPercentualeYVolume = 3
-                    PreferenzeGenerali.GraficoFondi.AreaPercentualeYVolume = AreaPercentualeYVolume
-                    AreaPercentualeYGrafico = 100 - AreaPercentualeYIndicatore - AreaPercentualeYVolume
-                    PreferenzeGenerali.GraficoFondi.AreaPercentualeYGrafico = AreaPercentualeYGrafico
+                    GraficoAvanzato.AreaPercentualeYVolume = ((yarea - posyscroll) / (yarea / 100))
+                    If GraficoAvanzato.AreaPercentualeYVolume < 3 Then GraficoAvanzato.AreaPercentualeYVolume = 3
+                    PreferenzeGenerali.GraficoFondi.AreaPercentualeYVolume = GraficoAvanzato.AreaPercentualeYVolume
+                    GraficoAvanzato.AreaPercentualeYGrafico = 100 - GraficoAvanzato.AreaPercentualeYIndicatore - GraficoAvanzato.AreaPercentualeYVolume
+                    PreferenzeGenerali.GraficoFondi.AreaPercentualeYGrafico = GraficoAvanzato.AreaPercentualeYGrafico
                 End If
             End If
 

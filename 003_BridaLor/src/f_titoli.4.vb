@@ -142,7 +142,7 @@ Partial Public Class f_titoli
                 ' above.
                 t_Titolo2.Text = GetNameTitolo(Val(t_rnbenchmark.Text))
 
-                ck_AttivaFR.CheckState = Math.Abs(Val(row("CalcolaFR")))
+                ch_AttivaFR.CheckState = Math.Abs(Val(row("CalcolaFR")))
                 If IsDBNull(row("GGForzaRelativa")) Then
                     t_ggfr.Text = "0"
                 Else

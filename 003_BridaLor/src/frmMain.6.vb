@@ -495,7 +495,7 @@ Partial Public Class frmMain
         unita = Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\"
         ' ShellExecute with no verb opens the page with the program registered for it, normally
         ' the default browser.
-        ShellExecute(handleStr, Nothing, pagina, Nothing, unita, SW_NORMAL)
+        ShellExecute(handleStr, Nothing, pagina, Nothing, unita, SW_SHOWNORMAL)
     End Sub
     '*** FINE APERTURA DELLA GUIDA AL PROGRAMMA ***
 
@@ -511,7 +511,7 @@ Partial Public Class frmMain
         handleStr = handle.ToInt32
         pagina = "http://files.spazioweb.it/77/96/77965712-06b1-49b9-b3fc-5bb55c9f4940.pdf"
         unita = Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\"
-        ShellExecute(handleStr, Nothing, pagina, Nothing, unita, SW_NORMAL)
+        ShellExecute(handleStr, Nothing, pagina, Nothing, unita, SW_SHOWNORMAL)
     End Sub
     '*** FINE APERTURA DELLA GUIDA ALLA TECNICA DELLE CANDELE GIAPPONESI ***
 
@@ -527,7 +527,7 @@ Partial Public Class frmMain
         handleStr = handle.ToInt32
         pagina = "https://www.tradingsoftware.example/"
         unita = Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\"
-        ShellExecute(handleStr, Nothing, pagina, Nothing, unita, SW_NORMAL)
+        ShellExecute(handleStr, Nothing, pagina, Nothing, unita, SW_SHOWNORMAL)
     End Sub
     '*** FINE VISITA AL SITO WEB DEL PRODUTTORE ***
 
@@ -549,7 +549,7 @@ Partial Public Class frmMain
         handleStr = handle.ToInt32
         pagina = "https://www.tradingsoftware.example/licenza"
         unita = Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\"
-        ShellExecute(handleStr, Nothing, pagina, Nothing, unita, SW_NORMAL)
+        ShellExecute(handleStr, Nothing, pagina, Nothing, unita, SW_SHOWNORMAL)
     End Sub
     '*** FINE APRI LA PAGINA WEB PER L'ACQUISTO DEL CODICE DI LICENZA ***
 
@@ -581,7 +581,7 @@ Partial Public Class frmMain
         handleStr = handle.ToInt32
         pagina = "https://www.tradingsoftware.example/software"
         unita = Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\"
-        ShellExecute(handleStr, Nothing, pagina, Nothing, unita, SW_NORMAL)
+        ShellExecute(handleStr, Nothing, pagina, Nothing, unita, SW_SHOWNORMAL)
     End Sub
     '*** FINE APRI HOME PAGE NEL PANNELLO DI INTERNET  ***
 
@@ -599,7 +599,7 @@ Partial Public Class frmMain
         ' The typed name is appended as is to the search page from the preferences.
         pagina = PreferenzeGenerali.YahooAvanzateWebPAginaRicerca & nomeTitolo
         unita = Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\"
-        ShellExecute(handle, Nothing, pagina, Nothing, unita, SW_NORMAL)
+        ShellExecute(handle, Nothing, pagina, Nothing, unita, SW_SHOWNORMAL)
         '*** PULSANTE Yahoo Finance  ***
     End Sub
     Private Sub ToolStripMenuItem6_Click(ByVal sender As Object, ByVal e As System.EventArgs)
