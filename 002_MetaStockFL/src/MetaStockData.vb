@@ -218,8 +218,8 @@ Imports System.Math
                     MSData.Info.Name = GetBufferString(XMBuffer, 7, 22)
                     MSData.Info.LastDividend = 0
                     MSData.Info.LastDividendAdjust = 0
-                    MSData.Info.FirstDate = GetBufferDate(XMBuffer, 25, 28)
-                    MSData.Info.LastDate = GetBufferDate(XMBuffer, 29, 32)
+                    MSData.Info.FirstDate = GetBufferDateLong(XMBuffer, 25, 28)
+                    MSData.Info.LastDate = GetBufferDateLong(XMBuffer, 29, 32)
 
                     If SymbolsOnly Then
                         MSArray.Add(MSData)
