@@ -336,7 +336,6 @@ Module MMS2Mom
     ''' byte, with the first character as the low byte. For example, Chr(44) &amp; Chr(1) gives 44 +
     ''' 256 = 300.
     ''' </summary>
-    Public Declare Sub CopyMemoryCVI Lib "Kernel32" Alias "RtlMoveMemory" (ByRef hDest As Short, ByVal hSource As String, ByVal iBytes As Integer)
     Public testaDat71 As dathdr7
     Public testaDat72() As ctdata7
     Public testaDat61 As dathdr6
@@ -728,7 +727,7 @@ Module MMS2Mom
         vstring = vstring & Chr(by2)
         vstring = vstring & Chr(by3)
         vstring = vstring & Chr(by4)
-        MSByte2Single = CVSMBF(vstring)
+        MSByte2Single = MetaStockFL.QB2VB.CVSMBF(vstring)
     End Function
 
     ''' <summary>

@@ -7,7 +7,6 @@ Partial Module MMain
     Public Const HKEY_CURRENT_USER As Long = &H80000001
     Public Const HKEY_USERS As Long = &H80000003
 
-    Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hwnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
 
     Public VER As String
     Public PROGRAM As String
