@@ -1,10 +1,10 @@
 ''' <summary>
 ''' Stand-in for ShellExecute of Windows' shell32.dll, which MMain declared and which cannot be had
-''' here: the file or address goes to the desktop's opener through Process.Start. As the Windows
+''' here, in MMain where it stood: the file or address goes to the desktop's opener through Process.Start. As the Windows
 ''' call does, it answers a number above 32 when something opened it and a small one otherwise,
 ''' without raising an error.
 ''' </summary>
-Public Module Shell32
+Partial Module MMain
 
     Public Function ShellExecute(ByVal hwnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
         Try
