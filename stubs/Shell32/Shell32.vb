@@ -1,8 +1,8 @@
 ''' <summary>
 ''' Stand-in for ShellExecute of Windows' shell32.dll, which MMain declared and which cannot be had
-''' here, in MMain where it stood: the file or address goes to the desktop's opener through Process.Start. As the Windows
-''' call does, it answers a number above 32 when something opened it and a small one otherwise,
-''' without raising an error.
+''' here; it stays in MMain, where callers name it. The file or address goes to the desktop's
+''' opener through Process.Start. As the Windows call does, it answers a number above 32 when
+''' something opened it and a small one otherwise, without raising an error.
 ''' </summary>
 Partial Module MMain
 
