@@ -1,0 +1,40 @@
+' Stands in for System.Data.OleDb.OleDbCommand (Jet 4.0 provider): the Jet SQL text is translated by JetSql
+' and run by SQLite on the connection's file.
+Namespace Global.System.Data.OleDb
+
+    Public Class OleDbCommand
+
+        Public Property Connection As OleDbConnection
+        Public Property CommandType As CommandType = CommandType.Text
+        Public Property CommandText As String
+        Public Property CommandTimeout As Integer = 30
+        Public ReadOnly Property Parameters As New OleDbParameterCollection
+
+        Public Sub New()
+        End Sub
+
+        Public Sub New(cmdText As String, connection As OleDbConnection)
+            CommandText = cmdText
+            Me.Connection = connection
+        End Sub
+
+        Public Function ExecuteNonQuery() As Integer
+            Using c As Mono.Data.Sqlite.SqliteCommand = Prepara(Nothing)
+                Return c.ExecuteNonQuery()
+            End Using
+        End Function
+
+        ' Every marker is "?" after the translation; parameters are bound in the order added, and
+        ' those beyond the markers are left unused by SQLite.
+        Friend Function Prepara(tipi As Collections.Generic.Dictionary(Of String, Type)) As Mono.Data.Sqlite.SqliteCommand
+            Dim c As New Mono.Data.Sqlite.SqliteCommand(JetSql.Traduci(CommandText, tipi), Connection.Sqlite)
+            c.CommandTimeout = CommandTimeout
+            For Each p As OleDbParameter In Parameters
+                c.Parameters.Add(New Mono.Data.Sqlite.SqliteParameter With {.Value = p.ValoreSqlite()})
+            Next
+            Return c
+        End Function
+
+    End Class
+
+End Namespace

@@ -1,0 +1,39 @@
+' Stands in for System.Data.OleDb.OleDbConnection with the Jet 4.0 provider (Microsoft.Jet.OLEDB.4.0),
+' which cannot be had here: the .mdb named by "Data Source" is a SQLite file, opened through Mono.Data.Sqlite.
+Namespace Global.System.Data.OleDb
+
+    Public Class OleDbConnection
+
+        Private ReadOnly Stringa As String
+        Friend Sqlite As Mono.Data.Sqlite.SqliteConnection
+
+        Shared Sub New()
+            Mono.Data.Sqlite.SqliteFunction.RegisterFunction(GetType(JetFirst))
+        End Sub
+
+        Public Sub New(connectionString As String)
+            Stringa = connectionString
+        End Sub
+
+        ' The file named by "Data Source", with Windows "\" turned into this system's separator; the
+        ' other keys (Provider, Jet OLEDB:Database Password, Engine Type) mean nothing to SQLite.
+        Friend Shared Function Percorso(connectionString As String) As String
+            Dim b As New Common.DbConnectionStringBuilder With {.ConnectionString = connectionString}
+            Return CStr(b("Data Source")).Replace("\"c, Global.System.IO.Path.DirectorySeparatorChar)
+        End Function
+
+        ' A missing file raises SqliteException (a DbException, Err.Number 5) as Jet's missing-file error
+        ' does, instead of an empty database being created.
+        Public Sub Open()
+            Dim b As New Mono.Data.Sqlite.SqliteConnectionStringBuilder With {.DataSource = Percorso(Stringa), .FailIfMissing = True}
+            Sqlite = New Mono.Data.Sqlite.SqliteConnection(b.ConnectionString)
+            Sqlite.Open()
+        End Sub
+
+        Public Sub Close()
+            If Sqlite IsNot Nothing Then Sqlite.Close()
+        End Sub
+
+    End Class
+
+End Namespace
