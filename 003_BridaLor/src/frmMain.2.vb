@@ -14,6 +14,8 @@ Partial Class frmMain
     End Sub
     Private Sub ExitToolsStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click, UscitaStripButton.Click
         On Error Resume Next
+        ' Mono's Application.Exit raises FormClosing but no FormClosed: the layout is saved here.
+        frmMain_FormClosed(Me, New FormClosedEventArgs(CloseReason.ApplicationExitCall))
         Application.Exit()
     End Sub
     Private Sub ToolBarToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolBarToolStripMenuItem.Click

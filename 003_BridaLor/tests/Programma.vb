@@ -1,0 +1,131 @@
+Imports System.Reflection
+Imports System.Globalization
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' How every job test begins: the program behind its licence check, as MyApplication_Startup
+''' leaves it after the check and the login, on fresh copies of its database files.
+''' </summary>
+Friend Module Programma
+
+    Private ReadOnly Eseguibile As Assembly = GetType(frmMain).Assembly
+
+    ''' <summary>
+    ''' The program's own instances of its forms, the ones that its code names bare.
+    ''' </summary>
+    ReadOnly Property Forms As BridaLor.My.MyProject.MyForms
+        Get
+            Return BridaLor.My.MyProject.Forms
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Lays out a data folder with fresh databases, makes it path_db and starts the program's
+    ''' state there; gives back the folder.
+    ''' </summary>
+    Function Avvia() As String
+        Chiudi()
+        Dim d As String = Path.Combine(Path.GetTempPath(), "bridalor" & Guid.NewGuid().ToString("N"))
+        For Each c As String In {"Liste Titoli Yahoo", "Modelli", "Temp", "Export/Ascii", "Export/Bitmap", "Export/Html", "Import/Excel", "Update", "Documenti", "Filmati", "LogGenetico"}
+            Directory.CreateDirectory(Path.Combine(d, c))
+        Next
+        For Each f As String In Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory, "*.mdb")
+            File.Copy(f, Path.Combine(d, Path.GetFileName(f)))
+        Next
+
+        NOTREG1 = "Copia non registrata !!!"
+        NOTREG2 = "Utilizzare solo come copia di valutazione ShareWare."
+        VER = "1.0.0"
+        PROGRAM = BridaLor.My.MyProject.Application.Info.Title
+        ReadPreferenze()
+        path_db = d & "\"
+        path_htm = path_db & "Temp\"
+        name_db = path_db & "Miroto.mdb"
+        name_db2 = path_db & PreferenzeGenerali.GeneraleNomeUltimoDB
+        If Not File.Exists(Path.Combine(d, PreferenzeGenerali.GeneraleNomeUltimoDB)) Then name_db2 = path_db & "MomDatiVT.mdb"
+        DBConnessione = Connessione(name_db)
+        DBConnessione2 = Connessione(name_db2)
+        TestDBDATIFields()
+        utente = NOTREG1
+        azienda = NOTREG2
+        PGLABEL = NOTREG1 & " " & NOTREG2
+
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("en-GB")
+        Thread.CurrentThread.CurrentCulture.NumberFormat.NumberDecimalSeparator = "."
+        Thread.CurrentThread.CurrentCulture.NumberFormat.CurrencyDecimalSeparator = "."
+        Thread.CurrentThread.CurrentCulture.NumberFormat.NumberGroupSeparator = ","
+        Thread.CurrentThread.CurrentCulture.NumberFormat.CurrencyGroupSeparator = ","
+        accesso = 1
+        InitVariabili()
+        Return d
+    End Function
+
+    ''' <summary>
+    ''' Closes the windows left open and the connections.
+    ''' </summary>
+    Sub Chiudi()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Close()
+        Next
+        CloseAllConn()
+    End Sub
+
+    ''' <summary>
+    ''' A connection of the program's own kind (the Jet stand-in), opened on a .mdb file.
+    ''' </summary>
+    Function Connessione(ByVal file As String) As Object
+        Dim c As Object = Activator.CreateInstance(Eseguibile.GetType("System.Data.OleDb.OleDbConnection"), "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & file)
+        c.Open()
+        Return c
+    End Function
+
+    ''' <summary>
+    ''' Runs SQL on the data database through the program's OleDbCommand; values bind to "?".
+    ''' </summary>
+    Sub Esegui(ByVal sql As String, ParamArray valori() As Object)
+        Dim c As Object = Activator.CreateInstance(Eseguibile.GetType("System.Data.OleDb.OleDbCommand"))
+        c.Connection = DBConnessione2
+        c.CommandText = sql
+        For Each v As Object In valori
+            c.Parameters.AddWithValue("@p", v)
+        Next
+        c.ExecuteNonQuery()
+    End Sub
+
+    ''' <summary>
+    ''' Reads SQL from the data database through the program's OleDbDataAdapter.
+    ''' </summary>
+    Function Leggi(ByVal sql As String) As DataTable
+        Dim a As Object = Activator.CreateInstance(Eseguibile.GetType("System.Data.OleDb.OleDbDataAdapter"), sql, DBConnessione2)
+        Dim ds As New DataSet
+        a.Fill(ds)
+        Return ds.Tables(0)
+    End Function
+
+    ''' <summary>
+    ''' Runs azione and answers each message box that it shows with risposta; gives back their
+    ''' texts.
+    ''' </summary>
+    Function Messaggi(ByVal azione As Action, Optional ByVal risposta As DialogResult = DialogResult.OK) As List(Of String)
+        Dim testi As New List(Of String)
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                                       testi.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                                       f.DialogResult = risposta
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            azione()
+        Finally
+            t.Stop()
+        End Try
+        Return testi
+    End Function
+
+End Module
