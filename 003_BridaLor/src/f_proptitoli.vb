@@ -390,7 +390,7 @@ Partial Public Class f_proptitoli
 
     End Sub
 
-    Private Sub ch_applica09_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ch_applica09_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ch_applica09.CheckedChanged
         If ch_applica09.Checked = True Then
             ch_applica09.Text = "Si"
         Else
@@ -552,7 +552,7 @@ Partial Public Class f_proptitoli
 
     End Sub
 
-    Private Sub ch_applica27_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ch_applica27_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ch_applica27.CheckedChanged
 
         If ch_applica27.Checked = True Then
             ch_applica27.Text = "Si"

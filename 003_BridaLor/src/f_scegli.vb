@@ -493,11 +493,11 @@ Public Class f_scegli
                 End If
 
                 ' Rows arrive sorted by Tipo, Paniere and Nome, so each basket's securities are
-                ' contiguous. A row whose trimmed basket differs from the previous one, ignoring
-                ' case, opens a new folder; otherwise the row joins the last folder at n_par - 1.
-                ' For example, baskets A, a, B give folder 0 with two leaves and folder 1 with one
-                ' leaf.
-                If UCase(ts1) <> UCase(Trim(ss1)) Then
+                ' contiguous. The first row, and a row whose trimmed basket differs from the
+                ' previous one, ignoring case, opens a new folder; otherwise the row joins the last
+                ' folder at n_par - 1. For example, baskets A, a, B give folder 0 with two leaves and
+                ' folder 1 with one leaf.
+                If n_par = 0 Or UCase(ts1) <> UCase(Trim(ss1)) Then
                     tree.Nodes(2).Nodes(nindex).Nodes.Add("m" & Trim(Str(nindex)) & Trim(Str(n_par)), ss1, 4)
                     If nfield = 1 Then
                         tree.Nodes(2).Nodes(nindex).Nodes(n_par).Nodes.Add("m" & Trim(Str(nindex)) & Trim(Str(n_par)) & Trim(Str(mRiga.Item("RN"))), ss2, 8)
@@ -592,7 +592,7 @@ Public Class f_scegli
 
                 ' Same basket grouping as LoadTreeFlagFolder, built under the Metastock root at
                 ' Nodes(3) with keys starting with "s".
-                If UCase(ts1) <> UCase(Trim(ss1)) Then
+                If n_par = 0 Or UCase(ts1) <> UCase(Trim(ss1)) Then
                     tree.Nodes(3).Nodes(nindex).Nodes.Add("s" & Trim(Str(nindex)) & Trim(Str(n_par)), ss1, 4)
                     If nfield = 1 Then
                         tree.Nodes(3).Nodes(nindex).Nodes(n_par).Nodes.Add("s" & Trim(Str(nindex)) & Trim(Str(n_par)) & Trim(Str(mRiga.Item("RN"))), ss2, 8)

@@ -232,7 +232,8 @@ Partial Public Class f_titoli
         DBDataAdapter = Nothing
         DBCommand = Nothing
         DataGridView1.RowHeadersVisible = False
-        DataGridView1.RowTemplate.Height = 17
+        ' 18, not 17: Mono's fonts do not fit 17 and the rows of a reloaded list are drawn blank.
+        DataGridView1.RowTemplate.Height = 18
         DataGridView1.Columns(0).Width = 150
         DataGridView1.Columns(1).Width = 58
         DataGridView1.Columns(2).Width = 62

@@ -319,12 +319,16 @@ Partial Public Class f_titoli
         Dim fprop As f_proptitoli
         fprop = New f_proptitoli
 
-        ' Saved before the modal dialog; the list is reloaded after it closes so changed
-        ' properties show up.
+        ' Saved before the modal dialog; the list and the security on screen are reloaded, unsaved,
+        ' after it closes so changed properties show up (its f_scegli may have changed rntitolo).
         Call SaveCampi()
 
         fprop.ShowDialog()
+        rntitolo = numrigacurrrn
+        nosavedata = -1
         LoadGTitoli()
+        CercaRNTitolo()
+        nosavedata = 0
 
     End Sub
 
@@ -460,9 +464,13 @@ Partial Public Class f_titoli
 
         Call SaveCampi()
 
-        ' Modal import; the list is reloaded afterwards to show imported records.
+        ' Modal import; the list and the security on screen are reloaded, unsaved, afterwards to
+        ' show imported records.
         f_importanag.ShowDialog()
+        nosavedata = -1
         LoadGTitoli()
+        CercaRNTitolo()
+        nosavedata = 0
 
     End Sub
 

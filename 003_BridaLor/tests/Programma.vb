@@ -128,4 +128,45 @@ Friend Module Programma
         Return testi
     End Function
 
+    ''' <summary>
+    ''' Runs azione and hands each modal window that it opens, message boxes aside, to risposta,
+    ''' which fills it in and closes it; windows opened from risposta are handed over too.
+    ''' </summary>
+    Sub Dialoghi(ByVal azione As Action, ByVal risposta As Action(Of Form))
+        Dim aperte As New List(Of Form)
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               aperte.RemoveAll(Function(f) Not f.Visible)
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.Visible AndAlso f.Modal AndAlso f.GetType().Name <> "MessageBoxForm" AndAlso Not aperte.Contains(f) Then
+                                       aperte.Add(f)
+                                       ' Later, so that the timer (which Mono does not re-enter) answers the windows it
+                                       ' opens; an answer that fails closes the window, so that the test goes on.
+                                       f.BeginInvoke(Sub()
+                                                         Try
+                                                             risposta(f)
+                                                         Catch
+                                                             f.Close()
+                                                         End Try
+                                                     End Sub)
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            azione()
+        Finally
+            t.Stop()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Answers Mono's window of an open-file dialog as a user does: types the file name, presses Open.
+    ''' </summary>
+    Sub ScegliFile(ByVal finestra As Form, ByVal nome As String)
+        Dim d As Object = finestra.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(finestra)
+        CType(GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d), ComboBox).Text = nome
+        CType(GetType(FileDialog).GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d), Button).PerformClick()
+    End Sub
+
 End Module

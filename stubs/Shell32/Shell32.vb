@@ -11,7 +11,13 @@ Partial Module MMain
             Process.Start(Trim(lpFile))
             Return 33
         Catch
-            Return 2
+            ' Mono's own shell execute fails on an address even where xdg-open is there: call it.
+            Try
+                Process.Start("xdg-open", """" & Trim(lpFile) & """")
+                Return 33
+            Catch
+                Return 2
+            End Try
         End Try
     End Function
 
