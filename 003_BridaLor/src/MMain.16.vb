@@ -83,6 +83,7 @@ Partial Module MMain
             For Each rowDMM_T In rsDMM_T.Tables(0).Rows
 
                 rntitolo = rowDMM_T("RN")
+                Candele = 0
 
                 ' The price window covers the last three years up to today, so the averages are
                 ' built only from that history.
@@ -514,6 +515,7 @@ Partial Module MMain
             For Each rowDMM_T In rsDMM_T.Tables(0).Rows
 
                 rntitolo = rowDMM_T("RN")
+                Candele = 0
 
                 Dim dt2 As Object = DateAdd("yyyy", -3, Today)
 
