@@ -186,6 +186,15 @@ Partial Public Class f_opzioni
 
 
     End Sub
+
+    Private Sub ok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ok.Click
+        SaveParametri()
+        Me.Close()
+    End Sub
+
+    Private Sub annulla_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles annulla.Click
+        Me.Close()
+    End Sub
     ''' <summary>
     ''' Rebuilds listtitbarra from the stored record-number list. The list box is cleared first, so
     ''' an empty preference leaves it empty.

@@ -425,7 +425,7 @@ Partial Public Class f_opzioni
         PreferenzeGenerali.GraficoFondi = OptGraficoAvanzato
     End Sub
 
-    Private Sub ScegliT1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ScegliT1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScegliT1.Click
         f_scegli.ShowDialog()
         ' rntitolo = 0 means nothing was chosen in f_scegli. The slot is cleared and stored as 0,
         ' the same empty value SvuotaLTitoli uses.
@@ -438,7 +438,7 @@ Partial Public Class f_opzioni
         End If
     End Sub
 
-    Private Sub ScegliT2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ScegliT2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScegliT2.Click
         f_scegli.ShowDialog()
         If rntitolo = 0 Then
             t_Titolo2.Text = ""
@@ -449,7 +449,7 @@ Partial Public Class f_opzioni
         End If
     End Sub
 
-    Private Sub ScegliT3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ScegliT3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScegliT3.Click
         f_scegli.ShowDialog()
         If rntitolo = 0 Then
             t_Titolo3.Text = ""
@@ -460,7 +460,7 @@ Partial Public Class f_opzioni
         End If
     End Sub
 
-    Private Sub ScegliT4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ScegliT4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScegliT4.Click
         f_scegli.ShowDialog()
         If rntitolo = 0 Then
             t_Titolo4.Text = ""
@@ -471,7 +471,7 @@ Partial Public Class f_opzioni
         End If
     End Sub
 
-    Private Sub ScegliT5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ScegliT5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScegliT5.Click
         f_scegli.ShowDialog()
         If rntitolo = 0 Then
             t_Titolo5.Text = ""
@@ -482,7 +482,7 @@ Partial Public Class f_opzioni
         End If
     End Sub
 
-    Private Sub ScegliT6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ScegliT6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScegliT6.Click
         f_scegli.ShowDialog()
         If rntitolo = 0 Then
             t_Titolo6.Text = ""
@@ -493,7 +493,7 @@ Partial Public Class f_opzioni
         End If
     End Sub
 
-    Private Sub ScegliT7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ScegliT7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScegliT7.Click
         f_scegli.ShowDialog()
         If rntitolo = 0 Then
             t_Titolo7.Text = ""
@@ -504,7 +504,7 @@ Partial Public Class f_opzioni
         End If
     End Sub
 
-    Private Sub ScegliT8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ScegliT8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScegliT8.Click
         f_scegli.ShowDialog()
         If rntitolo = 0 Then
             t_Titolo8.Text = ""
@@ -515,7 +515,7 @@ Partial Public Class f_opzioni
         End If
     End Sub
 
-    Private Sub ScegliT9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ScegliT9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScegliT9.Click
         f_scegli.ShowDialog()
         If rntitolo = 0 Then
             t_Titolo9.Text = ""
@@ -526,7 +526,7 @@ Partial Public Class f_opzioni
         End If
     End Sub
 
-    Private Sub ScegliT10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ScegliT10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScegliT10.Click
         f_scegli.ShowDialog()
         If rntitolo = 0 Then
             t_Titolo10.Text = ""
@@ -537,7 +537,7 @@ Partial Public Class f_opzioni
         End If
     End Sub
 
-    Private Sub ScegliT11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ScegliT11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScegliT11.Click
         f_scegli.ShowDialog()
         If rntitolo = 0 Then
             t_Titolo11.Text = ""
@@ -548,7 +548,7 @@ Partial Public Class f_opzioni
         End If
     End Sub
 
-    Private Sub ScegliT12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ScegliT12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScegliT12.Click
         f_scegli.ShowDialog()
         If rntitolo = 0 Then
             t_Titolo12.Text = ""
@@ -559,7 +559,7 @@ Partial Public Class f_opzioni
         End If
     End Sub
 
-    Private Sub SvuotaLTitoli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SvuotaLTitoli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SvuotaLTitoli.Click
 
         ' All twelve comparison slots are reset to the empty value 0, and their text boxes are
         ' cleared to match.
@@ -590,7 +590,7 @@ Partial Public Class f_opzioni
 
     End Sub
 
-    Private Sub SaveLTitoli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveLTitoli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveLTitoli.Click
         Dim FileOpenDialog As SaveFileDialog
         Dim nomefile As String
         Dim frase As String

@@ -3,7 +3,7 @@ Imports System.IO
 Partial Public Class f_opzioni
     Inherits System.Windows.Forms.Form
 
-    Private Sub LoadLTitoli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LoadLTitoli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadLTitoli.Click
         Dim OpenFileDialog1 As New OpenFileDialog
         OpenFileDialog1.Title = "Carica Lista Titoli da File Modello ..."
         ' path_db is joined without a separator, so it must end with a backslash: "D:\Dati\" gives
@@ -71,7 +71,7 @@ Partial Public Class f_opzioni
     ''' The same handler is repeated for each of the twelve securities, and each one changes only
     ''' its own button.
     ''' </summary>
-    Private Sub ColorT1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ColorT1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorT1.Click
         Dim dlg As New ColorDialog
         dlg.AllowFullOpen = True
         dlg.ShowHelp = True
@@ -83,7 +83,7 @@ Partial Public Class f_opzioni
         End If
     End Sub
 
-    Private Sub ColorT2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ColorT2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorT2.Click
         Dim dlg As New ColorDialog
         dlg.AllowFullOpen = True
         dlg.ShowHelp = True
@@ -93,7 +93,7 @@ Partial Public Class f_opzioni
         End If
     End Sub
 
-    Private Sub ColorT3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ColorT3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorT3.Click
         Dim dlg As New ColorDialog
         dlg.AllowFullOpen = True
         dlg.ShowHelp = True
@@ -103,7 +103,7 @@ Partial Public Class f_opzioni
         End If
     End Sub
 
-    Private Sub ColorT4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ColorT4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorT4.Click
         Dim dlg As New ColorDialog
         dlg.AllowFullOpen = True
         dlg.ShowHelp = True
@@ -113,7 +113,7 @@ Partial Public Class f_opzioni
         End If
     End Sub
 
-    Private Sub ColorT5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ColorT5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorT5.Click
         Dim dlg As New ColorDialog
         dlg.AllowFullOpen = True
         dlg.ShowHelp = True
@@ -123,7 +123,7 @@ Partial Public Class f_opzioni
         End If
     End Sub
 
-    Private Sub ColorT6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ColorT6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorT6.Click
         Dim dlg As New ColorDialog
         dlg.AllowFullOpen = True
         dlg.ShowHelp = True
@@ -133,7 +133,7 @@ Partial Public Class f_opzioni
         End If
     End Sub
 
-    Private Sub ColorT7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ColorT7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorT7.Click
         Dim dlg As New ColorDialog
         dlg.AllowFullOpen = True
         dlg.ShowHelp = True
@@ -143,7 +143,7 @@ Partial Public Class f_opzioni
         End If
     End Sub
 
-    Private Sub ColorT8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ColorT8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorT8.Click
         Dim dlg As New ColorDialog
         dlg.AllowFullOpen = True
         dlg.ShowHelp = True
@@ -153,7 +153,7 @@ Partial Public Class f_opzioni
         End If
     End Sub
 
-    Private Sub ColorT9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ColorT9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorT9.Click
         Dim dlg As New ColorDialog
         dlg.AllowFullOpen = True
         dlg.ShowHelp = True
@@ -163,7 +163,7 @@ Partial Public Class f_opzioni
         End If
     End Sub
 
-    Private Sub ColorT10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ColorT10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorT10.Click
         Dim dlg As New ColorDialog
         dlg.AllowFullOpen = True
         dlg.ShowHelp = True
@@ -173,7 +173,7 @@ Partial Public Class f_opzioni
         End If
     End Sub
 
-    Private Sub ColorT11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ColorT11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorT11.Click
         Dim dlg As New ColorDialog
         dlg.AllowFullOpen = True
         dlg.ShowHelp = True
@@ -183,7 +183,7 @@ Partial Public Class f_opzioni
         End If
     End Sub
 
-    Private Sub ColorT12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ColorT12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorT12.Click
         Dim dlg As New ColorDialog
         dlg.AllowFullOpen = True
         dlg.ShowHelp = True
@@ -193,17 +193,17 @@ Partial Public Class f_opzioni
         End If
     End Sub
 
-    Private Sub lblink1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub lblink1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblink1.LinkClicked
         ' The working folder is the drive root of the application folder: "C:\Programmi\App" gives
         ' "C:\". The last argument 1 asks the shell to show the target window normally.
         ShellExecute(Me.Handle.ToInt32, vbNullString, "https://www.tradingsoft.example/", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
     End Sub
 
-    Private Sub lblink2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub lblink2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblink2.LinkClicked
         ShellExecute(Me.Handle.ToInt32, vbNullString, "mailto:info@tradingsoft.example", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
     End Sub
 
-    Private Sub caricalic_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub caricalic_Click(ByVal sender As Object, ByVal e As EventArgs) Handles caricalic.Click
         Dim OpenFileDialog1 As New OpenFileDialog
         OpenFileDialog1.Title = "Carica i Dati di Licenza da File LIC ..."
         OpenFileDialog1.InitialDirectory = path_db
@@ -222,13 +222,13 @@ Partial Public Class f_opzioni
         End If
     End Sub
 
-    Private Sub opzioniint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub opzioniint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles opzioniint.Click
         Dim fintegrazione As New f_impint
         ' This opens modally, so this window waits until the integration settings are closed.
         fintegrazione.ShowDialog()
     End Sub
 
-    Private Sub c_intervallostorici_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub c_intervallostorici_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_intervallostorici.SelectedIndexChanged
 
 
         ' The text is matched exactly. A single space means no period and leaves the start date
@@ -281,14 +281,14 @@ Partial Public Class f_opzioni
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' Any failure to open the help page is ignored without a message, unlike the two links
         ' above.
         On Error Resume Next
         ShellExecute(Me.Handle.ToInt32, vbNullString, "https://www.tradingsoft.example/guida-online/impostazione-delle-preferenze-dellutente", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
     End Sub
 
-    Private Sub CartFintrade_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CartFintrade_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CartFintrade.Click
         ' This sets the preference at once, not only the text box, so the folder changes even if
         ' the user then leaves the window another way.
         PreferenzeGenerali.MetastockCartellaPrincipale = "C:\FINTRADE\BD"

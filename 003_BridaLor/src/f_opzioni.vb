@@ -26,7 +26,8 @@ Partial Public Class f_opzioni
         ' culture's date format.
         DTPicker1.Text = CStr(PreferenzeGenerali.YahooStoriciScaricaPeriodoDal)
         ' The end date is never restored: it always opens on the current date and time.
-        DTPicker2.Text = CStr(Now())
+        ' Mono's DateTimePicker parses Text with its short date format only, so the time part would throw.
+        DTPicker2.Value = Now()
         c_listaodierni.Text = PreferenzeGenerali.YahooEODListaTitoli
         ch_importa.CheckState = PreferenzeGenerali.YahooAzioniImporta
         ch_creatit.CheckState = PreferenzeGenerali.YahooAzioniCreaTitoli
@@ -353,6 +354,22 @@ Partial Public Class f_opzioni
         Else
             caricalic.Visible = False
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Fills the lists that the designer leaves empty, shows the current preferences and opens on
+    ''' the page that ftipoprefer names, in the order of TreeView1 (0 Generale ... 10 Dati di Licenza).
+    ''' </summary>
+    Private Sub f_opzioni_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        For Each nomefile As String In My.Computer.FileSystem.GetFiles(path_db & "Liste Titoli Yahoo", FileIO.SearchOption.SearchTopLevelOnly, "*.lis")
+            c_listastorici.Items.Add(IO.Path.GetFileNameWithoutExtension(nomefile))
+            c_listaodierni.Items.Add(IO.Path.GetFileNameWithoutExtension(nomefile))
+        Next
+        c_ntickerbar.Items.AddRange(New String() {"Ticker1", "Ticker2", "Ticker3", "Ticker4", "Ticker5", "Ticker6"})
+        c_numfieldms.Items.AddRange(New String() {"5", "6", "7"})
+        c_intervallostorici.Items.AddRange(New String() {" ", "1 Mese", "2 Mesi", "3 Mesi", "4 Mesi", "5 Mesi", "6 Mesi", "7 Mesi", "8 Mesi", "9 Mesi", "10 Mesi", "1 Anno", "2 Anni", "3 Anni", "4 Anni", "5 Anni", "6 Anni", "8 Anni", "10 Anni"})
+        LoadParametri()
+        TreeView1.SelectedNode = TreeView1.Nodes(ftipoprefer)
     End Sub
 
 End Class

@@ -14,8 +14,6 @@ Partial Class frmMain
     End Sub
     Private Sub ExitToolsStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click, UscitaStripButton.Click
         On Error Resume Next
-        ' Mono's Application.Exit raises FormClosing but no FormClosed: the layout is saved here.
-        frmMain_FormClosed(Me, New FormClosedEventArgs(CloseReason.ApplicationExitCall))
         Application.Exit()
     End Sub
     Private Sub ToolBarToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolBarToolStripMenuItem.Click
@@ -141,7 +139,8 @@ Partial Class frmMain
         c_EODlista.Text = PreferenzeGenerali.YahooEODListaTitoli
     End Sub
 
-    Private Sub frmMain_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    ' Mono takes a form out of OpenForms before FormClosed (and its Application.Exit raises no FormClosed): the layout is written at FormClosing.
+    Private Sub frmMain_FormClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosing
         On Error Resume Next
 
 
