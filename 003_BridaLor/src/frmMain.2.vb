@@ -89,10 +89,10 @@ Partial Class frmMain
 
         ' And binds tighter than Or, so this reads (limit to weekdays And not Saturday or Sunday)
         ' Or no weekday limit.
-        If PreferenzeGenerali.YahooTemporizzaLimitaFeriali And (Weekday(Now) <> vbSunday) And (Weekday(Now) <> vbSaturday) Or Not PreferenzeGenerali.YahooTemporizzaLimitaFeriali Then
+        If PreferenzeGenerali.YahooTemporizzaLimitaFeriali And (Weekday(Now) <> vbSunday) And (Weekday(Now) <> vbSaturday) Or PreferenzeGenerali.YahooTemporizzaLimitaFeriali = 0 Then
             ' Same grouping as above. The window bounds are today's date joined to the saved time
             ' strings, and CDate parses them with the current culture.
-            If PreferenzeGenerali.YahooTemporizzaLimitaIntervallo And Now >= CDate(Format(Today, "dd/MM/yyyy") + " " + PreferenzeGenerali.YahooTemporizzaLimitaIntervalloDalle) And Now <= CDate(Format(Today, "dd/MM/yyyy") + " " + PreferenzeGenerali.YahooTemporizzaLimitaIntervalloAlle) Or Not PreferenzeGenerali.YahooTemporizzaLimitaIntervallo Then
+            If PreferenzeGenerali.YahooTemporizzaLimitaIntervallo And Now >= CDate(Format(Today, "dd/MM/yyyy") + " " + PreferenzeGenerali.YahooTemporizzaLimitaIntervalloDalle) And Now <= CDate(Format(Today, "dd/MM/yyyy") + " " + PreferenzeGenerali.YahooTemporizzaLimitaIntervalloAlle) Or PreferenzeGenerali.YahooTemporizzaLimitaIntervallo = 0 Then
                 ' The download runs once more than YahooTemporizzaCiclaMinuti minutes have passed
                 ' since oralancio. For example, with a launch at 10:00 and 15 minutes set, the
                 ' next one runs on the first tick after 10:15.

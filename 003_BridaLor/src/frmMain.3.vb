@@ -154,6 +154,8 @@ Partial Public Class frmMain
             l_minuti.Enabled = False
         End If
         t_EODminuti.Text = PreferenzeGenerali.YahooTemporizzaCiclaMinuti
+        ' From here the minutes typed in the box are the preference, also when an exit below skips the end.
+        nochangemin = 0
         c_EODlista.Text = PreferenzeGenerali.YahooEODListaTitoli
 
         EODTestSLTP.Checked = PreferenzeGenerali.YahooAzioniTestSLTP
@@ -258,8 +260,8 @@ Partial Public Class frmMain
             EODTestTSL.Visible = False
         End If
 
-        ' Both exits here, and the one for a missing layout file, also skip the manual window, the
-        ' decimal-separator check and the nochangemin reset at the end.
+        ' Both exits here, and the one for a missing layout file, also skip the manual window and the
+        ' decimal-separator check at the end.
         If PreferenzeGenerali.GeneraleCaricaUltimoAmbiente = 0 Then Exit Sub
 
         Dim dopentoolFileDialog As New OpenFileDialog
