@@ -154,7 +154,7 @@ Partial Public Class frmMain
             l_minuti.Enabled = False
         End If
         t_EODminuti.Text = PreferenzeGenerali.YahooTemporizzaCiclaMinuti
-        ' From here the minutes typed in the box are the preference, also when an exit below skips the end.
+        ' The exits below may skip the end: from here the minutes box sets the preference.
         nochangemin = 0
         c_EODlista.Text = PreferenzeGenerali.YahooEODListaTitoli
 

@@ -111,11 +111,11 @@ Public Class YahooTests
             Dim f As frmMain = Prepara(y)
             y.Giorno("ISP.MI", Today.AddDays(-9), 3.15, 3.3, 3.1, 3.25, 2000)
             y.Giorno("UCG.MI", Today.AddDays(-9), 30.5, 31, 30, 30.8, 500)
-            Dim t As New Timer With {.Interval = 20}
-            AddHandler t.Tick, Sub() Application.OpenForms.OfType(Of f_status).Single().OK_Button.PerformClick()
-            t.Start()
+            ' Interrompi while the first security is in progress.
+            AddHandler f.ToolStripStatusLabel.TextChanged, Sub()
+                                                              If f.ToolStripStatusLabel.Text = "Elaborazione del Titolo: Intesa Sanpaolo" Then Application.OpenForms.OfType(Of f_status).Single().OK_Button.PerformClick()
+                                                          End Sub
             f.StoricalDownload.PerformClick()
-            t.Stop()
             Assert.Single(Valori("ISP.MI"))
             Assert.Empty(Valori("UCG.MI"))
             Dim stato As f_status = Application.OpenForms.OfType(Of f_status).Single()
