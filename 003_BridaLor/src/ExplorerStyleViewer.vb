@@ -398,7 +398,9 @@ Public Class ExplorerStyleViewer
             Else codpan = "TITOLI"
 
             paniereMS = preferenzegenerali.MetastockCartellaTitoli
-            cartellaMS = Mid(preferenzegenerali.MetastockCartellaPrincipale, 1, 3) & Mid(preferenzegenerali.MetastockCartellaPrincipale, 3) & "\" & preferenzegenerali.MetastockCartellaTitoli
+            ' Mid(root, 1, 3) & Mid(root, 3) repeated the third character: harmless after "C:\", but
+            ' on Linux "/tmp/x" became "/tmmp/x" and no prices were read.
+            cartellaMS = preferenzegenerali.MetastockCartellaPrincipale & "\" & preferenzegenerali.MetastockCartellaTitoli
             ' With definitions import on, the row stores the Metastock file path and TipoMetastock
             ' = -1, and no prices are read (the price block requires this setting to be 0). With
             ' it off, FileMetastock is a single space, the flag is 0, and prices are copied into

@@ -803,7 +803,8 @@ Module MMS2Mom
 
         ' The last two parts of the path give the default type and basket. "...\TITOLI\ETF" gives
         ' "TITOLI" and "ETF".
-        vticker = pathdir.Split("\")
+        ' Mono gives folders with "/" (GetDirectories, FolderBrowserDialog): split on both.
+        vticker = pathdir.Split("\"c, "/"c)
 
         If Trim(stipolog) = "" Then
             stitle = ClearPercent(Trim(vticker(vticker.Length - 2)))
@@ -1229,7 +1230,8 @@ Module MMS2Mom
 
         If numsecworks Then
 
-            vticker = pathdir.Split("\")
+            ' Mono gives folders with "/" (GetDirectories, FolderBrowserDialog): split on both.
+            vticker = pathdir.Split("\"c, "/"c)
 
             If Trim(stipolog) = "" Then
                 stitle = ClearPercent(Trim(vticker(vticker.Length - 2)))
