@@ -131,6 +131,8 @@ Partial Module MMain
                     System.Diagnostics.Process.Start(startInfo)
                 End If
                 Application.Exit()
+                ' Mono: CursorOn below would make a new frmMain after Exit has disposed it, which fails there.
+                Exit Sub
             End If
 
         End If

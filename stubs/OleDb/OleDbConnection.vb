@@ -22,9 +22,24 @@ Namespace Global.System.Data.OleDb
             Return CStr(b("Data Source")).Replace("\"c, Global.System.IO.Path.DirectorySeparatorChar)
         End Function
 
+        ' An Excel workbook (Extended Properties=Excel 8.0) is read by JetExcel when a sheet is selected.
+        Friend ReadOnly Property Excel As Boolean
+            Get
+                Dim b As New Common.DbConnectionStringBuilder With {.ConnectionString = Stringa}
+                Return b.ContainsKey("Extended Properties") AndAlso CStr(b("Extended Properties")).StartsWith("Excel", StringComparison.OrdinalIgnoreCase)
+            End Get
+        End Property
+
+        Friend ReadOnly Property File As String
+            Get
+                Return Percorso(Stringa)
+            End Get
+        End Property
+
         ' A missing file raises SqliteException (a DbException, Err.Number 5) as Jet's missing-file error
         ' does, instead of an empty database being created.
         Public Sub Open()
+            If Excel Then Return
             Dim b As New Mono.Data.Sqlite.SqliteConnectionStringBuilder With {.DataSource = Percorso(Stringa), .FailIfMissing = True}
             Sqlite = New Mono.Data.Sqlite.SqliteConnection(b.ConnectionString)
             Sqlite.Open()

@@ -24,6 +24,12 @@ Namespace Global.System.Data.OleDb
         ' Jet names a column that the result holds twice "Table.Column"; a placeholder column such as
         ' CDBL(0.0) AS X takes the type of its conversion; Long and AutoNumber come back as Int32.
         Public Function Fill(dataSet As DataSet, srcTable As String) As Integer
+            If SelectCommand.Connection.Excel Then
+                Dim foglio As DataTable = JetExcel.Foglio(SelectCommand.Connection.File, SelectCommand.CommandText)
+                foglio.TableName = srcTable
+                dataSet.Tables.Add(foglio)
+                Return foglio.Rows.Count
+            End If
             Dim tipi As New Collections.Generic.Dictionary(Of String, Type)(StringComparer.OrdinalIgnoreCase)
             Dim righe As New Collections.Generic.List(Of Object())
             Dim nomi() As String, tipo() As Type

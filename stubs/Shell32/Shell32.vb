@@ -7,6 +7,8 @@
 Partial Module MMain
 
     Public Function ShellExecute(ByVal hwnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
+        ' A file of the program's folder is named with "\": the opener is handed this system's separator.
+        If IO.File.Exists(Trim(lpFile)) Then lpFile = Trim(lpFile).Replace("\"c, IO.Path.DirectorySeparatorChar)
         Try
             Process.Start(Trim(lpFile))
             Return 33
