@@ -12,7 +12,8 @@ Public Class f_editticker
 
     Private Sub ok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ok.Click
         ' Passed on as typed, one ticker;description per line, unchecked.
-        streditticker = t_editticker.Text
+        ' Joined by CR LF: Mono's multiline TextBox ends its lines with LF alone, which digita_Click does not split on.
+        streditticker = Join(t_editticker.Lines, vbCrLf)
         Me.Close()
     End Sub
 

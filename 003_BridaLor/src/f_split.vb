@@ -29,7 +29,7 @@ Public Class f_split
         Dim Lett As String = ""
         Dim Filtro(1) As String
 
-        If SeiSicuroNo("Vuoi veramente proseguire l'elaborazione con le opzioni selezionate ?") = MsgBoxResult.No Then
+        If SeiSicuroNo("Vuoi veramente proseguire l'elaborazione con le opzioni selezionate ?") = 0 Then
             Exit Sub
         End If
 

@@ -313,7 +313,7 @@ Partial Public Class frmMain
         CursorOff("Estrazione del Ticker Yahoo dal Ticker Metastock ...")
         Cursor.Current = Cursors.WaitCursor
 
-        cmdsql = "SELECT RN, Tipo, Ticker1, Ticker3 FROM Titoli WHERE Ticker3=' ' OR Ticker3='' OR Ticker3 = NULL "
+        cmdsql = "SELECT RN, Tipo, Ticker1, Ticker3 FROM Titoli WHERE Ticker3=' ' OR Ticker3='' OR Ticker3 IS NULL "
         adW = New OleDbDataAdapter(cmdsql, DBConnessione2)
         ' OLE DB binds parameters by position, not by name, so they must be added in the order
         ' their placeholders appear in the command text.
@@ -372,7 +372,7 @@ Partial Public Class frmMain
 
         ' Sorting by Paniere keeps each basket's rows together. The loop relies on this to write
         ' one file per basket.
-        cmdsql = "SELECT Paniere, Nome, Ticker3, Tipo FROM Titoli WHERE Ticker3 <> '' AND Ticker3 <> ' ' AND Ticker3 <> NULL ORDER BY Paniere, Nome"
+        cmdsql = "SELECT Paniere, Nome, Ticker3, Tipo FROM Titoli WHERE Ticker3 <> '' AND Ticker3 <> ' ' AND Ticker3 IS NOT NULL ORDER BY Paniere, Nome"
         cmdlY = New OleDbCommand
         cmdlY.Connection = DBConnessione2
         cmdlY.CommandType = CommandType.Text
@@ -399,14 +399,15 @@ Partial Public Class frmMain
                     NomeFilelistaC = Trim(drw.Item("Tipo")) & " " & Trim(drw.Item("Paniere"))
                     ' When ".lis" occurs in the name, the last four characters are removed, then
                     ' the name is cut to 20 characters. For example, Tipo "AZ" and Paniere
-                    ' "FTSEMIB.lis" give "AZ FTSEMIB.LIS".
+                    ' "FTSEMIB.lis" give "AZ FTSEMIB.lis".
                     If InStr(LCase(NomeFilelistaC), ".lis") > 0 Then 'toglie l'estensione .lis
                         NomeFilelistaC = Mid(NomeFilelistaC, 1, Len(NomeFilelistaC) - 4)
                     End If
                     If Len(NomeFilelistaC) > 20 Then NomeFilelistaC = Mid(NomeFilelistaC, 1, 20)
                     ' WriteAllText does not create folders, so "Liste Titoli Yahoo" must already
                     ' exist under path_db. Otherwise the write fails and the error is skipped.
-                    filelistaC = path_db & "Liste Titoli Yahoo\" & NomeFilelistaC & ".LIS"
+                    ' ".lis" in lower case: Mono on Linux matches the "*.lis" that lists the files case by case.
+                    filelistaC = path_db & "Liste Titoli Yahoo\" & NomeFilelistaC & ".lis"
 
                     If My.Computer.FileSystem.FileExists(filelistaC) Then  'elimina il file liste se già presente
                         Kill(filelistaC)
