@@ -59,6 +59,9 @@ Friend Module Programma
         Thread.CurrentThread.CurrentCulture.NumberFormat.CurrencyGroupSeparator = ","
         accesso = 1
         InitVariabili()
+        ' The main window is made as soon as a job writes to its status bar, but is not loaded here:
+        ' its clock, left running, would start the cyclic download that frmMain_Load sets up.
+        Forms.frmMain.timer1.Stop()
         Return d
     End Function
 
@@ -69,6 +72,7 @@ Friend Module Programma
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             f.Close()
         Next
+        BridaLor.My.MyProject.Forms.frmMain = Nothing
         CloseAllConn()
     End Sub
 

@@ -2,18 +2,6 @@
 ''' The securities: archive, grid editor, bulk properties, master-file import and the chooser.
 ''' </summary>
 Public Class TitoliTests
-    Implements IDisposable
-
-    ' The main window is made (by the status messages) but never shown here: its clock, left
-    ' running, would start the cyclic EOD download that frmMain_Load otherwise sets up; the next
-    ' user of the window gets a fresh one.
-    Public Sub New()
-        Forms.frmMain.timer1.Stop()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Forms.frmMain.Dispose()
-    End Sub
 
     ' Answers the program's InputBox with testo.
     Private Shared Sub Digita(ByVal finestra As Form, ByVal testo As String)

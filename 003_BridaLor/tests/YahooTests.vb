@@ -161,6 +161,7 @@ Public Class YahooTests
             Dim f As frmMain = Prepara(y)
             y.Giorno("ISP.MI", Today, 3.1, 3.2, 3.0, 3.15, 1000)
             f.timer1.Interval = 100
+            f.timer1.Start()
             f.RipetiCiclicamenteIlDownloadToolStripMenuItem.PerformClick()
             f.t_EODminuti.Text = "2"
             Assert.True(f.EODCicla.Checked)
