@@ -552,4 +552,22 @@ Partial Module MMain
 
     End Function
 
+    ''' <summary>
+    ''' Mono leaves its MDI window manager on a form's events after MdiParent = Nothing, where it
+    ''' fails on each move, show or close of the undocked window: it is taken off before undocking.
+    ''' On .NET nothing matches and nothing is removed.
+    ''' </summary>
+    Public Sub SganciaMdi(ByVal f As Form)
+        Dim eventi As System.ComponentModel.EventHandlerList = CType(GetType(System.ComponentModel.Component).GetProperty("Events", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f, Nothing), System.ComponentModel.EventHandlerList)
+        For Each t As Type In {GetType(Control), GetType(Form)}
+            For Each k As Reflection.FieldInfo In t.GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+                Dim h As [Delegate] = If(k.FieldType Is GetType(Object), eventi(k.GetValue(Nothing)), Nothing)
+                If h Is Nothing Then Continue For
+                For Each d As [Delegate] In h.GetInvocationList()
+                    If d.Target IsNot Nothing AndAlso d.Target.GetType().Name = "MdiWindowManager" Then eventi.RemoveHandler(k.GetValue(Nothing), d)
+                Next
+            Next
+        Next
+    End Sub
+
 End Module

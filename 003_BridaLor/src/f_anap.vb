@@ -511,6 +511,7 @@ Public Class f_anap
 	Private Sub UnDockWindow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UnDockWindow.Click
 
 		On Error Resume Next
+		SganciaMdi(Me)
 		Me.MdiParent = Nothing
 	End Sub
 

@@ -29,14 +29,14 @@ Partial Public Class f_graflin
             If flagregen = True Then Me.MdiParent = frmMain
             UnDockWindow.Checked = False
         Else
-            If flagregen = True Then Me.MdiParent = Nothing
+            If flagregen = True Then SganciaMdi(Me) : Me.MdiParent = Nothing
             UnDockWindow.Checked = True
         End If
     End Sub
     Private Sub UnDockWindow_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles UnDockWindow.CheckStateChanged
         On Error Resume Next
         If UnDockWindow.Checked = True Then
-            If flagregen = True Then Me.MdiParent = Nothing
+            If flagregen = True Then SganciaMdi(Me) : Me.MdiParent = Nothing
             DockWindow.Checked = False
         Else
             If flagregen = True Then Me.MdiParent = frmMain

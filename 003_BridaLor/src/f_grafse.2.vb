@@ -128,7 +128,7 @@ Partial Public Class f_grafse
             If flagregen Then Me.MdiParent = frmMain
             UnDockWindow.Checked = False
         Else
-            If flagregen Then Me.MdiParent = Nothing
+            If flagregen Then SganciaMdi(Me) : Me.MdiParent = Nothing
             UnDockWindow.Checked = True
         End If
 
@@ -149,7 +149,7 @@ Partial Public Class f_grafse
     Private Sub UnDockWindow_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UnDockWindow.CheckStateChanged
         On Error Resume Next
         If UnDockWindow.Checked Then
-            If flagregen Then Me.MdiParent = Nothing
+            If flagregen Then SganciaMdi(Me) : Me.MdiParent = Nothing
             DockWindow.Checked = False
         Else
             If flagregen Then Me.MdiParent = frmMain

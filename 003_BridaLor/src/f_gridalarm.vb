@@ -215,7 +215,7 @@ Public Class f_gridalarm
             Me.MdiParent = frmMain
             UnDockWindow.Checked = False
         Else
-            SganciaMdi()
+            SganciaMdi(Me)
             Me.MdiParent = Nothing
             UnDockWindow.Checked = True
         End If
@@ -224,29 +224,13 @@ Public Class f_gridalarm
     Private Sub UnDockWindow_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles UnDockWindow.CheckStateChanged
         On Error Resume Next
         If UnDockWindow.Checked = True Then
-            SganciaMdi()
+            SganciaMdi(Me)
             Me.MdiParent = Nothing
             DockWindow.Checked = False
         Else
             Me.MdiParent = frmMain
             DockWindow.Checked = True
         End If
-    End Sub
-
-    ''' <summary>
-    ''' Mono leaves its MDI window manager on the form's events after MdiParent = Nothing, where it
-    ''' fails on each move, show or close of the undocked window: it is taken off before undocking.
-    ''' </summary>
-    Private Sub SganciaMdi()
-        For Each t As Type In {GetType(Control), GetType(Form)}
-            For Each k As Reflection.FieldInfo In t.GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
-                Dim h As [Delegate] = If(k.FieldType Is GetType(Object), Events(k.GetValue(Nothing)), Nothing)
-                If h Is Nothing Then Continue For
-                For Each d As [Delegate] In h.GetInvocationList()
-                    If d.Target IsNot Nothing AndAlso d.Target.GetType().Name = "MdiWindowManager" Then Events.RemoveHandler(k.GetValue(Nothing), d)
-                Next
-            Next
-        Next
     End Sub
 
     Private Sub ComboFiltro_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboFiltro.SelectedIndexChanged

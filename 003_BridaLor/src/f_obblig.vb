@@ -325,6 +325,7 @@ Public Class f_obblig
 
     Private Sub UnDockWindow_Click(sender As Object, e As EventArgs) Handles UnDockWindow.Click
         On Error Resume Next
+        SganciaMdi(Me)
         Me.MdiParent = Nothing
     End Sub
     Private Sub muovisu_Click(sender As Object, e As EventArgs) Handles muovisu.Click

@@ -1653,6 +1653,7 @@ Public Class f_scan
         ' Undock della Finestra
 
         On Error Resume Next
+        SganciaMdi(Me)
         Me.MdiParent = Nothing
 
     End Sub

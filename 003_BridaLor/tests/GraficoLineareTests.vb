@@ -89,4 +89,23 @@ Public Class GraficoLineareTests
         Assert.Equal(0, g.gra1.RowCount)
     End Sub
 
+    <Fact>
+    Public Sub IlGraficoSiSganciaESiRiagganciaAllaFinestraPrincipale()
+        Avvia()
+        ' Prices of the last days: under Mono the chart loads again, on its default period, when it
+        ' leaves the main window.
+        Dim oggi As Integer = (Today - Inizio).Days
+        PreferenzeGenerali.LineareTitolo1 = Titolo("Alfa", {oggi - 2, oggi - 1, oggi}, {10, 11, 12})
+        Dim f As frmMain = Forms.frmMain
+        f.Show()
+        Dim g As New f_graflin With {.MdiParent = f}
+        g.Show()
+        Assert.Empty(Messaggi(Sub() g.UnDockWindow.PerformClick()))
+        Assert.False(g.IsMdiChild)
+        Assert.Empty(Messaggi(Sub() g.Left += 10))
+        Assert.Empty(Messaggi(Sub() g.DockWindow.PerformClick()))
+        Assert.Same(f, g.MdiParent)
+        Assert.Empty(Messaggi(Sub() g.Close()))
+    End Sub
+
 End Class
