@@ -126,7 +126,8 @@ Partial Module MMain
 
 
                 If FlagAggiornamentoEseguibile Then
-                    Dim startInfo As New System.Diagnostics.ProcessStartInfo(path_db & "MomUpdater.exe")
+                    ' Mono hands the name as written to the new process, which with "\" misses its own folder and .config.
+                    Dim startInfo As New System.Diagnostics.ProcessStartInfo((path_db & "MomUpdater.exe").Replace("\"c, Path.DirectorySeparatorChar))
                     startInfo.WindowStyle = ProcessWindowStyle.Normal
                     System.Diagnostics.Process.Start(startInfo)
                 End If

@@ -13,12 +13,6 @@ Partial Public Class frmMain
         ' and a non-zero result there ends the application.
         On Error Resume Next
 
-        ' All three timers are stopped while DBConnessione2 is closed and replaced, since
-        ' TimerTicker_Tick queries that connection. They are set again at the end from the toolbar
-        ' and menu states.
-        timer1.Enabled = False
-        TimerExcel.Enabled = False
-        TimerTicker.Enabled = False
         spldatabase.Tag = 2
         spldatabase.Image = My.Resources.NewDocumentHS
         spldatabase.ToolTipText = "Crea un Nuovo Database Dati"
@@ -39,6 +33,12 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
+        ' All three timers are stopped while DBConnessione2 is closed and replaced, since
+        ' TimerTicker_Tick queries that connection. They are set again at the end from the toolbar
+        ' and menu states.
+        timer1.Enabled = False
+        TimerExcel.Enabled = False
+        TimerTicker.Enabled = False
         Cursor = Cursors.WaitCursor
         CloseAllToolStripMenuItem_Click(Nothing, Nothing)
 
@@ -94,9 +94,6 @@ Partial Public Class frmMain
     Private Sub SalvaConNomeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem.Click, SalvaConNomeToolStripMenuItem.Click
         On Error Resume Next
 
-        timer1.Enabled = False
-        TimerExcel.Enabled = False
-        TimerTicker.Enabled = False
         spldatabase.Tag = 3
         spldatabase.Image = My.Resources.saveHS
         spldatabase.ToolTipText = "Salva un Database Dati con Nome"
@@ -124,6 +121,9 @@ Partial Public Class frmMain
                 Exit Sub
             End If
 
+            timer1.Enabled = False
+            TimerExcel.Enabled = False
+            TimerTicker.Enabled = False
             Me.Cursor = Cursors.WaitCursor
             CloseAllToolStripMenuItem_Click(Nothing, Nothing)
 
