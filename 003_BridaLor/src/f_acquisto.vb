@@ -52,7 +52,8 @@ Public Class f_acquisto
 
         ' Setting the date can raise ValueChanged, which fills t_valq with that day's closing
         ' price when one exists.
-        t_eta.Text = dtoperaz
+        ' Mono's DateTimePicker reads Text only in its display format, without the time.
+        t_eta.Value = dtoperaz
         If pzoperaz <> 0 Then t_valq.Text = Format(pzoperaz, "0.000")
 
         t_quote.Text = 0.0

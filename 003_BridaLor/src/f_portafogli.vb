@@ -472,7 +472,8 @@ Public Class f_portafogli
 
         DataGridView1.RowHeadersVisible = False
 
-        DataGridView1.RowTemplate.Height = 17
+        ' Mono's grid draws no cell text in rows of 17 pixels.
+        DataGridView1.RowTemplate.Height = 18
         DataGridView1.Columns.Item(0).Width = 280
         DataGridView1.Columns.Item(1).Width = 60
         DataGridView1.Columns.Item(2).Width = 160
@@ -795,7 +796,7 @@ Public Class f_portafogli
     ''' </summary>
     Private Sub ButtonGeneraAsset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonGeneraAsset.Click
         'SANDBOX: Visualizza Form per la generazione di un Asset Allocation adeguato
-        Dim f_contr As New f_importanag
+        Dim f_contr As New f_genass
         f_contr.ShowDialog()
         AnalisiAssetPrevisto()
         AnalisiAssetAttuale()
