@@ -256,8 +256,8 @@ Public Class f_segf
 
         l_titoli.Text = "Lista dei Titoli Selezionati:"
 
-        ' Runs only when the grid has at least two rows.
-        If DataGridView1.RowCount > 1 Then
+        ' Runs when the grid has rows.
+        If DataGridView1.RowCount > 0 Then
 
             For r As Integer = 0 To (DataGridView1.RowCount - 1)
 
@@ -1148,8 +1148,8 @@ Public Class f_segf
         testofileHTML = "<p style=" & apici & "margin-left: 4; margin-right: 4; margin-top: 0; margin-bottom: 8" & apici & " class=" & apici & "PaginaTestoGrandeBlu" & _
         apici & ">&nbsp;" & vbCrLf
 
-        ' Same at-least-two-rows rule as ElabGrid.
-        If DataGridView1.RowCount > 1 Then
+        ' Same rule as ElabGrid: only a grid with rows.
+        If DataGridView1.RowCount > 0 Then
 
             For idx = 0 To (DataGridView1.RowCount - 1)
 
