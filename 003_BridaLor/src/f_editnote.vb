@@ -56,7 +56,7 @@ Public Class f_editnote
         DAd.Fill(Ds)
         If Ds.Tables(0).Rows.Count > 0 Then
             For Each Rec In Ds.Tables(0).Rows
-                ct_note1.Items.Add(Trim(Rec("NoteBreve")))
+                ct_note1.Items.Add(Trim(ChkDBNull(Rec("NoteBreve"))))
             Next
         End If
         Ds = Nothing : DAd = Nothing : cmdSQL3 = Nothing
@@ -76,7 +76,7 @@ Public Class f_editnote
         DAd.Fill(Ds)
         If Ds.Tables(0).Rows.Count > 0 Then
             For Each Rec In Ds.Tables(0).Rows
-                ct_note2.Items.Add(Trim(Rec("NoteLungo")))
+                ct_note2.Items.Add(Trim(ChkDBNull(Rec("NoteLungo"))))
             Next
         End If
         Ds = Nothing : DAd = Nothing : cmdSQL3 = Nothing
@@ -102,10 +102,10 @@ Public Class f_editnote
             For Each Rec In Ds.Tables(0).Rows
                 ' c_note1 is not a DropDownList, so a stored stance outside the fixed choices
                 ' still shows as typed text.
-                c_note1.Text = Trim(Rec("OperativitaBreve"))
-                t_note1.Text = Trim(Rec("NoteBreve"))
-                c_note2.Text = Trim(Rec("OperativitaLungo"))
-                t_note2.Text = Trim(Rec("NoteLungo"))
+                c_note1.Text = Trim(ChkDBNull(Rec("OperativitaBreve")))
+                t_note1.Text = Trim(ChkDBNull(Rec("NoteBreve")))
+                c_note2.Text = Trim(ChkDBNull(Rec("OperativitaLungo")))
+                t_note2.Text = Trim(ChkDBNull(Rec("NoteLungo")))
             Next
         End If
         Ds = Nothing : DAd = Nothing : cmdSQL3 = Nothing

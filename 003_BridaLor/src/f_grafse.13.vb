@@ -304,6 +304,8 @@ Partial Public Class f_grafse
             End If
 
         Else
+            ' Mono gives no SelectedNode while the hidden f_scegli has no window handle (the dialog's end drops it).
+            Call f_scegli.tree.Handle.ToInt32()
             If fscegli Or (Not fscegli And PreferenzeGenerali.GeneraleNoAggiornamentoAlberoTitoli <> 0) Then
                 ' This steps only to the next sibling under the same parent and never crosses into
                 ' the next branch. Levels 1 to 5 are handled; at any other level nothing changes.

@@ -67,6 +67,8 @@ Partial Public Class f_grafse
                 End If
             End If
         Else
+            ' Mono gives no SelectedNode while the hidden f_scegli has no window handle (the dialog's end drops it).
+            Call f_scegli.tree.Handle.ToInt32()
             ' The tree is used only while fscegli is set or the preference is nonzero. Adding to
             ' or removing from the portfolio clears fscegli.
             If fscegli Or (Not fscegli And PreferenzeGenerali.GeneraleNoAggiornamentoAlberoTitoli <> 0) Then
@@ -336,6 +338,8 @@ Partial Public Class f_grafse
         filt.FileName = fileimm
         If filt.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
             Dim pla As String = filt.FileName
+            ' libgdiplus opens the file itself, without MONO_IOMAP: the path takes the system's separator.
+            pla = pla.Replace("\"c, IO.Path.DirectorySeparatorChar)
             ' OverwritePrompt has already asked the user to confirm, so the old file is deleted
             ' before the new one is written.
             If My.Computer.FileSystem.FileExists(pla) Then
