@@ -195,7 +195,7 @@ Partial Public Class f_grafse
         ' combo2_SelectedIndexChanged, which computes t_data1 back from t_data2.
         t_data2.Value = Now
         ' Mono lays out a ToolStripSeparator at its own width whatever AutoSize says: margins keep the date pickers' room.
-        ToolStripSeparator9.Margin = New Padding(41, 0, 41, 0) : ToolStripSeparator10.Margin = ToolStripSeparator9.Margin
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then ToolStripSeparator9.Margin = New Padding(41, 0, 41, 0) : ToolStripSeparator10.Margin = ToolStripSeparator9.Margin
         combo2.Items.Add("1 Mese")
         combo2.Items.Add("2 Mesi")
         combo2.Items.Add("3 Mesi")

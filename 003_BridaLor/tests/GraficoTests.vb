@@ -121,7 +121,7 @@ Public Class GraficoTests
         Dim testo As Control = c.OfType(Of ComboBox).FirstOrDefault(Function(x) x.DropDownStyle = ComboBoxStyle.DropDown)
         If testo Is Nothing Then testo = c.OfType(Of TextBox).First()
         testo.Text = nome
-        c.OfType(Of Button).First(Function(x) x.Text = "OK" Or x.Text = "Save").PerformClick()
+        c.OfType(Of Button).First(Function(x) x.Text = "OK" Or x.Text = "Save" Or x.Text = "Open").PerformClick()
     End Sub
 
     <Fact>
@@ -512,6 +512,83 @@ Public Class GraficoTests
         Assert.Equal("comprare sopra 11", Leggi("SELECT NoteBreve FROM Titoli WHERE RN=1").Rows(0)(0))
         g.FlagTrading.PerformClick()
         Assert.Equal(True, Leggi("SELECT FlagTrading FROM Titoli WHERE RN=1").Rows(0)(0))
+        g.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ColoriVisibilitaParametriESegnaliDemaDaiDialoghiDelGrafico()
+        Dim d As String = Avvia()
+        LicDEMA = -1
+        Dim g As f_grafse = Apri(Titolo("Alfa", 200))
+        Dialoghi(Sub() g.ColorScheme.PerformClick(),
+                 Sub(f)
+                     Dim c As f_editoptgra = CType(f, f_editoptgra)
+                     c.colori.Controls("SfondoColore").BackColor = Color.Black
+                     c.ok.PerformClick()
+                 End Sub)
+        Assert.Equal(Color.Black.ToArgb, Immagine(g).GetPixel(2, 2).ToArgb)
+        Dialoghi(Sub() g.visallopt.PerformClick(),
+                 Sub(f)
+                     Dim o As f_editoptvis = CType(f, f_editoptvis)
+                     o.vispsar.Checked = True
+                     o.ok.PerformClick()
+                 End Sub)
+        Assert.True(g.vispsar.Checked)
+        Dialoghi(Sub() g.PropIndicatore.PerformClick(),
+                 Sub(f)
+                     Dim p As f_editindi = CType(f, f_editindi)
+                     p.t_ggmm1.Text = "10"
+                     p.ok.PerformClick()
+                 End Sub)
+        Dim b As Bitmap = Immagine(g)
+        Dim v() As DatiGiorno = Barre(g)
+        Dim n As Integer = CInt(Campo(g, "numval"))
+        Assert.Equal(10, Leggi("SELECT GGMediaM1 FROM Titoli").Rows(0)(0))
+        Assert.Equal(0!, v(9).MediaM1)
+        Assert.Equal(CSng(Enumerable.Range(1, 10).Average(Function(k) v(k).Chiusura)), v(10).MediaM1, 3)
+        Assert.Equal(PreferenzeGenerali.GraficoTitoli.PSARColore, b.GetPixel(CInt(X(g, n)), CInt(Y(g, v(n).PSAR))).ToArgb)
+        ' Buys and sells of a DEMA portfolio file are marked on their bars.
+        File.WriteAllText(Path.Combine(d, "Export", "Ascii", "alfa.dem"), Format(CDate(v(n - 30).Data), "dd/MM/yy") & "  ----- Operazione di Acquisto Superamento DEMA -----" & vbCrLf &
+                          Format(CDate(v(n - 10).Data), "dd/MM/yy") & "  ----- Operazione di Vendita Stop Loss -----" & vbCrLf)
+        Dialoghi(Sub() g.ApriPortDEMA.PerformClick(), Sub(f) Conferma(f, "alfa.dem"))
+        g.VisualDEMA.PerformClick()
+        b = Immagine(g)
+        v = Barre(g)
+        Assert.True(Colonna(b, X(g, n - 30), Y(g, v(n - 30).Minimo), Y(g, v(n - 30).Minimo) + 25, Color.FromArgb(PreferenzeGenerali.GraficoTitoli.OperazioniBuyColore)))
+        Assert.True(Colonna(b, X(g, n - 10), Y(g, v(n - 10).Massimo) - 25, Y(g, v(n - 10).Massimo), Color.FromArgb(PreferenzeGenerali.GraficoTitoli.OperazioniSellColore)))
+        Assert.NotEqual(0!, v(n).DEMA)
+        g.Close()
+    End Sub
+
+    <Fact>
+    Public Sub UnTitoloLegatoAMetastockPrendeIPrezziDalFileEIPiuRecentiDalDatabase()
+        Dim d As String = Avvia()
+        ' F1.dat: 150 days up to yesterday, 28-byte records of MBF singles (date as yyymmdd).
+        Dim mbf As Func(Of Single, Byte()) = Function(x)
+                                                  Dim i() As Byte = BitConverter.GetBytes(x)
+                                                  Dim e As Integer = ((i(3) And &H7F) << 1) Or (i(2) >> 7)
+                                                  Return New Byte() {i(0), i(1), CByte((i(2) And &H7F) Or (i(3) And &H80)), CByte(e + 2)}
+                                              End Function
+        Dim buf(28 * 151 - 1) As Byte
+        buf(0) = 151 : buf(2) = 151
+        For n As Integer = 0 To 149
+            Dim g0 As Date = Today.AddDays(n - 150)
+            Dim campi() As Single = {(g0.Year - 1900) * 10000 + g0.Month * 100 + g0.Day, 20 + n / 10!, 21 + n / 10!, 19 + n / 10!, 20 + n / 10!, 500}
+            For k As Integer = 0 To 5
+                Array.Copy(mbf(campi(k)), 0, buf, 28 * (n + 1) + 4 * k, 4)
+            Next
+        Next
+        File.WriteAllBytes(Path.Combine(d, "F1.dat"), buf)
+        Esegui("INSERT INTO Titoli (Nome, Tipo, Paniere, TipoMetastock, FileMetastock, GGMediaM1, AttivazioneMM1, Aux1) VALUES ('Meta', 'Azioni', 'Prova', -1, ?, 3, -1, '')", Path.Combine(d, "F1.dat"))
+        Esegui("INSERT INTO Valori (RNTitolo, Data, Apertura, Minimo, Massimo, Chiusura, Volume) VALUES (1, ?, 40, 39, 41, 40, 700)", Today)
+        Dim g As f_grafse = Apri(1)
+        g.combo2.Text = "3 Mesi"
+        Immagine(g)
+        Dim v() As DatiGiorno = Barre(g)
+        Dim n1 As Integer = CInt(Campo(g, "numval"))
+        Assert.Equal({CObj(Today), 40.0!, 700.0!}, {v(n1).Data, v(n1).Chiusura, v(n1).Volume})
+        Assert.Equal({CObj(Today.AddDays(-1)), 34.9!}, {v(n1 - 1).Data, v(n1 - 1).Chiusura})
+        Assert.Equal(CInt(DateDiff("d", g.t_data1.Value.Date, Today)) + 1, CInt(Campo(g, "numval2")))
         g.Close()
     End Sub
 
