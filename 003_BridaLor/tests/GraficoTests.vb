@@ -592,4 +592,23 @@ Public Class GraficoTests
         g.Close()
     End Sub
 
+    <Fact>
+    Public Sub IlGraficoSiSganciaESiRiagganciaAllaFinestraPrincipale()
+        Avvia()
+        Dim rn As Integer = Titolo("Alfa", 60)
+        Dim f As frmMain = Forms.frmMain
+        f.Show()
+        rntitolo = rn
+        Dim g As New f_grafse
+        g.Show()
+        If Not g.DockWindow.Checked Then g.DockWindow.PerformClick()
+        Assert.Same(f, g.MdiParent)
+        Assert.Empty(Messaggi(Sub() g.UnDockWindow.PerformClick()))
+        Assert.False(g.IsMdiChild)
+        Assert.Empty(Messaggi(Sub() g.Left += 10))
+        Assert.Empty(Messaggi(Sub() g.DockWindow.PerformClick()))
+        Assert.Same(f, g.MdiParent)
+        Assert.Empty(Messaggi(Sub() g.Close()))
+    End Sub
+
 End Class
