@@ -215,6 +215,7 @@ Public Class f_gridalarm
             Me.MdiParent = frmMain
             UnDockWindow.Checked = False
         Else
+            SganciaMdi(Me)
             Me.MdiParent = Nothing
             UnDockWindow.Checked = True
         End If
@@ -223,6 +224,7 @@ Public Class f_gridalarm
     Private Sub UnDockWindow_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles UnDockWindow.CheckStateChanged
         On Error Resume Next
         If UnDockWindow.Checked = True Then
+            SganciaMdi(Me)
             Me.MdiParent = Nothing
             DockWindow.Checked = False
         Else

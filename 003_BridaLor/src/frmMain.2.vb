@@ -14,8 +14,6 @@ Partial Class frmMain
     End Sub
     Private Sub ExitToolsStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click, UscitaStripButton.Click
         On Error Resume Next
-        ' Mono's Application.Exit raises FormClosing but no FormClosed: the layout is saved here.
-        frmMain_FormClosed(Me, New FormClosedEventArgs(CloseReason.ApplicationExitCall))
         Application.Exit()
     End Sub
     Private Sub ToolBarToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolBarToolStripMenuItem.Click
@@ -89,10 +87,10 @@ Partial Class frmMain
 
         ' And binds tighter than Or, so this reads (limit to weekdays And not Saturday or Sunday)
         ' Or no weekday limit.
-        If PreferenzeGenerali.YahooTemporizzaLimitaFeriali And (Weekday(Now) <> vbSunday) And (Weekday(Now) <> vbSaturday) Or Not PreferenzeGenerali.YahooTemporizzaLimitaFeriali Then
+        If PreferenzeGenerali.YahooTemporizzaLimitaFeriali And (Weekday(Now) <> vbSunday) And (Weekday(Now) <> vbSaturday) Or PreferenzeGenerali.YahooTemporizzaLimitaFeriali = 0 Then
             ' Same grouping as above. The window bounds are today's date joined to the saved time
             ' strings, and CDate parses them with the current culture.
-            If PreferenzeGenerali.YahooTemporizzaLimitaIntervallo And Now >= CDate(Format(Today, "dd/MM/yyyy") + " " + PreferenzeGenerali.YahooTemporizzaLimitaIntervalloDalle) And Now <= CDate(Format(Today, "dd/MM/yyyy") + " " + PreferenzeGenerali.YahooTemporizzaLimitaIntervalloAlle) Or Not PreferenzeGenerali.YahooTemporizzaLimitaIntervallo Then
+            If PreferenzeGenerali.YahooTemporizzaLimitaIntervallo And Now >= CDate(Format(Today, "dd/MM/yyyy") + " " + PreferenzeGenerali.YahooTemporizzaLimitaIntervalloDalle) And Now <= CDate(Format(Today, "dd/MM/yyyy") + " " + PreferenzeGenerali.YahooTemporizzaLimitaIntervalloAlle) Or PreferenzeGenerali.YahooTemporizzaLimitaIntervallo = 0 Then
                 ' The download runs once more than YahooTemporizzaCiclaMinuti minutes have passed
                 ' since oralancio. For example, with a launch at 10:00 and 15 minutes set, the
                 ' next one runs on the first tick after 10:15.
@@ -141,7 +139,8 @@ Partial Class frmMain
         c_EODlista.Text = PreferenzeGenerali.YahooEODListaTitoli
     End Sub
 
-    Private Sub frmMain_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    ' Mono takes a form out of OpenForms before FormClosed (and its Application.Exit raises no FormClosed): the layout is written at FormClosing.
+    Private Sub frmMain_FormClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosing
         On Error Resume Next
 
 

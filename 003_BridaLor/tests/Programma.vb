@@ -59,6 +59,9 @@ Friend Module Programma
         Thread.CurrentThread.CurrentCulture.NumberFormat.CurrencyGroupSeparator = ","
         accesso = 1
         InitVariabili()
+        ' The main window is made as soon as a job writes to its status bar, but is not loaded here:
+        ' its clock, left running, would start the cyclic download that frmMain_Load sets up.
+        Forms.frmMain.timer1.Stop()
         Return d
     End Function
 
@@ -69,6 +72,7 @@ Friend Module Programma
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             f.Close()
         Next
+        BridaLor.My.MyProject.Forms.frmMain = Nothing
         CloseAllConn()
     End Sub
 
@@ -127,5 +131,46 @@ Friend Module Programma
         End Try
         Return testi
     End Function
+
+    ''' <summary>
+    ''' Runs azione and hands each modal window that it opens, message boxes aside, to risposta,
+    ''' which fills it in and closes it; windows opened from risposta are handed over too.
+    ''' </summary>
+    Sub Dialoghi(ByVal azione As Action, ByVal risposta As Action(Of Form))
+        Dim aperte As New List(Of Form)
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               aperte.RemoveAll(Function(f) Not f.Visible)
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.Visible AndAlso f.Modal AndAlso f.GetType().Name <> "MessageBoxForm" AndAlso Not aperte.Contains(f) Then
+                                       aperte.Add(f)
+                                       ' Later, so that the timer (which Mono does not re-enter) answers the windows it
+                                       ' opens; an answer that fails closes the window, so that the test goes on.
+                                       f.BeginInvoke(Sub()
+                                                         Try
+                                                             risposta(f)
+                                                         Catch
+                                                             f.Close()
+                                                         End Try
+                                                     End Sub)
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            azione()
+        Finally
+            t.Stop()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Answers Mono's window of an open-file dialog as a user does: types the file name, presses Open.
+    ''' </summary>
+    Sub ScegliFile(ByVal finestra As Form, ByVal nome As String)
+        Dim d As Object = finestra.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(finestra)
+        CType(GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d), ComboBox).Text = nome
+        CType(GetType(FileDialog).GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d), Button).PerformClick()
+    End Sub
 
 End Module
