@@ -1,43 +1,13 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' The portfolios: open, archive, asset allocation, buy and sell, operations, statistics and the
 ''' expert table.
 ''' </summary>
 Public Class PortafogliTests
 
-    ' Runs azione and answers each modal window (not a message box) that it opens with risposta.
-    Private Shared Sub Dialoghi(ByVal azione As Action, ByVal risposta As Action(Of Form))
-        Dim visti As New List(Of Form)
-        Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               visti.RemoveAll(Function(f) Not f.Visible)
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f.Visible AndAlso f.Modal AndAlso f.GetType().Name <> "MessageBoxForm" AndAlso Not visti.Contains(f) Then
-                                       visti.Add(f)
-                                       risposta(f)
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            azione()
-        Finally
-            t.Stop()
-        End Try
-    End Sub
-
     ' Answers an InputBox with testo.
     Private Shared Sub Digita(ByVal finestra As Form, ByVal testo As String)
         finestra.Controls.OfType(Of TextBox)().First().Text = testo
         finestra.AcceptButton.PerformClick()
-    End Sub
-
-    ' Answers Mono's file dialog window: types the file name and confirms.
-    Private Shared Sub File(ByVal finestra As Form, ByVal nome As String)
-        Dim d As Object = finestra.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(finestra)
-        CType(GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d), ComboBox).Text = nome
-        CType(GetType(FileDialog).GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d), Button).PerformClick()
     End Sub
 
     ' Picks a security in the chooser by its Ticker3, or a portfolio in f_openport by its name.
@@ -218,11 +188,11 @@ Public Class PortafogliTests
         Dim f As f_portafogli = Forms.f_portafogli
         f.Show()
         Dim modello As String = Path.Combine(d, "Modelli", "Mio.maa")
-        Dialoghi(Sub() f.ButtonSalvaAsset.PerformClick(), Sub(w) File(w, modello))
+        Dialoghi(Sub() f.ButtonSalvaAsset.PerformClick(), Sub(w) ScegliFile(w, modello))
         Assert.Equal({"0", "60", "0", "0", "40", "0"}, IO.File.ReadAllLines(modello))
         f.t_percazionari.Text = "1"
         f.t_percobbligazionari.Text = "2"
-        Dialoghi(Sub() f.ButtonCaricaAsset.PerformClick(), Sub(w) File(w, modello))
+        Dialoghi(Sub() f.ButtonCaricaAsset.PerformClick(), Sub(w) ScegliFile(w, modello))
         Assert.Equal({"60", "40"}, {f.t_percazionari.Text, f.t_percobbligazionari.Text})
     End Sub
 
