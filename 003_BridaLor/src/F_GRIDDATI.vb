@@ -39,6 +39,7 @@ err_salva:
 
     Private Sub f_griddati_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
+        RigaNuovaMono(DataGridView1) ' Mono: la riga nuova della griglia legata a una tabella non funziona
         LoadGrTitoli()
 
     End Sub
@@ -272,6 +273,7 @@ err_salva:
 
     Private Sub DataGridView1_RowPostPaint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles DataGridView1.RowPostPaint
 
+        If DataGridView1.CurrentRow Is Nothing Then Exit Sub ' Mono: End, Tab o Destra sulle colonne nascoste in fondo lasciano la griglia senza cella corrente
         If DataGridView1.Rows.Count > 1 Then
             ' A null close marks a row just started in the new-row line. It is pre-filled with
             ' today's date, zeros and the security number, so the insert has values to send.

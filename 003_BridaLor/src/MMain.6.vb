@@ -570,4 +570,61 @@ Partial Module MMain
         Next
     End Sub
 
+    ''' <summary>
+    ''' Mono's DataGridView bound to a DataTable adds empty rows when its new-row line is entered and
+    ''' fails when the user types in it. Under Mono the grid's own line is turned off and a pending
+    ''' row of the table's view stands in for it: the first key typed in it (or a box ticked) puts it
+    ''' in the table and a new line follows, as on .NET; a line only entered, which the grid puts in
+    ''' the table when it is left, is taken out again. Called before the grid is bound; on .NET it
+    ''' does nothing.
+    ''' </summary>
+    Public Sub RigaNuovaMono(ByVal g As DataGridView)
+        ' a grid already served (a form shown again) has its line off
+        If Type.GetType("Mono.Runtime") Is Nothing OrElse Not g.AllowUserToAddRows Then Exit Sub
+        g.AllowUserToAddRows = False
+        Dim v As DataView = Nothing
+        Dim nuova As DataRowView = Nothing
+        Dim occupato As Boolean
+        Dim sistema As Action = Sub()
+                                    If v Is Nothing OrElse occupato Then Exit Sub
+                                    occupato = True
+                                    Try
+                                        ' the grid adds a row of its own for a pending row that enters the table
+                                        Do While g.Rows.Count > v.Count
+                                            g.Rows.RemoveAt(g.Rows.Count - 1)
+                                        Loop
+                                        If nuova IsNot Nothing AndAlso Not nuova.IsNew Then
+                                            If CType(v, IList).IndexOf(nuova) = g.CurrentCellAddress.Y Then Exit Sub
+                                            If nuova.Row.RowState = DataRowState.Added Then nuova.Row.Delete()
+                                            nuova = Nothing
+                                        End If
+                                        If nuova Is Nothing Then nuova = v.AddNew()
+                                    Finally
+                                        occupato = False
+                                    End Try
+                                End Sub
+        AddHandler g.DataSourceChanged, Sub()
+                                            v = If(TypeOf g.DataSource Is DataTable, CType(g.DataSource, DataTable).DefaultView, Nothing)
+                                            nuova = Nothing
+                                            sistema()
+                                        End Sub
+        ' the user types in the line, or changes a cell without an editing box (a check box)
+        Dim scritta As Action = Sub()
+                                    If nuova IsNot Nothing AndAlso nuova.IsNew AndAlso g.IsCurrentCellInEditMode AndAlso g.CurrentCellAddress.Y = CType(v, IList).IndexOf(nuova) Then
+                                        nuova.EndEdit()
+                                        nuova = Nothing
+                                        sistema()
+                                    End If
+                                End Sub
+        Dim tasto As KeyPressEventHandler = Sub(s As Object, e As KeyPressEventArgs) scritta()
+        AddHandler g.EditingControlShowing, Sub(s As Object, e As DataGridViewEditingControlShowingEventArgs)
+                                                RemoveHandler e.Control.KeyPress, tasto
+                                                AddHandler e.Control.KeyPress, tasto
+                                            End Sub
+        AddHandler g.CellValueChanged, Sub(s As Object, e As DataGridViewCellEventArgs)
+                                           If e.ColumnIndex = g.CurrentCellAddress.X Then scritta()
+                                       End Sub
+        AddHandler g.CurrentCellChanged, Sub() sistema()
+    End Sub
+
 End Module

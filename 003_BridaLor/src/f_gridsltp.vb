@@ -27,6 +27,7 @@ err_salva:
     End Sub
 
     Private Sub f_gridsltp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        RigaNuovaMono(DataGridView1) ' Mono: la riga nuova della griglia legata a una tabella non funziona
         LoadGrSLeTP()
     End Sub
 
