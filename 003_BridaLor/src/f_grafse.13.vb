@@ -268,7 +268,7 @@ Partial Public Class f_grafse
         ' in its own column. A value of 0 means the tree in f_scegli.
         If ascan <> 0 Then
             If ascan = 1 Then
-                If CType(handlerScan, f_scan).DataGridView1.CurrentCell.RowIndex <> CType(handlerScan, f_scan).DataGridView1.Rows.GetRowCount(DataGridViewElementStates.Visible) Then
+                If CType(handlerScan, f_scan).DataGridView1.CurrentCell.RowIndex <> CType(handlerScan, f_scan).DataGridView1.Rows.GetLastRow(DataGridViewElementStates.Visible) Then
                     ' GetNextRow skips rows that are not displayed, so hidden rows are passed
                     ' over.
                     index_riga = CType(handlerScan, f_scan).DataGridView1.Rows.GetNextRow(CType(handlerScan, f_scan).DataGridView1.CurrentCell.RowIndex, DataGridViewElementStates.Displayed)

@@ -37,6 +37,28 @@ Namespace Global.System.Data.OleDb
             Return sql
         End Function
 
+        ' The column that each "?" of the translated SQL stands for, as "Table.Column" ("" if none): in
+        ' INSERT INTO T (a, b) VALUES (?, ?) by position, elsewhere the column set to or compared with it
+        ' (a=?, T.a<=?), of the table named first when unqualified.
+        Friend Function Segnaposti(sql As String) As Collections.Generic.List(Of String)
+            Dim op As Text.RegularExpressions.RegexOptions = Text.RegularExpressions.RegexOptions.IgnoreCase
+            Dim l As New Collections.Generic.List(Of String)
+            sql = Text.RegularExpressions.Regex.Replace(sql, "'(?:[^']|'')*'", "''")
+            Dim tabella As String = Text.RegularExpressions.Regex.Match(sql, "\b(?:INTO|UPDATE|FROM)\s+\[?(\w+)", op).Groups(1).Value
+            Dim ins As Text.RegularExpressions.Match = Text.RegularExpressions.Regex.Match(sql, "^\s*INSERT\s+INTO\s+\S+\s*\(([^)]*)\)\s*VALUES\s*\(([^)]*)\)", op)
+            If ins.Success Then
+                Dim c() As String = ins.Groups(1).Value.Split(","c), v() As String = ins.Groups(2).Value.Split(","c)
+                For i As Integer = 0 To v.Length - 1
+                    If v(i).Trim() = "?" Then l.Add(If(c.Length = v.Length, tabella & "." & c(i).Trim(" "c, "["c, "]"c), ""))
+                Next
+                Return l
+            End If
+            For Each m As Text.RegularExpressions.Match In Text.RegularExpressions.Regex.Matches(sql, "(?:(\w+)\.)?\[?(\w+)\]?\s*(?:=|<>|<=|>=|<|>)\s*\?|\?")
+                l.Add(If(m.Groups(2).Success, If(m.Groups(1).Success, m.Groups(1).Value, tabella) & "." & m.Groups(2).Value, ""))
+            Next
+            Return l
+        End Function
+
     End Module
 
     ' Jet's First(x): the value of x in the first row of the group.

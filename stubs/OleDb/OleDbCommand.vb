@@ -25,12 +25,18 @@ Namespace Global.System.Data.OleDb
         End Function
 
         ' Every marker is "?" after the translation; parameters are bound in the order added, and
-        ' those beyond the markers are left unused by SQLite.
+        ' those beyond the markers are left unused by SQLite. Text bound to a Date column is read as a
+        ' date, as Jet reads it by the regional settings, and stored as the dates are.
         Friend Function Prepara(tipi As Collections.Generic.Dictionary(Of String, Type)) As Mono.Data.Sqlite.SqliteCommand
-            Dim c As New Mono.Data.Sqlite.SqliteCommand(JetSql.Traduci(CommandText, tipi), Connection.Sqlite)
+            Dim sql As String = JetSql.Traduci(CommandText, tipi)
+            Dim c As New Mono.Data.Sqlite.SqliteCommand(sql, Connection.Sqlite)
             c.CommandTimeout = CommandTimeout
-            For Each p As OleDbParameter In Parameters
-                c.Parameters.Add(New Mono.Data.Sqlite.SqliteParameter With {.Value = p.ValoreSqlite()})
+            Dim colonne As Collections.Generic.List(Of String) = JetSql.Segnaposti(sql)
+            Dim d As Date
+            For k As Integer = 0 To Parameters.Count - 1
+                Dim v As Object = Parameters(k).ValoreSqlite()
+                If TypeOf v Is String AndAlso k < colonne.Count AndAlso Connection.ColonnaData(colonne(k)) AndAlso Date.TryParse(CStr(v), d) Then v = d.ToString(JetSql.FormatoData)
+                c.Parameters.Add(New Mono.Data.Sqlite.SqliteParameter With {.Value = v})
             Next
             Return c
         End Function

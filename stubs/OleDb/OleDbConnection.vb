@@ -6,6 +6,7 @@ Namespace Global.System.Data.OleDb
 
         Private ReadOnly Stringa As String
         Friend Sqlite As Mono.Data.Sqlite.SqliteConnection
+        Private ReadOnly ColonneData As New Collections.Generic.Dictionary(Of String, Boolean)(StringComparer.OrdinalIgnoreCase)
 
         Shared Sub New()
             Mono.Data.Sqlite.SqliteFunction.RegisterFunction(GetType(JetFirst))
@@ -27,8 +28,23 @@ Namespace Global.System.Data.OleDb
         Public Sub Open()
             Dim b As New Mono.Data.Sqlite.SqliteConnectionStringBuilder With {.DataSource = Percorso(Stringa), .FailIfMissing = True}
             Sqlite = New Mono.Data.Sqlite.SqliteConnection(b.ConnectionString)
+            ColonneData.Clear()
             Sqlite.Open()
         End Sub
+
+        ' Whether "Table.Column" is declared a date, from the file's schema, read once a table.
+        Friend Function ColonnaData(nome As String) As Boolean
+            Dim t As String = nome.Split("."c)(0), d As Boolean
+            If Not ColonneData.ContainsKey(t) Then
+                ColonneData(t) = False
+                Using c As New Mono.Data.Sqlite.SqliteCommand("PRAGMA table_info([" & t & "])", Sqlite), r As Mono.Data.Sqlite.SqliteDataReader = c.ExecuteReader()
+                    While r.Read()
+                        ColonneData(t & "." & CStr(r("name"))) = CStr(r("type")).ToUpper().StartsWith("DATE")
+                    End While
+                End Using
+            End If
+            Return ColonneData.TryGetValue(nome, d) AndAlso d
+        End Function
 
         Public Sub Close()
             If Sqlite IsNot Nothing Then Sqlite.Close()
