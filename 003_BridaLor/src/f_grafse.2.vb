@@ -128,7 +128,7 @@ Partial Public Class f_grafse
             If flagregen Then Me.MdiParent = frmMain
             UnDockWindow.Checked = False
         Else
-            If flagregen Then Me.MdiParent = Nothing
+            If flagregen Then SganciaMdi(Me) : Me.MdiParent = Nothing
             UnDockWindow.Checked = True
         End If
 
@@ -149,7 +149,7 @@ Partial Public Class f_grafse
     Private Sub UnDockWindow_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UnDockWindow.CheckStateChanged
         On Error Resume Next
         If UnDockWindow.Checked Then
-            If flagregen Then Me.MdiParent = Nothing
+            If flagregen Then SganciaMdi(Me) : Me.MdiParent = Nothing
             DockWindow.Checked = False
         Else
             If flagregen Then Me.MdiParent = frmMain
@@ -194,6 +194,8 @@ Partial Public Class f_grafse
         ' t_data2 must be set before combo2.SelectedIndex, because that raises
         ' combo2_SelectedIndexChanged, which computes t_data1 back from t_data2.
         t_data2.Value = Now
+        ' Mono lays out a ToolStripSeparator at its own width whatever AutoSize says: margins keep the date pickers' room.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then ToolStripSeparator9.Margin = New Padding(41, 0, 41, 0) : ToolStripSeparator10.Margin = ToolStripSeparator9.Margin
         combo2.Items.Add("1 Mese")
         combo2.Items.Add("2 Mesi")
         combo2.Items.Add("3 Mesi")
