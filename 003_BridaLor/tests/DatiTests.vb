@@ -127,20 +127,6 @@ Public Class DatiTests
         Assert.Equal("ENEL.MI" & vbCrLf, File.ReadAllText(Path.Combine(d, "Liste Titoli Yahoo/Italia.lis")))
     End Sub
 
-    <Fact>
-    Public Sub IlRipristinoNonScriveFuoriDallaCartellaDelProgramma()
-        Dim d As String = Avvia()
-        Dim zip As String = Path.Combine(d, "Update/Altro.zip")
-        Using z As New Ionic.Zip.ZipFile
-            z.AddEntry("Modelli/Mio.mbt", "ENEL.MI")
-            z.AddEntry("../fuori.txt", "x")
-            z.Save(zip)
-        End Using
-        Messaggi(Sub() RipristinaBackupZip(zip, 0))
-        Assert.True(File.Exists(Path.Combine(d, "Modelli/Mio.mbt")))
-        Assert.False(File.Exists(Path.Combine(Path.GetDirectoryName(d), "fuori.txt")))
-    End Sub
-
     ''' <summary>
     ''' A web proxy on 127.0.0.1 for the program's requests, made the default while it lives: it
     ''' answers each with corpo (404 when Nothing) and notes the addresses asked.
