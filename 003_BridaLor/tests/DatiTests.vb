@@ -6,12 +6,6 @@ Imports System.Globalization
 ''' </summary>
 Public Class DatiTests
 
-    ' Answers the program's InputBox with testo.
-    Private Shared Sub Digita(ByVal finestra As Form, ByVal testo As String)
-        finestra.Controls.OfType(Of TextBox)().First().Text = testo
-        finestra.AcceptButton.PerformClick()
-    End Sub
-
     ' The main window as the user has it, its clock stopped after each job that restarts it.
     Private Shared Function Principale() As frmMain
         Dim m As frmMain = Forms.frmMain

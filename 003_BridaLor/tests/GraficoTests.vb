@@ -89,26 +89,6 @@ Public Class GraficoTests
         Return False
     End Function
 
-    ' Runs azione and hands each window that it opens (message boxes aside) to risposta, once.
-    Private Shared Sub Dialoghi(ByVal azione As Action, ByVal risposta As Action(Of Form))
-        Dim visti As New List(Of Form)(Application.OpenForms.Cast(Of Form))
-        Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f.Visible AndAlso f.GetType().Name <> "MessageBoxForm" AndAlso Not visti.Contains(f) Then
-                                       visti.Add(f)
-                                       risposta(f)
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            azione()
-        Finally
-            t.Stop()
-        End Try
-    End Sub
-
     ' Types nome in a file window (or in an input box) and confirms it.
     Private Shared Sub Conferma(ByVal f As Form, ByVal nome As String)
         Dim c As New List(Of Control)

@@ -4,12 +4,6 @@
 ''' </summary>
 Public Class ListeTests
 
-    ' Answers the program's InputBox with testo.
-    Private Shared Sub Digita(ByVal finestra As Form, ByVal testo As String)
-        finestra.Controls.OfType(Of TextBox)().First().Text = testo
-        finestra.AcceptButton.PerformClick()
-    End Sub
-
     ' Answers the securities chooser by a Yahoo ticker.
     Private Shared Sub Scegli(ByVal finestra As Form, ByVal ticker As String)
         CType(finestra, f_scegli).t_cercaticker.Text = ticker

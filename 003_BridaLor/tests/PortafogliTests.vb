@@ -4,12 +4,6 @@
 ''' </summary>
 Public Class PortafogliTests
 
-    ' Answers an InputBox with testo.
-    Private Shared Sub Digita(ByVal finestra As Form, ByVal testo As String)
-        finestra.Controls.OfType(Of TextBox)().First().Text = testo
-        finestra.AcceptButton.PerformClick()
-    End Sub
-
     ' Picks a security in the chooser by its Ticker3, or a portfolio in f_openport by its name.
     Private Shared Sub Scegli(ByVal finestra As Form, ByVal voce As String)
         If TypeOf finestra Is f_scegli Then

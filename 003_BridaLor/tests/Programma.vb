@@ -173,4 +173,10 @@ Friend Module Programma
         CType(GetType(FileDialog).GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d), Button).PerformClick()
     End Sub
 
+    ' Answers the program's InputBox with testo.
+    Sub Digita(ByVal finestra As Form, ByVal testo As String)
+        finestra.Controls.OfType(Of TextBox)().First().Text = testo
+        finestra.AcceptButton.PerformClick()
+    End Sub
+
 End Module

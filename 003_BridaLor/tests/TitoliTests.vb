@@ -3,12 +3,6 @@
 ''' </summary>
 Public Class TitoliTests
 
-    ' Answers the program's InputBox with testo.
-    Private Shared Sub Digita(ByVal finestra As Form, ByVal testo As String)
-        finestra.Controls.OfType(Of TextBox)().First().Text = testo
-        finestra.AcceptButton.PerformClick()
-    End Sub
-
     ' Clicks the button b after choosing the tab page that holds it, as a user does.
     Private Shared Sub Clicca(ByVal b As Button)
         Dim c As Control = b.Parent
