@@ -39,6 +39,8 @@ Friend Module Programma
         NOTREG2 = "Utilizzare solo come copia di valutazione ShareWare."
         VER = "1.0.0"
         PROGRAM = BridaLor.My.MyProject.Application.Info.Title
+        ' Each test starts as a new user, without the preferences that an earlier test or run saved.
+        My.Computer.Registry.CurrentUser.DeleteSubKeyTree("Software\VB and VBA Program Settings\" & PROGRAM, False)
         ReadPreferenze()
         path_db = d & "\"
         path_htm = path_db & "Temp\"
