@@ -138,12 +138,18 @@ Public Class PreferenzeTests
         Try
             PreferenzeGenerali.TickerBarListaTitoli = "2,1"
             PreferenzeGenerali.YahooEODListaTitoli = "Energia"
+            PreferenzeGenerali.GeneticoProbabilitaCrossover = 0.75
             SavePreferenze()
             PreferenzeGenerali.TickerBarListaTitoli = ""
             PreferenzeGenerali.YahooEODListaTitoli = ""
+            ' The next start reads them before the program sets its culture, in the user's.
+            Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+            Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.InstalledUICulture
             ReadPreferenze()
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
             Assert.Equal("2,1", PreferenzeGenerali.TickerBarListaTitoli)
             Assert.Equal("Energia", PreferenzeGenerali.YahooEODListaTitoli)
+            Assert.Equal(0.75, PreferenzeGenerali.GeneticoProbabilitaCrossover, 5)
             PreferenzeGenerali.GeneraleCaricaUltimoAmbiente = 0
             Dim m As frmMain = Forms.frmMain
             m.Show()
