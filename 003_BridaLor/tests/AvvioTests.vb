@@ -3,7 +3,7 @@ Public Class AvvioTests
     ' Runs the program as a new user does, in a folder of its own, and waits for a window of
     ' this title; gives back its X window or "".
     Private Shared Function Finestra(ByVal titolo As String) As String
-        For i As Integer = 1 To 60
+        For i As Integer = 1 To 120
             Dim p As New ProcessStartInfo("xdotool", "search --name """ & titolo & """") With {.UseShellExecute = False, .RedirectStandardOutput = True}
             Using x As Process = Process.Start(p)
                 Dim w As String = x.StandardOutput.ReadToEnd().Trim()
@@ -16,8 +16,7 @@ Public Class AvvioTests
     End Function
 
     Private Shared Sub Tasto(ByVal finestra As String, ByVal tasto As String)
-        Process.Start("xdotool", "windowfocus " & finestra).WaitForExit()
-        Threading.Thread.Sleep(300)
+        Process.Start("xdotool", "windowfocus --sync " & finestra).WaitForExit()
         Process.Start("xdotool", "key " & tasto).WaitForExit()
     End Sub
 

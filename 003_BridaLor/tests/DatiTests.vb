@@ -14,9 +14,9 @@ Public Class DatiTests
         Return m
     End Function
 
-    ' Runs azione with the desktop's opener standing for the browser and the players; gives back the
-    ' n files and addresses that it was handed, in order.
-    Private Shared Function Aperti(ByVal n As Integer, ByVal azione As Action) As String()
+    ' Runs each action with the desktop's opener standing for the browser and the players, the next once
+    ' the opener has been handed what the last one opens; gives back the files and addresses, in order.
+    Private Shared Function Aperti(ByVal ParamArray azioni() As Action) As String()
         Dim d As String = Path.Combine(Path.GetTempPath(), "apri" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(d)
         Dim elenco As String = Path.Combine(d, "aperti.txt")
@@ -25,10 +25,12 @@ Public Class DatiTests
         Dim percorso As String = Environment.GetEnvironmentVariable("PATH")
         Environment.SetEnvironmentVariable("PATH", d & ":" & percorso)
         Try
-            azione()
-            For i As Integer = 1 To 50
-                If File.Exists(elenco) AndAlso File.ReadAllLines(elenco).Length >= n Then Exit For
-                Threading.Thread.Sleep(100)
+            For n As Integer = 1 To azioni.Length
+                azioni(n - 1)()
+                For i As Integer = 1 To 300
+                    If File.Exists(elenco) AndAlso File.ReadAllLines(elenco).Length >= n Then Exit For
+                    Threading.Thread.Sleep(100)
+                Next
             Next
             Return If(File.Exists(elenco), File.ReadAllLines(elenco), New String() {})
         Finally
@@ -204,7 +206,7 @@ Public Class DatiTests
         Assert.False(File.Exists(Path.Combine(d, "Update/update.lst")))
         Assert.True(m.IsDisposed)
         ' MomUpdater, started by the program as it ends, puts the new executable in place after ten seconds.
-        For i As Integer = 1 To 60
+        For i As Integer = 1 To 120
             If Not File.Exists(Path.Combine(d, "Update/Miroto Trader.exe")) Then Exit For
             Threading.Thread.Sleep(500)
         Next
@@ -328,12 +330,7 @@ Public Class DatiTests
         Assert.False(f.OK.Enabled)
         Dim link = Sub(l As LinkLabel) GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l, {New LinkLabelLinkClickedEventArgs(l.Links(0))})
         Assert.Equal({"https://www.tradingvendor.example/", "mailto:software@tradingvendor.example", "https://www.tradingvendor.example/licenza", "https://www.tradingvendor.example/licenza", "https://www.tradingvendor.example/guida-online/installazione-e-primo-avviamento"},
-                     Aperti(5, Sub()
-                                   For Each a As Action In {Sub() link(f.lblink1), Sub() link(f.lblink2), Sub() f.acquista.PerformClick(), Sub() f.info.PerformClick(), Sub() f.muovisu.PerformClick()}
-                                       a()
-                                       Threading.Thread.Sleep(300)
-                                   Next
-                               End Sub))
+                     Aperti(Sub() link(f.lblink1), Sub() link(f.lblink2), AddressOf f.acquista.PerformClick, AddressOf f.info.PerformClick, AddressOf f.muovisu.PerformClick))
         f.Close()
     End Sub
 
@@ -351,7 +348,7 @@ Public Class DatiTests
             Assert.Equal({"L'impostazione del punto come separatore decimale è avvenuta con successo. " & vbCrLf & "Si consiglia di riavviare BridaLor per rendere effettive le modifiche nel programma."}, testi)
             Assert.Equal({".", ",", ".", ","}, {"sDecimal", "sThousand", "sMonDecimalSep", "sMonThousandSep"}.Select(Function(v) My.Computer.Registry.GetValue(chiave, v, "")))
             File.WriteAllText(Path.Combine(d, "Documenti/ImpostazioniExcel.pdf"), "")
-            Assert.Equal({Path.Combine(d, "Documenti", "ImpostazioniExcel.pdf")}, Aperti(1, Sub() f.guidaexcel.PerformClick()))
+            Assert.Equal({Path.Combine(d, "Documenti", "ImpostazioniExcel.pdf")}, Aperti(AddressOf f.guidaexcel.PerformClick))
             ' Unticked, the window is no longer shown at start.
             f.ch_nonmostrare.Checked = False
             f.ButtonChiudi.PerformClick()
@@ -399,11 +396,7 @@ Public Class DatiTests
         Dim testi As List(Of String) = Messaggi(Sub() f.filmato01.PerformClick())
         Assert.Equal({"Filmato 01 Introduzione al Software Miroto X.wmv non trovato !!!   Impossibile visualizzare questo Video del Corso Multimediale.  Scaricare il Video Corso dal sito www.fornitore.example ..."}, testi)
         Assert.Equal({Path.Combine(d, "Filmati", "02 Caricamento dei Dati Storici Yahoo.wmv"), "https://www.fornitore.example/guida-online-di-miroto-trader/index"},
-                     Aperti(2, Sub()
-                                   f.filmato02.PerformClick()
-                                   Threading.Thread.Sleep(300)
-                                   f.muovisu.PerformClick()
-                               End Sub))
+                     Aperti(AddressOf f.filmato02.PerformClick, AddressOf f.muovisu.PerformClick))
     End Sub
 
     <Fact>
@@ -411,12 +404,7 @@ Public Class DatiTests
         Avvia()
         Dim m As frmMain = Principale()
         Assert.Equal({"https://www.tradingsoftware.example/guida-online-di-miroto-trader/index", "https://www.tradingsoftware.example/software", "https://www.tradingsoftware.example/licenza", "https://www.dataservice.example/base-dati", "https://www.tradingsoftware.example/"},
-                     Aperti(5, Sub()
-                                   For Each v As ToolStripMenuItem In {m.HelpManualePDF, m.ToolStripMenuItem4, m.AcquistaLicenza, m.ToolStripMenuItem13, m.ConsultaSito}
-                                       v.PerformClick()
-                                       Threading.Thread.Sleep(300)
-                                   Next
-                               End Sub))
+                     Aperti(AddressOf m.HelpManualePDF.PerformClick, AddressOf m.ToolStripMenuItem4.PerformClick, AddressOf m.AcquistaLicenza.PerformClick, AddressOf m.ToolStripMenuItem13.PerformClick, AddressOf m.ConsultaSito.PerformClick))
     End Sub
 
     <Fact>

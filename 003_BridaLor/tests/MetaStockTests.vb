@@ -96,26 +96,6 @@ Public Class MetaStockTests
         Return Leggi(sql).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray()
     End Function
 
-    ' Runs azione and hands each window that it opens (message boxes aside) to risposta, once.
-    Private Shared Sub Dialoghi(ByVal azione As Action, ByVal risposta As Action(Of Form))
-        Dim visti As New List(Of Form)(Application.OpenForms.Cast(Of Form))
-        Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f.Visible AndAlso f.GetType().Name <> "MessageBoxForm" AndAlso Not visti.Contains(f) Then
-                                       visti.Add(f)
-                                       risposta(f)
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            azione()
-        Finally
-            t.Stop()
-        End Try
-    End Sub
-
     Private Shared Function Controlli(ByVal c As Control) As List(Of Control)
         Dim l As New List(Of Control)
         For Each x As Control In c.Controls

@@ -22,7 +22,7 @@ Public Class PreferenzeTests
         Dim fatto As Boolean = False
         Dim tm As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler tm.Tick, Sub()
-                                Dim d As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                                Dim d As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) Mostrata(x))
                                 If d IsNot Nothing AndAlso Not fatto Then
                                     fatto = True
                                     risposta(d)

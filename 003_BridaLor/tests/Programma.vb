@@ -119,7 +119,7 @@ Friend Module Programma
         Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                                   If f.GetType().Name = "MessageBoxForm" AndAlso Mostrata(f) Then
                                        testi.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                                        f.DialogResult = risposta
                                    End If
@@ -144,7 +144,7 @@ Friend Module Programma
         AddHandler t.Tick, Sub()
                                aperte.RemoveAll(Function(f) Not f.Visible)
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f.Visible AndAlso f.Modal AndAlso f.GetType().Name <> "MessageBoxForm" AndAlso Not aperte.Contains(f) Then
+                                   If Mostrata(f) AndAlso f.Modal AndAlso f.GetType().Name <> "MessageBoxForm" AndAlso Not aperte.Contains(f) Then
                                        aperte.Add(f)
                                        ' Later, so that the timer (which Mono does not re-enter) answers the windows it
                                        ' opens; an answer that fails closes the window, so that the test goes on.
@@ -165,6 +165,15 @@ Friend Module Programma
             t.Stop()
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Whether a window is there to be answered: shown, with its Load ended. A Load that pumps
+    ''' messages (DoEvents) lets the answering timers tick while the window is visible but not yet
+    ''' filled; Mono raises Shown, and marks it in shown_raised, only after Load.
+    ''' </summary>
+    Function Mostrata(ByVal f As Form) As Boolean
+        Return f.Visible AndAlso CBool(GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+    End Function
 
     ''' <summary>
     ''' Answers Mono's window of an open-file dialog as a user does: types the file name, presses Open.

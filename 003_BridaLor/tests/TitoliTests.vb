@@ -134,7 +134,7 @@ Public Class TitoliTests
             f.Show()
             Clicca(f.apriyahoo)
             Clicca(f.cercatickeryah)
-            For i As Integer = 1 To 50
+            For i As Integer = 1 To 300
                 If File.Exists(aperti) AndAlso File.ReadAllLines(aperti).Length = 2 Then Exit For
                 Threading.Thread.Sleep(100)
             Next
@@ -251,14 +251,11 @@ Public Class TitoliTests
                                                                        CType(w, f_importanag).r_importafida.Checked = True
                                                                        CType(w, f_importanag).importanagrafica.PerformClick()
                                                                    ElseIf TypeOf w Is f_selpan Then
-                                                                       ' Handed over while its Load still reads the file: it chooses once shown.
                                                                        Dim s As f_selpan = CType(w, f_selpan)
-                                                                       AddHandler s.Shown, Sub()
-                                                                                               panieri = s.listtit.Items.Cast(Of String).ToList()
-                                                                                               s.listtit.SetSelected(panieri.IndexOf("ISHARES"), True)
-                                                                                               s.listtit.SetSelected(panieri.IndexOf("LYXOR"), True)
-                                                                                               s.OK_Button.PerformClick()
-                                                                                           End Sub
+                                                                       panieri = s.listtit.Items.Cast(Of String).ToList()
+                                                                       s.listtit.SetSelected(panieri.IndexOf("ISHARES"), True)
+                                                                       s.listtit.SetSelected(panieri.IndexOf("LYXOR"), True)
+                                                                       s.OK_Button.PerformClick()
                                                                    Else
                                                                        ScegliFile(w, "fida.txt")
                                                                    End If

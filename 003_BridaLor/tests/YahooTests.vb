@@ -144,12 +144,15 @@ Public Class YahooTests
         End Using
     End Sub
 
-    ' Lets the program's timers run for ms milliseconds; gives back the runs of the end-of-day
+    ' Lets the program's timers run for ms milliseconds and one whole tick of its clock at least (a
+    ' handler added here runs after the program's own); gives back the runs of the end-of-day
     ' download that they started.
     Private Shared Function Scaricamenti(ByVal ms As Integer) As Integer
+        Dim scatti As Integer = 0
+        AddHandler Forms.frmMain.timer1.Tick, Sub() scatti += 1
         Dim fine As Date = Now.AddMilliseconds(ms)
         Return Messaggi(Sub()
-                            Do While Now < fine
+                            Do While Now < fine OrElse (scatti = 0 AndAlso Now < fine.AddMinutes(1))
                                 Application.DoEvents()
                             Loop
                         End Sub).Where(Function(m) m.StartsWith("In questo download")).Count()
