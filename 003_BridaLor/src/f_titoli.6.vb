@@ -426,7 +426,7 @@ Partial Public Class f_titoli
     Private Sub ScegliT1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScegliT1.Click
 
         ' f_scegli returns its choice through rntitolo, the same variable that holds this form's
-        ' current security, which is overwritten here.
+        ' current security, which is put back on the security on screen once the choice is taken.
         f_scegli.ShowDialog()
         If rntitolo = 0 Then
             t_Titolo1.Text = ""
@@ -436,6 +436,7 @@ Partial Public Class f_titoli
             t_Titolo1.Text = GetNameTitolo(rntitolo)
             t_rnvaluta.Text = rntitolo
         End If
+        rntitolo = numrigacurrrn
 
 
     End Sub
@@ -454,6 +455,7 @@ Partial Public Class f_titoli
             t_Titolo2.Text = GetNameTitolo(rntitolo)
             t_rnbenchmark.Text = rntitolo
         End If
+        rntitolo = numrigacurrrn
 
     End Sub
 

@@ -116,7 +116,8 @@ Partial Public Class frmMain
             fileName = SaveFileDialog1.FileName
 
             ' The system database name_db is never used as a copy target.
-            If fileName = name_db Then
+            ' Mono's dialog gives the path with "/" and name_db has "\": both take the system's separator.
+            If fileName.Replace("\"c, IO.Path.DirectorySeparatorChar) = name_db.Replace("\"c, IO.Path.DirectorySeparatorChar) Then
                 MsgBox("Copia del Database non autorizzata. Non è possibile copiare il Database Dati sul Database di Sistema !!!", MsgBoxStyle.Exclamation, "Applicazione Miroto ...")
                 Exit Sub
             End If

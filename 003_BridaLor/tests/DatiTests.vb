@@ -73,7 +73,8 @@ Public Class DatiTests
         m.timer1.Start()
         Dim testi As List(Of String) = Messaggi(Sub() Dialoghi(Sub() m.NewToolStripMenuItem.PerformClick(), Sub(w) Digita(w, "MomDatiVT")))
         Assert.Equal({"File di Database già esistente !!!  Ripetere l'operazione con un nome di file diverso."}, testi)
-        testi = Messaggi(Sub() Dialoghi(Sub() m.SaveToolStripMenuItem.PerformClick(), Sub(w) ScegliFile(w, "Miroto.mdb")))
+        ' Miroto.mdb by its full path, written with "/" as Mono's dialog gives it.
+        testi = Messaggi(Sub() Dialoghi(Sub() m.SaveToolStripMenuItem.PerformClick(), Sub(w) ScegliFile(w, Path.Combine(d, "Miroto.mdb"))))
         ' The clock goes on.
         Assert.True(m.timer1.Enabled)
         m.timer1.Stop()

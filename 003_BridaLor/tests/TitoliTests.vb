@@ -88,6 +88,23 @@ Public Class TitoliTests
     End Sub
 
     <Fact>
+    Public Sub DopoLaSceltaDelBenchmarkSiEliminaIlTitoloAVideo()
+        Avvia()
+        Esegui("INSERT INTO Titoli (Nome) VALUES ('ENI SpA')")
+        Esegui("INSERT INTO Titoli (Nome, Tipo, Paniere) VALUES ('FTSE MIB Index', 'INDICI', 'INDICI ITALIANI')")
+        rntitolo = 1
+        Dim f As f_titoli = Forms.f_titoli
+        f.Show()
+        Dialoghi(Sub() Clicca(f.ScegliT2), Sub(w)
+                                               CType(w, f_scegli).t_cerca.Text = "mib index"
+                                               CType(w, f_scegli).cerca.PerformClick()
+                                               CType(w, f_scegli).OK_Button.PerformClick()
+                                           End Sub)
+        Messaggi(Sub() f.elimina.PerformClick(), DialogResult.Yes)
+        Assert.Equal({"FTSE MIB Index"}, Leggi("SELECT Nome FROM Titoli").Rows.Cast(Of DataRow).Select(Function(x) CStr(x(0))))
+    End Sub
+
+    <Fact>
     Public Sub GliStopLossETakeProfitDelTitoloSiModificanoESiEliminano()
         Avvia()
         Esegui("INSERT INTO Titoli (Nome) VALUES ('Alfa')")
