@@ -63,6 +63,22 @@ Public Class PortafogliTests
     End Sub
 
     <Fact>
+    Public Sub ApriUnPortafoglioConLApostrofoNelNomeAttivaIlSuo()
+        Avvia()
+        ' Jet's text order, like the list box's, passes over the apostrophe.
+        Dim nomi() As String = {"Beta", "Alfa", "Cassa d'Italia", "Cassa Depositi"}
+        For Each n As String In nomi
+            Esegui("INSERT INTO Portafogli (Nome) VALUES (?)", n)
+        Next
+        For rn As Integer = 3 To 4
+            Dim f As f_openport = Forms.f_openport
+            f.Show()
+            Scegli(f, nomi(rn - 1))
+            Assert.Equal(rn, rnportafoglio)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub LArchivioCreaRinominaEliminaPortafogliDaiNomiUnici()
         Avvia()
         Dim f As f_portafogli = Forms.f_portafogli

@@ -1,5 +1,5 @@
 ' Stands in for the Jet 4.0 SQL dialect (Microsoft.Jet.OLEDB.4.0), part of the OleDb stand-in: turns the Jet
-' SQL that the program sends into SQLite's, and supplies Jet's First() aggregate.
+' SQL that the program sends into SQLite's, and supplies Jet's First() aggregate and its text order (JetNoCase).
 Namespace Global.System.Data.OleDb
 
     Friend Module JetSql
@@ -72,6 +72,18 @@ Namespace Global.System.Data.OleDb
 
         Public Overrides Function Final(contextData As Object) As Object
             Return contextData
+        End Function
+
+    End Class
+
+    ' Jet's text order and comparison in place of SQLite's NOCASE, which the text columns name: the current
+    ' culture's, case ignored, passing over apostrophes and hyphens as the sorted lists do.
+    <Mono.Data.Sqlite.SqliteFunction(Name:="NOCASE", FuncType:=Mono.Data.Sqlite.FunctionType.Collation)>
+    Friend Class JetNoCase
+        Inherits Mono.Data.Sqlite.SqliteFunction
+
+        Public Overrides Function Compare(param1 As String, param2 As String) As Integer
+            Return String.Compare(param1, param2, StringComparison.CurrentCultureIgnoreCase)
         End Function
 
     End Class

@@ -10,6 +10,7 @@ Namespace Global.System.Data.OleDb
 
         Shared Sub New()
             Mono.Data.Sqlite.SqliteFunction.RegisterFunction(GetType(JetFirst))
+            Mono.Data.Sqlite.SqliteFunction.RegisterFunction(GetType(JetNoCase))
         End Sub
 
         Public Sub New(connectionString As String)
