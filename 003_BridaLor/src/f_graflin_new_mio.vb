@@ -13,6 +13,8 @@ Partial Public Class f_graflin
 
         Me.t_data1.Value = DateAdd("m", -6, Now)
         Me.t_data2.Value = Now
+        ' Mono lays out a ToolStripSeparator at its own width whatever AutoSize says: margins keep the date pickers' room.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then ToolStripSeparator9.Margin = New Padding(45, 0, 45, 0) : ToolStripSeparator10.Margin = ToolStripSeparator9.Margin
 
         combo2.Items.Add("1 Mese")
         combo2.Items.Add("2 Mesi")

@@ -263,7 +263,7 @@ Public Class f_scan
         rntitlocal = rntitolo
         framet.Text = "Lista dei Titoli Selezionati:"
 
-        If DataGridView1.RowCount > 1 Then
+        If DataGridView1.RowCount > 0 Then
 
             For nr = 0 To DataGridView1.RowCount - 1
 
@@ -969,19 +969,8 @@ Public Class f_scan
                 i = 0
                 While i <= DataGridView1.RowCount - 1
                     If DataGridView1.Rows(i).Tag = 1 Then
-                        If DataGridView1.RowCount = 2 Then
-                            DataGridView1.RowCount = 1
-                            Exit While
-                        Else
-                            If i = DataGridView1.CurrentRow.Index Then
-                                DataGridView1.ClearSelection()
-                                DataGridView1.CurrentCell = DataGridView1(0, i + 1)
-                                DataGridView1.Rows(i).Visible = False
-                            Else
-                                DataGridView1.Rows(i).Visible = False
-                            End If
-                            i = i + 1
-                        End If
+                        ' The grid is bound to a table, whose current row (one while any is left) cannot be hidden: the row leaves the table's view.
+                        CType(DataGridView1.Rows(i).DataBoundItem, DataRowView).Delete()
                     Else
                         i = i + 1
                     End If
@@ -1544,7 +1533,7 @@ Public Class f_scan
     Private Sub TestValori()
         Dim nr As Integer
 
-        If DataGridView1.RowCount > 1 Then
+        If DataGridView1.RowCount > 0 Then
             System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
             For nr = 0 To DataGridView1.RowCount - 1
                 'calcola il valore indicato

@@ -76,10 +76,10 @@ Public Class AnalisiTests
         Assert.Equal({"Delta", "Epsilon", "Zeta"}, Visibili(s))
         Assert.Equal("Lista dei Titoli Selezionati (3):", s.l_titoli.Text)
         ' Delta: 13.9 today against 13.4 five days ago; the stochastic of a steady rise tops at 100.
-        Assert.Equal(3.73, Math.Round(CDbl(s.DataGridView1(7, 2).Value), 2))
-        Assert.Equal(100, Math.Round(CDbl(s.DataGridView1(10, 2).Value), 2))
+        Assert.Equal(3.73, Math.Round(CDbl(s.DataGridView1(7, 0).Value), 2))
+        Assert.Equal(100, Math.Round(CDbl(s.DataGridView1(10, 0).Value), 2))
 
-        DoppioClic(s.DataGridView1, 2)
+        DoppioClic(s.DataGridView1, 0)
         s.DataGridView1.Refresh()
         Dim g As f_grafse = Grafico()
         Assert.Equal("Delta  [P1]", g.Text)
@@ -90,6 +90,35 @@ Public Class AnalisiTests
         Next
         Assert.Equal({"Epsilon  [P1]", "Zeta  [P1]", "Zeta  [P1]", "Epsilon  [P1]", "Delta  [P1]", "Delta  [P1]"}, passi)
         g.Close()
+    End Sub
+
+    <Fact>
+    Public Sub LaScansioneNascondeOgniRigaCheNonPassaLeRegole()
+        Avvia()
+        Titolo("Alfa", "Azioni", Serie(40, Function(i) 10 + 0.1 * i))
+        Titolo("BOT 2025", "Obbligazioni", Serie(40, Function(i) 99 + 0.01 * i))
+        Titolo("BOT 2027", "Obbligazioni", Serie(40, Function(i) 99 - 0.01 * i))
+        Principale().Scan.PerformClick()
+        Dim s As f_scan = CType(handlerScan, f_scan)
+        ' Two rows, the last one failing.
+        Regola(s, 0, "=", "Obbligazioni")
+        Regola(s, 5, ">", "0")
+        s.aggiorna.PerformClick()
+        Assert.Equal({"BOT 2025"}, Visibili(s))
+        Assert.Equal("Lista dei Titoli Selezionati (1):", s.l_titoli.Text)
+        Assert.Equal(Drawing.Color.Aqua, s.DataGridView1(7, 0).Style.BackColor)
+        ' Three rows, all failing.
+        s.svuota.PerformClick()
+        Regola(s, 5, ">", "50")
+        s.aggiorna.PerformClick()
+        Assert.Empty(Visibili(s))
+        Assert.Equal("Lista dei Titoli Selezionati:", s.l_titoli.Text.TrimEnd())
+        ' One row, failing.
+        s.svuota.PerformClick()
+        Regola(s, 0, "=", "Azioni")
+        Regola(s, 5, "<", "0")
+        s.aggiorna.PerformClick()
+        Assert.Empty(Visibili(s))
     End Sub
 
     <Fact>

@@ -80,6 +80,18 @@ Public Class GraficoLineareTests
     End Sub
 
     <Fact>
+    Public Sub LeDateNonCopronoLIntervalloNellaBarra()
+        Avvia()
+        PreferenzeGenerali.LineareTitolo1 = Titolo("Alfa", {0, 1, 2}, {10, 11, 12})
+        Dim g As f_graflin = Grafico(3, "Lineari")
+        Dim periodo As Drawing.Rectangle = g.ToolStrip1.RectangleToScreen(g.combo2.Bounds)
+        For Each d As DateTimePicker In {g.t_data1, g.t_data2}
+            Assert.False(periodo.IntersectsWith(d.Parent.RectangleToScreen(d.Bounds)), d.Name)
+        Next
+        g.Close()
+    End Sub
+
+    <Fact>
     Public Sub UnTitoloSenzaPrezziLoDiceENonDisegna()
         Avvia()
         PreferenzeGenerali.LineareTitolo1 = Titolo("Alfa", {}, {})
