@@ -14,30 +14,6 @@ Public Class DatiTests
         Return m
     End Function
 
-    ' Runs each action with the desktop's opener standing for the browser and the players, the next once
-    ' the opener has been handed what the last one opens; gives back the files and addresses, in order.
-    Private Shared Function Aperti(ByVal ParamArray azioni() As Action) As String()
-        Dim d As String = Path.Combine(Path.GetTempPath(), "apri" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(d)
-        Dim elenco As String = Path.Combine(d, "aperti.txt")
-        File.WriteAllText(Path.Combine(d, "xdg-open"), "#!/bin/sh" & vbLf & "printf '%s\n' ""$1"" >> '" & elenco & "'" & vbLf)
-        Process.Start("chmod", "+x """ & Path.Combine(d, "xdg-open") & """").WaitForExit()
-        Dim percorso As String = Environment.GetEnvironmentVariable("PATH")
-        Environment.SetEnvironmentVariable("PATH", d & ":" & percorso)
-        Try
-            For n As Integer = 1 To azioni.Length
-                azioni(n - 1)()
-                For i As Integer = 1 To 300
-                    If File.Exists(elenco) AndAlso File.ReadAllLines(elenco).Length >= n Then Exit For
-                    Threading.Thread.Sleep(100)
-                Next
-            Next
-            Return If(File.Exists(elenco), File.ReadAllLines(elenco), New String() {})
-        Finally
-            Environment.SetEnvironmentVariable("PATH", percorso)
-        End Try
-    End Function
-
     ' Reads SQL from the system database (Miroto.mdb) through the program's OleDbDataAdapter.
     Private Shared Function Sistema(ByVal sql As String) As DataTable
         Dim a As Object = Activator.CreateInstance(GetType(frmMain).Assembly.GetType("System.Data.OleDb.OleDbDataAdapter"), sql, DBConnessione)

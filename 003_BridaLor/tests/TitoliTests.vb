@@ -63,6 +63,15 @@ Public Class TitoliTests
         Assert.Equal("Beta", f.t_nome.Text)
     End Sub
 
+    ' Chooses FTSE MIB Index as the benchmark of the security on screen, by words of its name.
+    Private Shared Sub ScegliBenchmark(ByVal f As f_titoli)
+        Dialoghi(Sub() Clicca(f.ScegliT2), Sub(w)
+                                               CType(w, f_scegli).t_cerca.Text = "mib index"
+                                               CType(w, f_scegli).cerca.PerformClick()
+                                               CType(w, f_scegli).OK_Button.PerformClick()
+                                           End Sub)
+    End Sub
+
     <Fact>
     Public Sub ValutaEBenchmarkSiScelgonoColSelettore()
         Avvia()
@@ -77,11 +86,7 @@ Public Class TitoliTests
                                                        CType(w, f_scegli).t_cercaticker.Text = "eurusd"
                                                        CType(w, f_scegli).cercaticker.PerformClick()
                                                    End Sub)
-        Dialoghi(Sub() Clicca(f.ScegliT2), Sub(w)
-                                                       CType(w, f_scegli).t_cerca.Text = "mib index"
-                                                       CType(w, f_scegli).cerca.PerformClick()
-                                                       CType(w, f_scegli).OK_Button.PerformClick()
-                                                   End Sub)
+        ScegliBenchmark(f)
         Assert.Equal({"[FOREX]  Euro Dollaro", "[INDICI ITALIANI]  FTSE MIB Index"}, {f.t_Titolo1.Text, f.t_Titolo2.Text})
         f.Close()
         Assert.Equal({2, 3}, Leggi("SELECT RNValuta, RNBenchmark FROM Titoli WHERE RN=1").Rows(0).ItemArray)
@@ -95,11 +100,7 @@ Public Class TitoliTests
         rntitolo = 1
         Dim f As f_titoli = Forms.f_titoli
         f.Show()
-        Dialoghi(Sub() Clicca(f.ScegliT2), Sub(w)
-                                               CType(w, f_scegli).t_cerca.Text = "mib index"
-                                               CType(w, f_scegli).cerca.PerformClick()
-                                               CType(w, f_scegli).OK_Button.PerformClick()
-                                           End Sub)
+        ScegliBenchmark(f)
         Messaggi(Sub() f.elimina.PerformClick(), DialogResult.Yes)
         Assert.Equal({"FTSE MIB Index"}, Leggi("SELECT Nome FROM Titoli").Rows.Cast(Of DataRow).Select(Function(x) CStr(x(0))))
     End Sub
@@ -136,29 +137,13 @@ Public Class TitoliTests
 
     <Fact>
     Public Sub LaPaginaELaRicercaYahooDelTitoloSiApronoNelBrowser()
-        Dim d As String = Avvia()
-        ' The desktop's opener, standing for the browser: it notes the addresses it is given.
-        Dim aperti As String = Path.Combine(d, "aperti.txt")
-        File.WriteAllText(Path.Combine(d, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> '" & aperti & "'" & vbLf)
-        Process.Start("chmod", "+x """ & Path.Combine(d, "xdg-open") & """").WaitForExit()
-        Dim percorso As String = Environment.GetEnvironmentVariable("PATH")
-        Environment.SetEnvironmentVariable("PATH", d & ":" & percorso)
-        Try
-            Esegui("INSERT INTO Titoli (Nome, Ticker3) VALUES ('Enel', 'ENEL.MI')")
-            PreferenzeGenerali.YahooAvanzateWebPaginaTitolo = "https://finanza.example/quote/"
-            PreferenzeGenerali.YahooAvanzateWebPAginaRicerca = "https://finanza.example/cerca?s="
-            Dim f As f_titoli = Forms.f_titoli
-            f.Show()
-            Clicca(f.apriyahoo)
-            Clicca(f.cercatickeryah)
-            For i As Integer = 1 To 300
-                If File.Exists(aperti) AndAlso File.ReadAllLines(aperti).Length = 2 Then Exit For
-                Threading.Thread.Sleep(100)
-            Next
-            Assert.Equal({"https://finanza.example/cerca?s=ENEL.MI", "https://finanza.example/quote/ENEL.MI"}, File.ReadAllLines(aperti).OrderBy(Function(x) x))
-        Finally
-            Environment.SetEnvironmentVariable("PATH", percorso)
-        End Try
+        Avvia()
+        Esegui("INSERT INTO Titoli (Nome, Ticker3) VALUES ('Enel', 'ENEL.MI')")
+        PreferenzeGenerali.YahooAvanzateWebPaginaTitolo = "https://finanza.example/quote/"
+        PreferenzeGenerali.YahooAvanzateWebPAginaRicerca = "https://finanza.example/cerca?s="
+        Dim f As f_titoli = Forms.f_titoli
+        f.Show()
+        Assert.Equal({"https://finanza.example/cerca?s=ENEL.MI", "https://finanza.example/quote/ENEL.MI"}, Aperti(Sub() Clicca(f.apriyahoo), Sub() Clicca(f.cercatickeryah)).OrderBy(Function(x) x))
     End Sub
 
     <Fact>
