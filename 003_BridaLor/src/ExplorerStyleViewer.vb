@@ -144,9 +144,10 @@ Public Class ExplorerStyleViewer
             ms = Nothing
             If ListaCartelle.Items.Count > 0 Then
                 ' Shows the first sub-folder but does not select it in the list.
-                ' MetastockCartellaTitoli, which the import uses for the path and category, keeps
-                ' its previous value until a folder is picked.
+                ' MetastockCartellaTitoli, which the import uses for the path and category, is set
+                ' to that shown sub-folder.
                 flvFiles.ShowFiles(preferenzegenerali.MetastockCartellaPrincipale & "\" & ListaCartelle.Items(0).ToString)
+                preferenzegenerali.MetastockCartellaTitoli = ListaCartelle.Items(0).ToString
             End If
         End If
     End Sub
@@ -351,6 +352,7 @@ Public Class ExplorerStyleViewer
                 Exit For
             Next
             Close()
+            Exit Sub
         End If
 
         CursorOff("Importazione dei Titoli Metastock selezionati ...")
@@ -819,8 +821,8 @@ Public Class ExplorerStyleViewer
         Dim I As Integer
         Dim ms As Collections.ObjectModel.ReadOnlyCollection(Of String)
 
-        ' Points the root at a fixed folder and reloads the sub-folder list. It does not change
-        ' MetastockCartellaTitoli.
+        ' Points the root at a fixed folder and reloads the sub-folder list. It sets
+        ' MetastockCartellaTitoli to the first sub-folder shown.
         preferenzegenerali.MetastockCartellaPrincipale = "C:\FINTRADE\BD"
         t_pathms.Text = preferenzegenerali.MetastockCartellaPrincipale
         ms = My.Computer.FileSystem.GetDirectories(preferenzegenerali.MetastockCartellaPrincipale, FileIO.SearchOption.SearchAllSubDirectories, "*")
@@ -831,6 +833,7 @@ Public Class ExplorerStyleViewer
         ms = Nothing
         If ListaCartelle.Items.Count > 0 Then
             flvFiles.ShowFiles(preferenzegenerali.MetastockCartellaPrincipale & "\" & ListaCartelle.Items(0).ToString)
+            preferenzegenerali.MetastockCartellaTitoli = ListaCartelle.Items(0).ToString
         End If
 
     End Sub
