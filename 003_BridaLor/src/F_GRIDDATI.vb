@@ -267,6 +267,11 @@ err_salva:
             ' 100 = 5. A zero or non-numeric previous close leaves Differenza unchanged.
             If valprec <> 0 Then DataGridView1.Item(2, DataGridView1.CurrentCell.RowIndex).Value = (valcor / valprec - 1) * 100
 
+            ' The following row's change uses this close as its base.
+            If valcor <> 0 AndAlso DataGridView1.CurrentCell.RowIndex + 1 < DataGridView1.Rows.Count AndAlso Not DataGridView1.Rows(DataGridView1.CurrentCell.RowIndex + 1).IsNewRow AndAlso Not IsDBNull(DataGridView1.Item(1, DataGridView1.CurrentCell.RowIndex + 1).Value) Then
+                DataGridView1.Item(2, DataGridView1.CurrentCell.RowIndex + 1).Value = (Val(ClearValuta(DataGridView1.Item(1, DataGridView1.CurrentCell.RowIndex + 1).Value)) / valcor - 1) * 100
+            End If
+
         End If
 
     End Sub
@@ -277,7 +282,7 @@ err_salva:
         If DataGridView1.Rows.Count > 1 Then
             ' A null close marks a row just started in the new-row line. It is pre-filled with
             ' today's date, zeros and the security number, so the insert has values to send.
-            If IsDBNull(DataGridView1.CurrentRow.Cells(1).Value) Then
+            If IsDBNull(DataGridView1.CurrentRow.Cells(1).Value) AndAlso TypeOf DataGridView1.CurrentRow.DataBoundItem Is DataRowView AndAlso (CType(DataGridView1.CurrentRow.DataBoundItem, DataRowView).Row.RowState = DataRowState.Detached OrElse CType(DataGridView1.CurrentRow.DataBoundItem, DataRowView).Row.RowState = DataRowState.Added) Then
                 DataGridView1.CurrentRow.Cells(0).Value = Format(Now, "dd/MM/yyyy")
                 DataGridView1.CurrentRow.Cells(1).Value = 0.0
                 DataGridView1.CurrentRow.Cells(2).Value = 0.0
