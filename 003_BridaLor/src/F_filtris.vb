@@ -63,10 +63,10 @@ Dim strfiltris As String
             Dim valore1 As String = valorefiltro(Trim(text1.Text))
             Dim valore2 As String = ""
             Dim valore3 As String = ""
-            If Trim(text2.Text) <> "" Then
+            If text2.Enabled AndAlso Trim(text2.Text) <> "" Then
                 valore2 = valorefiltro(Trim(text2.Text))
             End If
-            If Trim(text3.Text) <> "" Then
+            If text3.Enabled AndAlso Trim(text3.Text) <> "" Then
                 valore3 = valorefiltro(Trim(text3.Text))
             End If
             ' An empty box yields "" and is skipped. Only a failed numeric parse yields Nothing,
@@ -80,13 +80,13 @@ Dim strfiltris As String
             strfiltris = tabella1 & lista1.Text & ope1.Text & valore1
             '... quindi operatore 2 e testo 2
             If valore2 <> "" Then
-                ' Conditions join left to right without parentheses, e.g. Titoli.Nome='A' Or
-                ' Titoli.Nome='B'.
-                strfiltris = strfiltris & " " & tip2.Text & " " & tabella1 & lista1.Text & ope2.Text & valore2
+                ' Conditions join left to right, each step wrapped in parentheses, e.g. (Titoli.Nome='A' Or
+                ' Titoli.Nome='B').
+                strfiltris = "(" & strfiltris & " " & tip2.Text & " " & tabella1 & lista1.Text & ope2.Text & valore2 & ")"
             End If
             '... quindi operatore 3 e testo 3
             If valore3 <> "" Then
-                strfiltris = strfiltris & " " & tip3.Text & " " & tabella1 & lista1.Text & ope3.Text & valore3
+                strfiltris = "(" & strfiltris & " " & tip3.Text & " " & tabella1 & lista1.Text & ope3.Text & valore3 & ")"
             End If
 
         End If
