@@ -583,6 +583,7 @@ Public Class ExplorerStyleViewer
                     ' check flagged the title. Otherwise only the recent window below is written.
                     If preferenzegenerali.MetastockImportaDatiRecenti = 0 Or medalvalo2 <> 0 Then
                         For righe2 = 1 To righeletteMS - 1
+                            Application.DoEvents()
                             If stopaggstor <> 0 Then
                                 frmMain.ToolStripStatusLabel.Text = "Interruzione dell'Utente ..."
                                 Exit For
@@ -808,8 +809,9 @@ Public Class ExplorerStyleViewer
 
     ''' <summary>
     ''' stopaggstor is tested between titles and at each row of the full-history loop, but not in
-    ''' the recent-days loop. The click is only handled during the DoEvents calls around reading
-    ''' each file, so it takes effect for the title being read at that point or for the next one.
+    ''' the recent-days loop. The click is handled during the DoEvents calls around reading each
+    ''' file and at each row of the full-history loop, so it stops that loop at once; during the
+    ''' recent-days loop it takes effect for the next title.
     ''' </summary>
     Private Sub Buttonstop_Click(sender As Object, e As EventArgs) Handles Buttonstop.Click
         stopaggstor = -1

@@ -201,9 +201,11 @@ Friend Class FileListView
                         .CommandType = CommandType.Text
                         .CommandText = cmdsql
                         'esegue la query senza restituire dati
+                        Err.Clear()
                         .ExecuteNonQuery()
                     End With
                     ObjcmdSelect = Nothing
+                    If Err.Number = 0 Then
 
                     ObjcmdSelect = New System.Data.OleDb.OleDbCommand
                     With ObjcmdSelect
@@ -233,6 +235,7 @@ Friend Class FileListView
 
                     'aggiunge i default al titolo creato
                     UpdateDefaultTitoli(tnumber2)
+                    End If
                     fscegli = 0
                 End If
 
@@ -318,6 +321,7 @@ Friend Class FileListView
                         ' split check found a mismatch.
                         If PreferenzeGenerali.MetastockImportaDatiRecenti = 0 Or flag1 <> 0 Then
                             For i = 1 To tlastnu - 1
+                                System.Windows.Forms.Application.DoEvents()
                                 ' Only the full reload checks the user's stop request. The
                                 ' recent-window loop runs to the end.
                                 If stopaggstor <> 0 Then
