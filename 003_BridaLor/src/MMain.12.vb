@@ -653,9 +653,9 @@ Partial Module MMain
                 Dim CVolume As Single
                 Dim vData As Long
 
-                ' Each row adds 99 divided by the row count; for example, 33 rows add 3 each and
-                ' reach 99 after the last one.
-                frmMain.pbar1.Value = frmMain.pbar1.Value + (99 / DSExcel.Tables(0).Rows.Count)
+                ' The bar shows the share of rows reached, scaled to 99; for example, with 33 rows
+                ' each row moves it 3 and the last one sets 99.
+                frmMain.pbar1.Value = CInt(Math.Floor((DSExcel.Tables(0).Rows.IndexOf(DRExcel) + 1) * 99 / DSExcel.Tables(0).Rows.Count))
 
 
                 ' VB keeps the values of variables declared inside a loop between iterations.
