@@ -63,10 +63,10 @@ Partial Module MMain
                 FirstDay = 0
                 LastDay = 0
                 MyDay = 0
-                ' FirstDay ends as the row index of DataP2. If no row has exactly that date, it
-                ' equals the row count.
+                ' FirstDay ends as the row index of DataP2, or of the first row after it when no
+                ' row has exactly that date.
                 For Each itm2 As DataRow In dset2.Tables(0).Rows
-                    If itm2.Item("Data") = itm.Item("DataP2") Then
+                    If itm2.Item("Data") >= itm.Item("DataP2") Then
                         Exit For
                     End If
                     FirstDay += 1
@@ -80,7 +80,7 @@ Partial Module MMain
                 Val3 = itm.Item("ValoreP1") - (Pendenza * (LastDay - 1))
 
                 'Allarme Perforazione al Rialzo
-                If itm.Item("AllarmePerfUp") Then
+                If itm.Item("AllarmePerfUp") AndAlso dset2.Tables(0).Rows.Count >= 2 Then
                     ' Item(1) is Chiusura and Item(0) is Data, by the SELECT column order. At
                     ' least two rows are needed: the previous close and the last close.
                     Val2 = dset2.Tables(0).Rows(dset2.Tables(0).Rows.Count - 2).Item(1)
@@ -115,7 +115,7 @@ Partial Module MMain
                 End If
 
                 'Allarme Perforazione al Ribasso
-                If itm.Item("AllarmePerfDown") Then
+                If itm.Item("AllarmePerfDown") AndAlso dset2.Tables(0).Rows.Count >= 2 Then
                     Val2 = dset2.Tables(0).Rows(dset2.Tables(0).Rows.Count - 2).Item(1)
                     ' A break downward mirrors the upward test: previous close on or over the
                     ' line, last close below it.
