@@ -140,6 +140,11 @@ Partial Module MMain
                         index = index + 1
                     Next
 
+                Else
+
+                    Candele = 0
+                    ReDim trsl(Candele)
+
                 End If
 
                 DMMrows = Nothing
@@ -558,6 +563,11 @@ Partial Module MMain
                         tempVol(index) = DMMrow(5)
                         index = index + 1
                     Next
+
+                Else
+
+                    Candele = 0
+                    ReDim Volume(Candele)
 
                 End If
 
