@@ -137,6 +137,8 @@ prossimo:
             End Using
         Catch exception1 As Exception
             MsgBox(String.Format("exception: {0}", exception1.ToString))
+            CursorOn()
+            Cursor.Current = Cursors.Default
         End Try
     End Sub
 
@@ -144,6 +146,7 @@ prossimo:
 
         Dim strbk As String
 
+        Dim ripristinato As Boolean = True
         strbk = "Ripristino Backup: " & nomezip & " ..."
         CursorOff(strbk)
         Application.DoEvents()
@@ -174,30 +177,35 @@ prossimo:
 
         Catch exception1 As Exception
             MsgBox(String.Format("exception: {0}", exception1.ToString))
+            ripristinato = False
         End Try
 
         'ripristina il db dati
         DBConnessione = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & name_db & ";Jet OLEDB:Database Password=" & PWDDB)
-        DBConnessione.Open()
-        ' Error 5 is treated as a missing database file, and End stops the whole program.
-        If Err.Number = 5 Then
+        ' Any error on opening is treated as a missing database file, and End stops the whole program.
+        Try
+            DBConnessione.Open()
+        Catch exception2 As Exception
             MsgBox("Errore: " & Trim(Str(Err.Number)) & "  Non trovo il Data Base " & name_db, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Applicazione Miroto ...")
             End
-        End If
+        End Try
 
         'ripristina il db titoli
         DBConnessione2 = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & name_db2)
-        DBConnessione2.Open()
-        If Err.Number = 5 Then
+        Try
+            DBConnessione2.Open()
+        Catch exception3 As Exception
             MsgBox("Errore: " & Trim(Str(Err.Number)) & "  Non trovo il Data Base " & name_db2, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Applicazione Miroto ...")
             End
-        End If
+        End Try
 
         'aggiunge nuovi campi alla tabella DBDATI se non presenti
         Call TestDBDATIFields()
 
-        MsgBox("Il ripristino del Backup è avvenuto con successo. " & vbCrLf & _
-               "Si consiglia di riavviare BridaLor per rendere effettive le modifiche nel programma.", MsgBoxStyle.OkOnly)
+        If ripristinato Then
+            MsgBox("Il ripristino del Backup è avvenuto con successo. " & vbCrLf & _
+                   "Si consiglia di riavviare BridaLor per rendere effettive le modifiche nel programma.", MsgBoxStyle.OkOnly)
+        End If
 
     End Sub
 
@@ -654,6 +662,9 @@ prossimo:
 
         Catch ex As Exception
             goWebPage = False
+        Finally
+            If readerDirectory IsNot Nothing Then readerDirectory.Close()
+            If responseDirectory IsNot Nothing Then responseDirectory.Close()
         End Try
     End Function
 
