@@ -60,6 +60,9 @@ Partial Module MMain
                 End Using
             Catch ex1 As Exception
                 MsgBox(String.Format("exception: {0}", ex1.ToString()))
+                CursorOn()
+                Cursor.Current = System.Windows.Forms.Cursors.Default
+                Exit Sub
             End Try
 
             ValBarraAvanzamento(3.0F)
@@ -92,8 +95,10 @@ Partial Module MMain
                                         FileCopy(path_db & Trim(CurrentRow(1)) & Trim(CurrentRow(0)), bk & "\" & Trim(CurrentRow(0)))
                                     End If
                                     'copio il file nuovo originale
-                                    FileCopy(objFile & Trim(CurrentRow(0)), path_db & Trim(CurrentRow(1)) & Trim(CurrentRow(0)))
-                                    Kill(objFile & Trim(CurrentRow(0)))
+                                    If My.Computer.FileSystem.FileExists(objFile & Trim(CurrentRow(0))) Then
+                                        FileCopy(objFile & Trim(CurrentRow(0)), path_db & Trim(CurrentRow(1)) & Trim(CurrentRow(0)))
+                                        Kill(objFile & Trim(CurrentRow(0)))
+                                    End If
 
                                 Else
 
