@@ -85,6 +85,7 @@ Partial Module MMain
                         Par(I) = Left(Par(I), J) & "'" & Mid(Par(I), J + 1)
                         J = J + 2
                     Loop
+                    Par(I) = Replace(Par(I), "\", "\092")
                     Str = Left(Str, K - 1) & "'" & Par(I) & "'" & Mid(Str, K + 2)
                 Case "%d", "%$"
                     ' Jet/Access date literals are written #MM/dd/yyyy# whatever the regional
@@ -129,7 +130,9 @@ Partial Module MMain
             ' converted.
             If CN <> "000" Then
                 Str = Left(Str, J - 1) & Chr(CN) & Mid(Str, J + 4)
-                J = J + 4
+                J = J + 1
+            ElseIf Mid(Str, J, 4) = "\000" Then
+                J = J + 1
             End If
         Loop
 
