@@ -230,6 +230,7 @@ Partial Module MMain
                     ' Only the cookie goes with the quote request; crumbstr is not part of the
                     ' URL.
                     objRequest.setRequestHeader("Cookie", cookstr)
+                    strpagina = ""
                     objRequest.Send()
                     strpagina = objRequest.ResponseText
                     objRequest = Nothing
@@ -260,9 +261,6 @@ Partial Module MMain
                         NewCrumb()
                     End If
                 Next contatentativi
-                ' This message box sits inside the ticker loop, so the run waits for it once per
-                ' ticker.
-                MsgBox("Fine Download file CSV YahooEOD")
                 strexe = ""
                 Application.DoEvents()
                 'APPENDO IL CSV SUL DB MASTER
@@ -274,6 +272,7 @@ Partial Module MMain
                 'sblocco bar
                 ValBarraAvanzamento(100 / NumTitoliEOD)
             Next conta
+            MsgBox("Fine Download file CSV YahooEOD")
             frmMain.Interrompi.Visible = False
             stopaggstor = 0
             CursorOn()
@@ -327,9 +326,11 @@ Partial Module MMain
             Next conta
             ValBarraAvanzamento(80 - NumTitoliEOD / 100)
             ' Drops the trailing comma and sends whatever is left after the last full batch.
-            sstr = Mid(sstr, 1, Len(sstr) - 1)
-            path1str = PreferenzeGenerali.YahooAvanzateWebEODP1 & PreferenzeGenerali.YahooAvanzateWebEODP2 & sstr & PreferenzeGenerali.YahooAvanzateWebEODP3
-            DownloadPage(path1str, path_db & "Temp\YAHOOEOD" & Format(conta2, "00") & ".TXT", "Download Dati EOD Yahoo ...")
+            If sstr <> "" Then
+                sstr = Mid(sstr, 1, Len(sstr) - 1)
+                path1str = PreferenzeGenerali.YahooAvanzateWebEODP1 & PreferenzeGenerali.YahooAvanzateWebEODP2 & sstr & PreferenzeGenerali.YahooAvanzateWebEODP3
+                DownloadPage(path1str, path_db & "Temp\YAHOOEOD" & Format(conta2, "00") & ".TXT", "Download Dati EOD Yahoo ...")
+            End If
             ValBarraAvanzamento(100 - NumTitoliEOD / 100)
             CursorOn()
             'clessidra[
