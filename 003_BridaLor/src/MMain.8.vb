@@ -61,8 +61,8 @@ Partial Module MMain
                 frmMain.ToolStripStatusLabel.Text = "Elaborazione del Titolo: " + Lista2DownloadStorici(i).Descrizione
                 Application.DoEvents()
 
-                ' Up to five attempts per ticker. On the fifth the response is saved whatever it
-                ' holds, so a file is always written.
+                ' Up to five attempts per ticker. A response is saved only when it holds the CSV
+                ' header.
                 For y = 1 To 5
 
                     ' The end date is one day after now, so today's bar falls inside the range;
@@ -71,6 +71,7 @@ Partial Module MMain
 
                     ' The third argument False makes the request synchronous, so the UI thread
                     ' waits here for each reply.
+                    risposta = ""
                     Dim xx = CreateObject("WinHttp.WinHttpRequest.5.1")
                     xx.Open("GET", surl, False)
                     ' A date far in the past asks the server for the full content rather than a
@@ -83,7 +84,7 @@ Partial Module MMain
 
                     ' With Option Strict Off, a nonzero InStr position counts as True; a reply
                     ' containing "Date" is taken as the CSV header.
-                    If InStr(1, risposta, "Date") Or y = 5 Then
+                    If InStr(1, risposta, "Date") Then
                         ts = path_db + "Temp\" + "YAHOOST_" + Trim(Lista2DownloadStorici(i).Ticker) + ".TXT"
                         ' WriteAllText appends here, so the old file must go first or the new data
                         ' would follow the old.
@@ -299,7 +300,7 @@ PROVANOMINE:
         ' cancels.
         nlis = InputBox("Digita il Nome della nuova Lista Yahoo:" + Chr(13) + Chr(10) + " (massimo 20 caratteri)", "Creazione di una nuova Lista Titoli ...", p1 + " " + p2)
         If nlis = "" Then Exit Sub
-        If InStr(LCase(nlis), ".lis") > 0 Then nlis = Mid(nlis, 1, Len(nlis) - 4)
+        If LCase(Right(nlis, 4)) = ".lis" Then nlis = Mid(nlis, 1, Len(nlis) - 4)
         ' Truncation comes after the extension is removed, so a 25-character name keeps its first
         ' 20 characters.
         If Len(nlis) > 20 Then nlis = Mid(nlis, 1, 20)
