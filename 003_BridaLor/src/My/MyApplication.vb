@@ -187,7 +187,7 @@ On Error Resume Next
         updatetime = Now()
         Do Until Now() >= DateAdd("s", 3, updatetime)
             With SplashScreen1
-                .Opacity = .Opacity + 0.005
+                .Opacity = Math.Min(1, (Now() - CDate(updatetime)).TotalMilliseconds / 3000)
                 Application.DoEvents()
                 Application.DoEvents()
                 Application.DoEvents()
@@ -204,7 +204,7 @@ On Error Resume Next
         updatetime = Now()
         Do Until Now() >= DateAdd("s", 3, updatetime)
             With SplashScreen1
-                .Opacity = .Opacity - 0.0075
+                .Opacity = Math.Max(0, 1 - (Now() - CDate(updatetime)).TotalMilliseconds / 3000)
                 Application.DoEvents()
                 Application.DoEvents()
                 Application.DoEvents()
