@@ -117,7 +117,7 @@ Public Class f_DEMA
         dtimp = New DataSet()
         rspdati.Fill(dtimp)
 
-        ' With no rows, ngiorni and the arrays keep whatever the previous call left in them.
+        ' With no rows, ngiorni is set to 0 so no series from a previous call is used.
         If dtimp.Tables(0).Rows.Count > 0 Then
 
             ' Narrow the range to the first and last trading dates actually found.
@@ -140,6 +140,8 @@ Public Class f_DEMA
                 v_ope(dimp) = 0
                 dimp = dimp + 1
             Next
+        Else
+            ngiorni = 0
         End If
 
         dtimp = Nothing
@@ -350,7 +352,7 @@ Public Class f_DEMA
 
                         ' Crossover: DDEMA moves above the SMA today after being at or below it
                         ' yesterday.
-                        If v_ddema(i) > v_sma(i) And v_ddema(i - 1) <= v_sma(i - 1) Then
+                        If v_ddema(i) > v_sma(i) And v_ddema(i - 1) <= v_sma(i - 1) And openout = 0 Then
 
                             openout = 1
                             v_ope(i) = openout
@@ -543,7 +545,7 @@ Public Class f_DEMA
 
                     ' The closing sale happens only if data2 is an exact trading date; otherwise
                     ' the position stays marked to market.
-                    If v_lb(i) = data2 Then
+                    If v_lb(i) = data2 And openout = 1 Then
 
                         openout = 0
                         predemai = v_lb(i)

@@ -373,8 +373,8 @@ Public Class f_genetico
 
         If dataset.Tables(0).Rows.Count > 0 Then
             ' The requested dates are replaced by the first and last dates actually present, and
-            ' the description and log show those. On an empty range nothing here changes: the
-            ' arrays, dates and ngiorni keep the values they had.
+            ' the description and log show those. On an empty range v_fo is cleared, so the run is
+            ' skipped instead of using a series from an earlier call.
             dataini = dataset.Tables(0).Rows(0).Item(0)
             datafin = dataset.Tables(0).Rows(dataset.Tables(0).Rows.Count - 1).Item(0)
             ngiorni = dataset.Tables(0).Rows.Count
@@ -392,6 +392,8 @@ Public Class f_genetico
                 v_fo(I) = row.Item("Chiusura")
                 I = I + 1
             Next
+        Else
+            v_fo = Nothing
         End If
         dataset = Nothing
         dataadapter = Nothing
