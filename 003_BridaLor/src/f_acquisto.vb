@@ -54,7 +54,7 @@ Public Class f_acquisto
         ' price when one exists.
         ' Mono's DateTimePicker reads Text only in its display format, without the time.
         t_eta.Value = dtoperaz
-        If pzoperaz <> 0 Then t_valq.Text = Format(pzoperaz, "0.000")
+        If pzoperaz <> 0 Then t_valq.Text = CDbl(pzoperaz).ToString("0.000", System.Globalization.CultureInfo.InvariantCulture)
 
         t_quote.Text = 0.0
         t_importon.Text = 0.0
@@ -93,7 +93,7 @@ Public Class f_acquisto
         sqlCm = Nothing
 
         ' Units start at the whole holding, and this change recomputes the amount from t_valq.
-        t_quote.Text = numqmax
+        t_quote.Text = Trim(Str(numqmax))
         ' Str always writes a period as decimal separator, which is what Val reads back when a
         ' sale is checked.
         l_numqmax.Text = Trim(Str(numqmax))
@@ -216,6 +216,11 @@ Public Class f_acquisto
                 Exit Sub
             End If
 
+            If Val(t_quote.Text) > Val(l_numqmax.Text) Then
+                MsgBox("Le Quote indicate superano le Quote del Titolo  " & Trim(l_nomet.Text) & "  in Portafoglio !!!", MsgBoxStyle.Critical, PGLABEL)
+                Exit Sub
+            End If
+
             numqvend = 0
 
             cmdsql = "INSERT INTO Operazioni (Data, RNPortafoglio, RNTitolo, Tipo, Descrizione, Importo, Quote, ValQuota, DtQuota, RNOperazione, DtAcquisto, TipoAcquisto) " & _
@@ -278,7 +283,7 @@ Public Class f_acquisto
 
                     numqvend = numqvend + rwOperazioni("Quote")
 
-                    If numqvend = Val(t_quote.Text) Then
+                    If numqvend = CSng(Val(t_quote.Text)) Then
 
                         'questa operazione di acquisto copre l'operazione di vendita
                         cmdsql = "UPDATE Operazioni SET RNOperazione=%n WHERE RN=%n "
@@ -349,7 +354,7 @@ Public Class f_acquisto
         If Not nocha_in Then
             nocha_nq = True
             nocha_il = True
-            t_quote.Text = Val(t_importon.Text) / Val(t_valq.Text)
+            t_quote.Text = Trim(Str(Val(t_importon.Text) / Val(t_valq.Text)))
             nocha_nq = False
             nocha_il = False
         End If
@@ -359,7 +364,7 @@ Public Class f_acquisto
         If Not nocha_nq Then
             nocha_il = True
             nocha_in = True
-            t_importon.Text = Val(t_quote.Text) * Val(t_valq.Text)
+            t_importon.Text = Trim(Str(Val(t_quote.Text) * Val(t_valq.Text)))
             nocha_il = False
             nocha_in = False
         End If
@@ -371,7 +376,7 @@ Public Class f_acquisto
         nocha_nq = True
         nocha_il = True
         nocha_in = True
-        t_importon.Text = Val(t_quote.Text) * Val(t_valq.Text)
+        t_importon.Text = Trim(Str(Val(t_quote.Text) * Val(t_valq.Text)))
         nocha_nq = False
         nocha_il = False
         nocha_in = False
@@ -398,7 +403,7 @@ Public Class f_acquisto
         dsValori = New DataSet()
         sqlDr.Fill(dsValori)
         If dsValori.Tables(0).Rows.Count > 0 Then
-            t_valq.Text = Format(dsValori.Tables(0).Rows(0)(0), "0.000")
+            t_valq.Text = CDbl(dsValori.Tables(0).Rows(0)(0)).ToString("0.000", System.Globalization.CultureInfo.InvariantCulture)
         End If
         dsValori = Nothing
         sqlDr = Nothing
