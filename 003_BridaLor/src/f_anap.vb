@@ -8,6 +8,7 @@ Public Class f_anap
 	Dim nserie As Integer
 	Dim rntitlocal As Long
 	Dim noloadgr As Integer
+	Dim elabincorso As Boolean
 
 	Private Sub aggiorna_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles aggiorna.Click
 
@@ -209,6 +210,8 @@ Public Class f_anap
         Dim importotot, marginetot, quotetot As Single
         Dim valuta, valoreserieit, valcalc As Single
 
+        If elabincorso Then Exit Sub
+        elabincorso = True
         Cursor.Current = Cursors.WaitCursor
         ' The loop overwrites the shared rntitolo for each row, so it is saved here and restored
         ' at the end.
@@ -258,6 +261,15 @@ Public Class f_anap
                     datafinale = dtsT.Tables(0).Rows(0).Item(0) 'Data ultima quotazione.
                     datainiziale2 = datafinale
                     valoreserieit = dtsT.Tables(0).Rows(0).Item(1) 'Prezzo ultima quotazione.
+                Else
+                    ' Without a close on or before the reference date the row is left empty.
+                    DataGridView1.Item(1, i).Value = 0
+                    DataGridView1.Item(2, i).Value = " "
+                    For icont = 6 To 11
+                        DataGridView1.Item(icont, i).Value = 0
+                        DataGridView1.Item(icont, i).Style.BackColor = Color.Empty
+                    Next
+                    Continue For
                 End If
                 dtsT = Nothing
                 daoT = Nothing
@@ -304,10 +316,10 @@ Public Class f_anap
                         If valuta <> 0 Then valcalc = ((valoreserieit / valuta) - 1) * 100
                         rendnpercot = rendnpercot + valcalc
                         ' The annualised figures below divide by the days between DtQuota and the
-                        ' last quote date. When these dates are equal the loop stops here, before
-                        ' that division by zero, and skips any later rows for this security.
+                        ' last quote date. When these dates are equal the annual figures of this
+                        ' row are skipped here, before that division by zero, and the loop goes on.
                         If dtquota = datafinale Then
-                            Exit For
+                            Continue For
                         End If
                         ' Simple annualisation, not compounded. Example: a price of 110 against a
                         ' unit value of 100 is a 10% return. Over 73 days that becomes 10 / 73 *
@@ -433,6 +445,7 @@ Public Class f_anap
         End If
         rntitolo = rntitlocal
         Cursor.Current = Cursors.Default
+        elabincorso = False
 
     End Sub
 
