@@ -12,6 +12,11 @@ Public Class f_editoptgra2
     Dim flagrefresh As Integer
 
     ''' <summary>
+    ''' Shares as loaded, put back into the preferences when the dialog is cancelled.
+    ''' </summary>
+    Dim areeIniziali() As Decimal
+
+    ''' <summary>
     ''' Runs on every activation, not only the first, so coming back to the dialog reselects the
     ''' tab. A value of 1 picks the stock tab; any other value picks funds.
     ''' </summary>
@@ -59,12 +64,20 @@ Public Class f_editoptgra2
         PictureBox3b.Height = PreferenzeGenerali.GraficoFondi.AreaPercentualeYVolume * 2
         t_nggvuotib.Text = PreferenzeGenerali.GraficoFondi.AreaSbalzoNumeroGiorni
 
+        areeIniziali = New Decimal() {NumericUpDown1.Value, NumericUpDown2.Value, NumericUpDown3.Value, NumericUpDown1b.Value, NumericUpDown2b.Value, NumericUpDown3b.Value}
+
         ' Enables rebalancing only after every control holds its stored value.
         flagrefresh = -1
 
     End Sub
 
     Private Sub annulla_Click(sender As Object, e As EventArgs) Handles annulla.Click
+        PreferenzeGenerali.GraficoTitoli.AreaPercentualeYIndicatore = areeIniziali(0)
+        PreferenzeGenerali.GraficoTitoli.AreaPercentualeYGrafico = areeIniziali(1)
+        PreferenzeGenerali.GraficoTitoli.AreaPercentualeYVolume = areeIniziali(2)
+        PreferenzeGenerali.GraficoFondi.AreaPercentualeYIndicatore = areeIniziali(3)
+        PreferenzeGenerali.GraficoFondi.AreaPercentualeYGrafico = areeIniziali(4)
+        PreferenzeGenerali.GraficoFondi.AreaPercentualeYVolume = areeIniziali(5)
         Me.Close()
     End Sub
 
