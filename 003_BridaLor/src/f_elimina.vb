@@ -324,7 +324,9 @@ Public Class f_elimina
         If ris = 0 Then Exit Sub
         '====================================================================
         If r_titolo.Checked = True Then
+            rntitolo = 0
             f_scegli.ShowDialog()
+            If rntitolo = 0 Then Exit Sub
             LTit = rntitolo
         Else
             LTit = 0

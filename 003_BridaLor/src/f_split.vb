@@ -34,7 +34,9 @@ Public Class f_split
         End If
 
         If r_titolo.Checked = True Then
+            rntitolo = 0
             f_scegli.ShowDialog()
+            If rntitolo = 0 Then Exit Sub
             ID = rntitolo
         Else
             ' ID is used only when a single security is chosen, so 0 is never put into the filter.
