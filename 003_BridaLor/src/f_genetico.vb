@@ -350,6 +350,7 @@ Public Class f_genetico
         ' copy new population back into old one
         For i = 0 To POPSIZE - 1
             population(i) = newpopulation(i)
+            population(i).gene = CType(newpopulation(i).gene.Clone(), Double())
         Next i
     End Sub
 
@@ -713,10 +714,8 @@ Public Class f_genetico
 
                                     '''''''''''''''''''''''''
                                     'Commissioni
+                                    capital2 = ultimonominale * (2 * ultimoprezzo - v_fo(ii))
                                     ultimoprezzo = v_fo(ii)
-
-
-                                    capital2 = (ultimonominale * ultimoprezzo)
                                     capital2 = capital2 - ParametriATT.TSCommissOutFisse
                                     'commissioni
                                     commiss = (capital2 / 100) * ParametriATT.TSCommissOutPerc
@@ -732,7 +731,7 @@ Public Class f_genetico
                                 Else
                                     ''''''''''''''''''''''''''''''''
                                     'commissioni
-                                    sommas = sommas + ultimoprezzo - v_fo(ii) + ((v_fo(ii) / 100) * ParametriATT.TSCommissOutPerc * 2)
+                                    sommas = sommas + ultimoprezzo - v_fo(ii) - ((v_fo(ii) / 100) * ParametriATT.TSCommissOutPerc * 2)
                                     '''''''''''''''''''''''''''''''''
                                     ultimoprezzo = v_fo(ii)
                                     capital2 = (ultimonominale * ultimoprezzo)
@@ -974,8 +973,8 @@ Public Class f_genetico
             If chkFields0.CheckState = CheckState.Checked Then
                 If ParametriATT.EquityLineCumulative = 1 Then
                     ''''''''''''''''''''''''''''''''
+                    capital2 = ultimonominale * (2 * ultimoprezzo - v_fo(ii))
                     ultimoprezzo = v_fo(ii)
-                    capital2 = (ultimonominale * ultimoprezzo)
                     capital2 = capital2 - ParametriATT.TSCommissOutFisse
                     'commissioni
                     commiss = (capital2 / 100) * ParametriATT.TSCommissOutPerc
@@ -985,7 +984,7 @@ Public Class f_genetico
                     capital2 = capital2 - commiss
 
                 Else
-                    sommas = sommas + ultimoprezzo - v_fo(ii) + ((v_fo(ii) / 100) * ParametriATT.TSCommissOutPerc * 2)
+                    sommas = sommas + ultimoprezzo - v_fo(ii) - ((v_fo(ii) / 100) * ParametriATT.TSCommissOutPerc * 2)
                     ultimoprezzo = v_fo(ii)
                     capital2 = (ultimonominale * ultimoprezzo)
                     capital2 = capital2 - ParametriATT.TSCommissOutFisse
@@ -1056,7 +1055,7 @@ Public Class f_genetico
                 If contranegat Then
                     listr.Items.Add("Rapporto Gain/Loss totale G/L:  " & Format(Math.Abs(mediapos) / Math.Abs(medianeg) * (contraposi / contranegat), "0.00"))
                 Else
-                    listr.Items.Add("Rapporto Gain/Loss totale G/L:  " & Format(Math.Abs(mediapos) / Math.Abs(medianeg) * (contraposi / 0.1), "0.00"))
+                    listr.Items.Add("Rapporto Gain/Loss totale G/L:  " & Format(Math.Abs(mediapos) / 0.1 * (contraposi / 0.1), "0.00"))
                 End If
 
                 If (contraposi <> 0) And (contranegat = 0) Then
@@ -1222,11 +1221,13 @@ Public Class f_genetico
     End Sub
 
     ''' <summary>
-    ''' genera is set before any work, so a second click during the DoEvents loops is ignored.
+    ''' genera is set once the dates are read, so a second click during the DoEvents loops is ignored.
     ''' </summary>
     Private Sub ricors_Click(sender As Object, e As EventArgs) Handles ricors.Click
         If genera Then Exit Sub
 
+        dataini = CDate(t_ini.Text)
+        datafin = CDate(t_fin.Text)
         genera = True
         Cursor.Current = Cursors.AppStarting
 
@@ -1236,8 +1237,6 @@ Public Class f_genetico
         listr.Items.Clear()
         listr.Refresh()
 
-        dataini = CDate(t_ini.Text)
-        datafin = CDate(t_fin.Text)
         capital1 = Val(t_capitale.Text)
 
         capital2 = 0
@@ -1252,9 +1251,9 @@ Public Class f_genetico
         dataorainit = Today
 
         Dim nomeflog As String
-        ' hh is the 12-hour clock, so the same name recurs within the same minute and twelve hours
-        ' later. An existing file of that name is deleted before the new log is written.
-        nomeflog = path_db & "LogGenetico\" & ParametriATT.Nome & "_" & Format(Now, "yyyyMMdd_hh-mm") & ".log"
+        ' HH is the 24-hour clock, so the same name recurs only within the same minute. An
+        ' existing file of that name is deleted before the new log is written.
+        nomeflog = path_db & "LogGenetico\" & ParametriATT.Nome & "_" & Format(Now, "yyyyMMdd_HH-mm") & ".log"
 
         If My.Computer.FileSystem.FileExists(nomeflog) Then
             Kill(nomeflog)
@@ -1285,7 +1284,7 @@ Public Class f_genetico
 
         InitTS()
         ' A first close of 0 is treated as no data and skips the run.
-        If v_fo(0) Then
+        If v_fo IsNot Nothing AndAlso v_fo(0) Then
             ElaboraGenetico()
         End If
 
@@ -1352,6 +1351,8 @@ Public Class f_genetico
             ReDim newpopulation(I).lower(3)
         Next
 
+        dataini = CDate(t_ini.Text)
+        datafin = CDate(t_fin.Text)
         calcolosingolo = True
         genera = True
 
@@ -1362,13 +1363,11 @@ Public Class f_genetico
         listr.Items.Add("Inizio Elaborazione   [" & Format(dtora, "dddd, MMM d yyyy  hh:mm:ss") & "]")
         listr.Refresh()
 
-        dataini = CDate(t_ini.Text)
-        datafin = CDate(t_fin.Text)
         capital1 = Val(t_capitale.Text)
         InitTS()
 
 
-        If v_fo(0) Then
+        If v_fo IsNot Nothing AndAlso v_fo(0) Then
 
 
             capital1 = Val(t_capitale.Text)
@@ -1387,7 +1386,7 @@ Public Class f_genetico
                 t_capitale2.Text = Trim(Str(EquityLine()))
 
                 listr.Items.Add("Simulazione completata")
-                listr.Items.Add("Best fitness = " & Trim(Str(population(POPSIZE).fitness)) & "    Best member:  (" & Trim(Str(CInt(population(POPSIZE).gene(0)))) & Str(CInt(population(POPSIZE).gene(1))) & ")")
+                listr.Items.Add("Best fitness = " & t_capitale2.Text & "    Best member:  (" & Trim(Str(ggmm1)) & Str(ggmm2) & ")")
                 listr.Refresh()
                 listr.SelectedIndex = listr.Items.Count - 1
             Else
