@@ -187,6 +187,7 @@ Partial Public Class f_graflin
         Dim frm As New f_opzioni
         ftipoprefer = 5
         frm.ShowDialog()
+        frm.Dispose()
         ' ShowDialog blocks until the options dialog closes, so the chart is redrawn with any
         ' changed preferences, whatever the dialog result.
         If flagregen = True Then
