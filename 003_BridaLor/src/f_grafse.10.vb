@@ -72,7 +72,6 @@ Partial Public Class f_grafse
                 End If
             Next i
             indpr = VettDatiGiorno(ik).Indicatore
-            mmipr = VettDatiGiorno(ik).IndicatoreMM
             minind = 0 : maxind = 100
             ' Fixed 0..100 scale. scalayi is value per unit of hind, so hind = 200 gives 0.5.
             scalayi = (maxind - minind) / hind
@@ -97,6 +96,7 @@ Partial Public Class f_grafse
                     VettDatiGiorno(i).IndicatoreMM = VettDatiGiorno(1).Indicatore
                 End If
             Next i
+            mmipr = VettDatiGiorno(ik).IndicatoreMM
 
             '-----------   17/01/05 (V 16 b7)
             If ParametriATT.AttivazioneTSSec And GraficoAvanzato.TSSecondarioPlot Then         'SE VISUALIZZARE TS SECONDARIO:
@@ -394,7 +394,7 @@ Partial Public Class f_grafse
                         ' %K: a close of 105 in a 90..110 window gives 75.
                         VettDatiGiorno(i).MediaM1 = 100 * (VettDatiGiorno(i).Chiusura - minimo) / (massimo - minimo)
                     Else
-                        VettDatiGiorno(i).MediaM1 = VettDatiGiorno(i - 1).Chiusura
+                        VettDatiGiorno(i).MediaM1 = VettDatiGiorno(i - 1).MediaM1
                     End If
                 Else
                     VettDatiGiorno(i).MediaM1 = 50
@@ -419,7 +419,6 @@ Partial Public Class f_grafse
                 End If
             Next i
             indpr = VettDatiGiorno(ik).Indicatore
-            mmipr = VettDatiGiorno(ik).IndicatoreMM
             minind = 0 : maxind = 100
             scalayi = (maxind - minind) / hind
             For i = 1 To numval
@@ -439,6 +438,7 @@ Partial Public Class f_grafse
                     VettDatiGiorno(i).IndicatoreMM = VettDatiGiorno(1).Indicatore
                 End If
             Next i
+            mmipr = VettDatiGiorno(ik).IndicatoreMM
 
             '-----------   17/01/05 (V 16 b7)
             If ParametriATT.AttivazioneTSSec And GraficoAvanzato.TSSecondarioPlot Then         'SE VISUALIZZARE TS SECONDARIO:
@@ -840,8 +840,13 @@ Partial Public Class f_grafse
                 ' Each 5-day sum loses one fifth and gains today's value, and is taken as a share
                 ' of the same for absolute changes. An up sum of 3, down sum of -1 and total of 4
                 ' give a = 75 and b = -25, so IndicatoreMM = 75 - 25 = 50.
-                a = (VettDatiGiorno(i - 1).BollingerB1 - VettDatiGiorno(i - 1).BollingerB1 / 5 + VettDatiGiorno(i).SMA) / (VettDatiGiorno(i - 1).PSAR - VettDatiGiorno(i - 1).PSAR / 5 + Math.Abs(VettDatiGiorno(i).Indicatore)) * 100
-                b = (VettDatiGiorno(i - 1).BollingerB2 - VettDatiGiorno(i - 1).BollingerB2 / 5 + VettDatiGiorno(i).DEMA) / (VettDatiGiorno(i - 1).PSAR - VettDatiGiorno(i - 1).PSAR / 5 + Math.Abs(VettDatiGiorno(i).Indicatore)) * 100
+                c = VettDatiGiorno(i - 1).PSAR - VettDatiGiorno(i - 1).PSAR / 5 + Math.Abs(VettDatiGiorno(i).Indicatore)
+                If c <> 0 Then
+                    a = (VettDatiGiorno(i - 1).BollingerB1 - VettDatiGiorno(i - 1).BollingerB1 / 5 + VettDatiGiorno(i).SMA) / (VettDatiGiorno(i - 1).PSAR - VettDatiGiorno(i - 1).PSAR / 5 + Math.Abs(VettDatiGiorno(i).Indicatore)) * 100
+                    b = (VettDatiGiorno(i - 1).BollingerB2 - VettDatiGiorno(i - 1).BollingerB2 / 5 + VettDatiGiorno(i).DEMA) / (VettDatiGiorno(i - 1).PSAR - VettDatiGiorno(i - 1).PSAR / 5 + Math.Abs(VettDatiGiorno(i).Indicatore)) * 100
+                Else
+                    a = 0 : b = 0
+                End If
                 VettDatiGiorno(i).IndicatoreMM = a - Math.Abs(b)
             Next i
             For i = 6 To numval
@@ -877,7 +882,7 @@ Partial Public Class f_grafse
                         ' values were already consumed above.
                         VettDatiGiorno(i).MediaM2 = 100 * (VettDatiGiorno(i).Chiusura - minimo) / (massimo - minimo)
                     Else
-                        VettDatiGiorno(i).MediaM2 = VettDatiGiorno(i - 1).Chiusura
+                        VettDatiGiorno(i).MediaM2 = VettDatiGiorno(i - 1).MediaM2
                     End If
                 Else
                     VettDatiGiorno(i).MediaM2 = 50
@@ -943,7 +948,6 @@ Partial Public Class f_grafse
             ' Fixed -100..100 scale, so scalayi = 200 / hind.
             maxind = 100 : minind = -100
             indpr = VettDatiGiorno(ik).Indicatore
-            mmipr = VettDatiGiorno(ik).IndicatoreMM
             scalayi = maxind * 2 / hind
             For i = 6 To numval
                 If i > (ParametriATT.GGMediaCMO - 1) Then
@@ -962,6 +966,7 @@ Partial Public Class f_grafse
                     VettDatiGiorno(i).IndicatoreMM = VettDatiGiorno(1).Indicatore
                 End If
             Next i
+            mmipr = VettDatiGiorno(ik).IndicatoreMM
 
             '-----------   17/01/05 (V 16 b7)
             If ParametriATT.AttivazioneTSSec And GraficoAvanzato.TSSecondarioPlot Then         'SE VISUALIZZARE TS SECONDARIO:

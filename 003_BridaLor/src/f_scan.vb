@@ -755,7 +755,7 @@ Public Class f_scan
                                                 If var_2 - var_1 <> 0 Then
                                                     v_mm1(i) = 100 * (v_chiu(i) - var_1) / (var_2 - var_1)
                                                 Else
-                                                    v_mm1(i) = v_ind(i - 1)
+                                                    v_mm1(i) = v_mm1(i - 1)
                                                 End If
                                             Else
                                                 v_mm1(i) = 50
