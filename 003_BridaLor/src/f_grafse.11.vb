@@ -376,7 +376,12 @@ Partial Public Class f_grafse
 
                 ' Deleting first lets the append-mode write below produce a file that holds only
                 ' this template.
+                Err.Clear()
                 If My.Computer.FileSystem.FileExists(nomefile) Then Kill(nomefile)
+                If Err.Number <> 0 Then
+                    MsgBox("Impossibile sovrascrivere il file modello: " & Err.Description, MsgBoxStyle.Exclamation)
+                    Exit Sub
+                End If
 
                 StrModello = ""
 
@@ -479,7 +484,12 @@ Partial Public Class f_grafse
 
                 ' The third argument True means append. After the Kill above, this writes a new
                 ' file.
+                Err.Clear()
                 My.Computer.FileSystem.WriteAllText(nomefile, StrModello, True)
+                If Err.Number <> 0 Then
+                    MsgBox("Impossibile salvare il file modello: " & Err.Description, MsgBoxStyle.Exclamation)
+                    Exit Sub
+                End If
 
                 flagregen = False
 
