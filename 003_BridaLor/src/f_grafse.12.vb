@@ -243,6 +243,7 @@ Partial Public Class f_grafse
             If Not infile.EndOfStream Then
                 GraficoAvanzato.TSVolumePlot = CBool(CInt(infile.ReadLine))
             End If
+            infile.Close()
             ' Pivot colours are not stored in the template; they always copy the three
             ' moving-average colours.
             GraficoAvanzato.PivotColore1 = GraficoAvanzato.GraficoMediaMobile1Colore
