@@ -269,9 +269,9 @@ Partial Public Class f_grafse
         If ascan <> 0 Then
             If ascan = 1 Then
                 If CType(handlerScan, f_scan).DataGridView1.CurrentCell.RowIndex <> CType(handlerScan, f_scan).DataGridView1.Rows.GetLastRow(DataGridViewElementStates.Visible) Then
-                    ' GetNextRow skips rows that are not displayed, so hidden rows are passed
+                    ' GetNextRow skips rows that are not visible, so hidden rows are passed
                     ' over.
-                    index_riga = CType(handlerScan, f_scan).DataGridView1.Rows.GetNextRow(CType(handlerScan, f_scan).DataGridView1.CurrentCell.RowIndex, DataGridViewElementStates.Displayed)
+                    index_riga = CType(handlerScan, f_scan).DataGridView1.Rows.GetNextRow(CType(handlerScan, f_scan).DataGridView1.CurrentCell.RowIndex, DataGridViewElementStates.Visible)
                     CType(handlerScan, f_scan).DataGridView1.CurrentCell = CType(handlerScan, f_scan).DataGridView1.Item(0, index_riga)
                     myrntitolo = CType(handlerScan, f_scan).DataGridView1.Item(11, CType(handlerScan, f_scan).DataGridView1.CurrentCell.RowIndex).Value
                 End If

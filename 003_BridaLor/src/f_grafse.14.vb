@@ -35,9 +35,9 @@ Partial Public Class f_grafse
             If ascan = 1 Then
                 ' Row 0 has no previous row, so the selection and myrntitolo stay as they are.
                 If CType(handlerScan, f_scan).DataGridView1.CurrentCell.RowIndex <> 0 Then
-                    ' Only this grid skips rows that are not displayed; the others simply take the
+                    ' Only this grid skips rows that are not visible; the others simply take the
                     ' row index minus 1.
-                    i = CType(handlerScan, f_scan).DataGridView1.Rows.GetPreviousRow(CType(handlerScan, f_scan).DataGridView1.CurrentCell.RowIndex, DataGridViewElementStates.Displayed)
+                    i = CType(handlerScan, f_scan).DataGridView1.Rows.GetPreviousRow(CType(handlerScan, f_scan).DataGridView1.CurrentCell.RowIndex, DataGridViewElementStates.Visible)
                     CType(handlerScan, f_scan).DataGridView1.CurrentCell = CType(handlerScan, f_scan).DataGridView1(0, i)
                     myrntitolo = CType(handlerScan, f_scan).DataGridView1.Item(11, CType(handlerScan, f_scan).DataGridView1.CurrentCell.RowIndex).Value
                 End If
@@ -190,9 +190,14 @@ Partial Public Class f_grafse
                 .Connection = DBConnessione2
                 .CommandType = CommandType.Text
                 .CommandText = cmdsql
+                Err.Clear()
                 .ExecuteNonQuery()
             End With
             cmd1 = Nothing
+            If Err.Number <> 0 Then
+                MsgBox(Err.Description, MsgBoxStyle.Critical, PGLABEL)
+                Exit Sub
+            End If
             fscegli = 0
             MsgBox("L'inserimento del Titolo corrente nel Portafoglio attivo è avvenuto con successo.", MsgBoxStyle.OkOnly)
         Else
@@ -216,9 +221,14 @@ Partial Public Class f_grafse
                     .Connection = DBConnessione2
                     .CommandType = CommandType.Text
                     .CommandText = cmdsql
+                    Err.Clear()
                     .ExecuteNonQuery()
                 End With
                 cmd1 = Nothing
+                If Err.Number <> 0 Then
+                    MsgBox(Err.Description, MsgBoxStyle.Critical, PGLABEL)
+                    Exit Sub
+                End If
                 fscegli = 0
                 MsgBox("La rimozione del Titolo corrente dal Portafoglio attivo è avvenuta con successo.", MsgBoxStyle.OkOnly)
             Else
@@ -254,7 +264,7 @@ Partial Public Class f_grafse
         ' dragtip 27 is set here; the tooltip tells the user that the next click on the chart
         ' picks the date and value.
         dragtip = 27
-        Dim tip As New ToolTip
+        Static tip As New ToolTip
         ' The delay is in milliseconds, so the balloon stays visible for one second.
         tip.AutoPopDelay = 1000
         tip.ToolTipTitle = "Nuova Operazione di Acquisto/Vendita:"
@@ -361,6 +371,7 @@ Partial Public Class f_grafse
             ElseIf filt.FilterIndex = 4 Then
                 Bmp.Save(pla, Imaging.ImageFormat.Png)
             End If
+            Bmp.Dispose()
         End If
     End Sub
 
