@@ -6,11 +6,12 @@ Imports System.Data.OleDb
 Partial Public Class f_grafse
     Inherits System.Windows.Forms.Form
 
+    Private tipAreaCorrente As ToolTip
+
 
     Private Sub ExportGrafico_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportGrafico.Click
-        ' With On Error Resume Next, any failing statement is skipped and the export carries on
-        ' with the next one.
-        On Error Resume Next
+        ' Any failing statement stops the export and the error is shown to the user.
+        On Error GoTo ErroreExport
         ' The split button keeps the last chosen action in Tag. For SLTPButton and TrendButton,
         ' ButtonClick repeats that action.
         ExportButton.Tag = 3
@@ -198,6 +199,9 @@ Partial Public Class f_grafse
             Next idatigg
             My.Computer.FileSystem.WriteAllText(fileesporta, ddd, True)
         End If
+        Exit Sub
+ErroreExport:
+        MsgBox("Errore durante l'esportazione dei dati del grafico: " & Err.Description, MsgBoxStyle.Critical, MMain.PGLABEL)
     End Sub
 
     '######################################################
@@ -265,7 +269,9 @@ Partial Public Class f_grafse
         dragtip = 21
         ' A new ToolTip is made on each call. The hint on area is only attached when the
         ' GraficoToolTip preference is on, and it hides after 1000 ms.
+        If tipAreaCorrente IsNot Nothing Then tipAreaCorrente.Dispose()
         Dim tip As New ToolTip
+        tipAreaCorrente = tip
         tip.AutoPopDelay = 1000
         tip.ToolTipTitle = "Sposta un SL o TP:"
         tip.IsBalloon = True
@@ -293,7 +299,9 @@ Partial Public Class f_grafse
             End If
         End If
         dragtip = 22
+        If tipAreaCorrente IsNot Nothing Then tipAreaCorrente.Dispose()
         Dim tip As New ToolTip
+        tipAreaCorrente = tip
         tip.AutoPopDelay = 1000
         tip.ToolTipTitle = "Attiva o disattiva un SL o TP:"
         tip.IsBalloon = True
@@ -321,7 +329,9 @@ Partial Public Class f_grafse
             End If
         End If
         dragtip = 20
+        If tipAreaCorrente IsNot Nothing Then tipAreaCorrente.Dispose()
         Dim tip As New ToolTip
+        tipAreaCorrente = tip
         tip.AutoPopDelay = 1000
         tip.ToolTipTitle = "Inserimento di un nuovo SL o TP:"
         tip.IsBalloon = True
@@ -348,7 +358,9 @@ Partial Public Class f_grafse
             End If
         End If
         dragtip = 23
+        If tipAreaCorrente IsNot Nothing Then tipAreaCorrente.Dispose()
         Dim tip As New ToolTip
+        tipAreaCorrente = tip
         tip.AutoPopDelay = 1000
         tip.ToolTipTitle = "Elimina un SL o TP:"
         tip.IsBalloon = True
@@ -359,7 +371,9 @@ Partial Public Class f_grafse
         On Error Resume Next
         ' This mode is not stored in any split-button Tag, so ButtonClick never repeats it.
         dragtip = 24
+        If tipAreaCorrente IsNot Nothing Then tipAreaCorrente.Dispose()
         Dim tip As New ToolTip
+        tipAreaCorrente = tip
         tip.AutoPopDelay = 1000
         tip.ToolTipTitle = "Seleziona una finestra temporale da ingrandire:"
         tip.IsBalloon = True
@@ -378,7 +392,9 @@ Partial Public Class f_grafse
             Exit Sub
         End If
         dragtip = 1
+        If tipAreaCorrente IsNot Nothing Then tipAreaCorrente.Dispose()
         Dim tip As New ToolTip
+        tipAreaCorrente = tip
         tip.AutoPopDelay = 1000
         tip.ToolTipTitle = "Inserimento di una Trendline Semplice:"
         tip.IsBalloon = True
@@ -448,7 +464,9 @@ Partial Public Class f_grafse
             End If
         End If
         dragtip = 15
+        If tipAreaCorrente IsNot Nothing Then tipAreaCorrente.Dispose()
         Dim tip As New ToolTip
+        tipAreaCorrente = tip
         tip.AutoPopDelay = 1000
         tip.ToolTipTitle = "Elimina una Entità:"
         tip.IsBalloon = True
