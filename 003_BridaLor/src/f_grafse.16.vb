@@ -12,6 +12,14 @@ Partial Public Class f_grafse
     '++ Dichiarazioni comuni ++
 #Region "COMMON"
 
+    ' The drawing hints share one ToolTip on the area; each call clears the previous hint.
+    Private areaHintTip As ToolTip
+    Private Function GetAreaHintTip() As ToolTip
+        If (areaHintTip Is Nothing) Then areaHintTip = New ToolTip
+        areaHintTip.RemoveAll()
+        Return areaHintTip
+    End Function
+
     '++ Trendlines Control ++
 #Region "TRENDLINES"
     ''' <summary>
@@ -71,11 +79,16 @@ Partial Public Class f_grafse
             .Connection = MMain.DBConnessione2
             .CommandType = CommandType.Text
             .CommandText = MMain.cmdsql
-            ' Under On Error Resume Next a failing command raises no message, and execution
-            ' continues to the repaint below.
+            ' Under On Error Resume Next a failing command raises no message, so Err is checked
+            ' below and the repaint is skipped on failure.
+            Err.Clear()
             .ExecuteNonQuery()
         End With
         mycm = Nothing
+        If (Err.Number <> 0) Then
+            MsgBox("Impossibile eliminare le Entità Grafiche: " & Err.Description, MsgBoxStyle.Critical, MMain.PGLABEL)
+            Exit Sub
+        End If
         ' Repaints so the deleted entities disappear at once.
         area.Refresh()
     End Sub
@@ -103,9 +116,9 @@ Partial Public Class f_grafse
         ' trendline-alarm selectors share 18, and ButCursor resets it to 0. A new tool needs an
         ' unused number.
         dragtip = 14
-        ' A new ToolTip is created on every click. AutoPopDelay is in milliseconds, so the balloon
+        ' The shared area ToolTip is reused on every click. AutoPopDelay is in milliseconds, so the balloon
         ' closes after 1 second.
-        Dim mytip As New ToolTip
+        Dim mytip As ToolTip = GetAreaHintTip()
         mytip.AutoPopDelay = 1000
         mytip.ToolTipTitle = "Inserisci una Trendline a sbalzo:"
         mytip.IsBalloon = True
@@ -125,7 +138,7 @@ Partial Public Class f_grafse
             Exit Sub
         End If
         dragtip = 7
-        Dim mytip As New ToolTip
+        Dim mytip As ToolTip = GetAreaHintTip()
         mytip.AutoPopDelay = 1000
         mytip.ToolTipTitle = "Inserisci una Trendline a doppio sbalzo:"
         mytip.IsBalloon = True
@@ -144,9 +157,9 @@ Partial Public Class f_grafse
             Exit Sub
         End If
         dragtip = 16
-        Dim mytip As New ToolTip
+        Dim mytip As ToolTip = GetAreaHintTip()
         mytip.AutoPopDelay = 1000
-        mytip.ToolTipTitle = "Inserisci una Trendline a doppio sbalzo:"
+        mytip.ToolTipTitle = "Inserisci una Trendline estesa all'infinito:"
         mytip.IsBalloon = True
         If (MMain.PreferenzeGenerali.GraficoToolTip) Then mytip.SetToolTip(area, "Cliccare il primo punto della Trendline")
     End Sub
@@ -163,7 +176,7 @@ Partial Public Class f_grafse
             Exit Sub
         End If
         dragtip = 4
-        Dim mytip As New ToolTip
+        Dim mytip As ToolTip = GetAreaHintTip()
         mytip.AutoPopDelay = 1000
         mytip.ToolTipTitle = "Inserisci una Trendline Orizzontale:"
         mytip.IsBalloon = True
@@ -182,7 +195,7 @@ Partial Public Class f_grafse
             Exit Sub
         End If
         dragtip = 8
-        Dim mytip As New ToolTip
+        Dim mytip As ToolTip = GetAreaHintTip()
         mytip.AutoPopDelay = 1000
         mytip.ToolTipTitle = "Inserisci una Trendline Orizzontale estesa all'infinito:"
         mytip.IsBalloon = True
@@ -201,7 +214,7 @@ Partial Public Class f_grafse
             Exit Sub
         End If
         dragtip = 5
-        Dim mytip As New ToolTip
+        Dim mytip As ToolTip = GetAreaHintTip()
         mytip.AutoPopDelay = 1000
         mytip.ToolTipTitle = "Inserisci una Trendline Verticale:"
         mytip.IsBalloon = True
@@ -220,7 +233,7 @@ Partial Public Class f_grafse
             Exit Sub
         End If
         dragtip = 9
-        Dim mytip As New ToolTip
+        Dim mytip As ToolTip = GetAreaHintTip()
         mytip.AutoPopDelay = 1000
         mytip.ToolTipTitle = "Inserisci una Trendline Verticale estesa all'infinito:"
         mytip.IsBalloon = True
@@ -239,7 +252,7 @@ Partial Public Class f_grafse
             Exit Sub
         End If
         dragtip = 12
-        Dim mytip As New ToolTip
+        Dim mytip As ToolTip = GetAreaHintTip()
         mytip.AutoPopDelay = 1000
         mytip.ToolTipTitle = "Inserisci due Trendline Parallele:"
         mytip.IsBalloon = True
@@ -285,7 +298,7 @@ Partial Public Class f_grafse
             Exit Sub
         End If
         dragtip = 10
-        Dim mytip As New ToolTip
+        Dim mytip As ToolTip = GetAreaHintTip()
         mytip.AutoPopDelay = 1000
         mytip.ToolTipTitle = "Inserisci Rettangolo:"
         mytip.IsBalloon = True
@@ -305,7 +318,7 @@ Partial Public Class f_grafse
             Exit Sub
         End If
         dragtip = 11
-        Dim mytip As New ToolTip
+        Dim mytip As ToolTip = GetAreaHintTip()
         mytip.AutoPopDelay = 1000
         mytip.ToolTipTitle = "Inserisci Cerchio:"
         mytip.IsBalloon = True
@@ -325,7 +338,7 @@ Partial Public Class f_grafse
             Exit Sub
         End If
         dragtip = 13
-        Dim mytip As New ToolTip
+        Dim mytip As ToolTip = GetAreaHintTip()
         mytip.AutoPopDelay = 1000
         mytip.ToolTipTitle = "Inserisci Punto di Prezzo:"
         mytip.IsBalloon = True
@@ -350,11 +363,11 @@ Partial Public Class f_grafse
         ' Clearing stesto first makes the InputBox open empty instead of showing the previous
         ' text.
         stesto = ""
-        ' Cancel or an empty entry returns an empty string. Placement mode is still entered with
-        ' that empty text.
+        ' Cancel or an empty entry returns an empty string. Placement mode is then not entered.
         stesto = InputBox("Digitare il Testo da inserire:", "Inserimento di Testo", stesto)
+        If (stesto = "") Then Exit Sub
         dragtip = 6
-        Dim mytip As New ToolTip
+        Dim mytip As ToolTip = GetAreaHintTip()
         mytip.AutoPopDelay = 1000
         mytip.ToolTipTitle = "Inserisci Testo:"
         mytip.IsBalloon = True
@@ -397,7 +410,7 @@ Partial Public Class f_grafse
             Exit Sub
         End If
         dragtip = 25
-        Dim mytip As New ToolTip
+        Dim mytip As ToolTip = GetAreaHintTip()
         mytip.AutoPopDelay = 1000
         mytip.ToolTipTitle = "Inserisci Linee di Fibonacci:"
         mytip.IsBalloon = True
@@ -417,7 +430,7 @@ Partial Public Class f_grafse
             Exit Sub
         End If
         dragtip = 26
-        Dim mytip As New ToolTip
+        Dim mytip As ToolTip = GetAreaHintTip()
         mytip.AutoPopDelay = 1000
         mytip.ToolTipTitle = "Inserisci Fan di Fibonacci:"
         mytip.IsBalloon = True
@@ -461,7 +474,7 @@ Partial Public Class f_grafse
             End If
         End If
         dragtip = 18
-        Dim mytip As New ToolTip
+        Dim mytip As ToolTip = GetAreaHintTip()
         mytip.AutoPopDelay = 1000
         mytip.ToolTipTitle = "Seleziona una Trendline per Allarme di Perforazione:"
         mytip.IsBalloon = True
@@ -494,7 +507,7 @@ Partial Public Class f_grafse
         End If
         ' Mode 17 moves or stretches an existing entity, starting from a click on its first point.
         dragtip = 17
-        Dim mytip As New ToolTip
+        Dim mytip As ToolTip = GetAreaHintTip()
         mytip.AutoPopDelay = 1000
         mytip.ToolTipTitle = "Modifica l'estensione o la posizione di una Entità:"
         mytip.IsBalloon = True
@@ -522,7 +535,7 @@ Partial Public Class f_grafse
             End If
         End If
         dragtip = 19
-        Dim mytip As New ToolTip()
+        Dim mytip As ToolTip = GetAreaHintTip()
         mytip.AutoPopDelay = 1000
         mytip.ToolTipTitle = "Modifica l'aspetto di una Entità secondo le impostazioni correnti:"
         mytip.IsBalloon = True
@@ -547,7 +560,7 @@ Partial Public Class f_grafse
         End If
 
         dragtip = 28
-        Dim mytip As New ToolTip
+        Dim mytip As ToolTip = GetAreaHintTip()
         mytip.AutoPopDelay = 1000
         mytip.ToolTipTitle = "Inserisci una Trendline Parallela ad un'altra:"
         mytip.IsBalloon = True
@@ -664,7 +677,7 @@ Partial Public Class f_grafse
             End If
         End If
         dragtip = 18
-        Dim mytip As New ToolTip()
+        Dim mytip As ToolTip = GetAreaHintTip()
         mytip.AutoPopDelay = 1000
         mytip.ToolTipTitle = "Seleziona una Trendline per Allarme di Perforazione:"
         mytip.IsBalloon = True

@@ -54,7 +54,7 @@ Partial Public Class f_grafse
         xprec = 20000
         yprec = 20000
         origyfib = 20000
-        Dim toolTip1 As New ToolTip
+        Static toolTip1 As New ToolTip
         toolTip1.AutoPopDelay = 2000
         toolTip1.ToolTipTitle = ""
         toolTip1.SetToolTip(area, "")
