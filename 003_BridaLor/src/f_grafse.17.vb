@@ -25,7 +25,7 @@ Partial Public Class f_grafse
         End If
         ' Puts the chart in delete mode; the shape is chosen by the next click on the chart area.
         dragtip = 15
-        Dim TPipEnt As New ToolTip()
+        Static TPipEnt As New ToolTip()
         TPipEnt.AutoPopDelay = 1000
         TPipEnt.ToolTipTitle = "Elimina una Entità:"
         TPipEnt.IsBalloon = True
@@ -206,7 +206,7 @@ Partial Public Class f_grafse
 
 
         Dim data1 As String
-        ' Room for 101 operations, indexes 0 to 100.
+        ' Room for 101 operations, indexes 0 to 100, grown by 100 when full.
         ReDim VettDtDEMA(100)
         ReDim VettOpeDEMA(100)
         fileportdema = ""
@@ -222,9 +222,13 @@ Partial Public Class f_grafse
             Dim nomefile As String
             nomefile = dlg.FileName
             fileportdema = nomefile
-            Dim reader As StreamReader = My.Computer.FileSystem.OpenTextFileReader(nomefile)
+            Using reader As StreamReader = My.Computer.FileSystem.OpenTextFileReader(nomefile)
             While Not reader.EndOfStream
                 data1 = reader.ReadLine
+                If NumOpeDEMA > UBound(VettDtDEMA) Then
+                    ReDim Preserve VettDtDEMA(UBound(VettDtDEMA) + 100)
+                    ReDim Preserve VettOpeDEMA(UBound(VettOpeDEMA) + 100)
+                End If
                 ' Each operation line starts with its date in the first 8 characters. Codes are 1
                 ' for a buy and 2 for a sell.
                 If (InStr(data1, "Operazione di Acquisto") <> 0) Then
@@ -261,6 +265,7 @@ Partial Public Class f_grafse
                     VettOpeDEMA(NumOpeDEMA - 1) = 2
                 End If
             End While
+            End Using
         Else
             fileportdema = ""
         End If
