@@ -56,7 +56,7 @@ Partial Public Class f_grafse
 
         ' For types other than TEXT, LORT, LVET and LABQ, this check resets data1 to the sentinel,
         ' which blocks the insert below.
-        If tipoent <> "TEXT" And tipoent <> "LORT" And tipoent <> "LVET" And tipoent <> "LABQ" And data2 = Nothing Then data1 = #1/1/1800#
+        If tipoent <> "TEXT" And tipoent <> "LORT" And tipoent <> "LVET" And tipoent <> "LABQ" And data2 = #1/1/1800# Then data1 = #1/1/1800#
 
         ' A first point outside the plot height becomes 0, and a 0 value also blocks the insert.
         ' The second and third points are clamped to minass/maxass instead.
