@@ -365,8 +365,8 @@ Partial Public Class f_grafse
     End Sub
 
     Private Sub ColorVerde_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorVerde.Click
-        ' The first argument is alpha, here 0.
-        ColorButton.ForeColor = System.Drawing.Color.FromArgb(0, 0, 255, 0)
+        ' The first argument is alpha, here 255.
+        ColorButton.ForeColor = System.Drawing.Color.FromArgb(255, 0, 255, 0)
     End Sub
 
     Private Sub ColorViola_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorViola.Click
