@@ -30,7 +30,7 @@ Partial Public Class f_grafse
         Dim myds As DataSet
         Dim mypointx, mypointy As Point
         Dim razionalex As Integer
-        Dim tmptip As New ToolTip
+        Static tmptip As New ToolTip
         Dim tmpvalore As Single
         Dim myacquisto As f_acquisto
 
@@ -123,7 +123,7 @@ Partial Public Class f_grafse
 
                     'draw tooltip subito
                     tmptip.AutoPopDelay = 1000
-                    TrendButton.ToolTipText = "Inserisci una Trendline Orizzontale:"
+                    tmptip.ToolTipTitle = "Inserisci una Trendline Orizzontale:"
                     tmptip.IsBalloon = True
                     If PreferenzeGenerali.GraficoToolTip = True Then tmptip.SetToolTip(area, "Cliccare il secondo punto della Linea Orizzontale (Proiezione)")
 
@@ -941,6 +941,7 @@ Partial Public Class f_grafse
 
                             myacquisto = New f_acquisto
                             myacquisto.ShowDialog()
+                            myacquisto.Dispose()
 
                         End If
 
