@@ -70,7 +70,7 @@ Partial Public Class f_grafse
             For k = 0 To ds.Tables(0).Rows.Count - 1
                 ' Same hit test as in ModifyEntityDB: exact day on DataP1 and ValoreP1 within 1%
                 ' of maxass - minass, with the highest RN winning among equal matches.
-                If (Data1 = ds.Tables(0).Rows(k).Item(2)) AndAlso (Math.Abs(p1y - ds.Tables(0).Rows(k).Item(3)) < ((maxass - minass) / 100)) Then
+                If (TypeOf Data1 Is Date) AndAlso (Data1 = ds.Tables(0).Rows(k).Item(2)) AndAlso (Math.Abs(p1y - ds.Tables(0).Rows(k).Item(3)) < ((maxass - minass) / 100)) Then
                     myrn = ds.Tables(0).Rows(k).Item(12)
                     Testo = ds.Tables(0).Rows(k).Item(8)
                     Exit For
@@ -164,7 +164,7 @@ Partial Public Class f_grafse
                 ' visible value range. With minass 80 and maxass 120 the tolerance is 0.4. Rows
                 ' come ordered by DataP1, then RN descending, so when several drawings qualify the
                 ' one with the highest RN is taken.
-                If (Data1 = ds.Tables(0).Rows(k).Item(2)) AndAlso (Math.Abs(p1y - ds.Tables(0).Rows(k).Item(3)) < ((maxass - minass) / 100)) Then
+                If (TypeOf Data1 Is Date) AndAlso (Data1 = ds.Tables(0).Rows(k).Item(2)) AndAlso (Math.Abs(p1y - ds.Tables(0).Rows(k).Item(3)) < ((maxass - minass) / 100)) Then
                     myrn = ds.Tables(0).Rows(k).Item(12)
                     MioTipo = ds.Tables(0).Rows(k).Item(1)
                     Exit For
