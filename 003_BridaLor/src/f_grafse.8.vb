@@ -58,7 +58,7 @@ Partial Public Class f_grafse
             If adotabella.Tables(0).Rows.Count > 0 Then
                 For riga = 0 To adotabella.Tables(0).Rows.Count - 1
                     ' Only the first anchor point (DataP1, ValoreP1) is hit-tested.
-                    If dadata = adotabella.Tables(0).Rows(riga).Item(2) Then
+                    If TypeOf dadata Is Date AndAlso TypeOf adotabella.Tables(0).Rows(riga).Item(2) Is Date AndAlso dadata = adotabella.Tables(0).Rows(riga).Item(2) Then
                         ' The tolerance is 1% of the visible price range, so a range of 100 to 200
                         ' allows 1.0.
                         If Math.Abs(p1y - adotabella.Tables(0).Rows(riga).Item(3)) < ((maxass - minass) / 100) Then
@@ -131,7 +131,7 @@ Partial Public Class f_grafse
             adoregistro.Fill(adotabella)
             If adotabella.Tables(0).Rows.Count > 0 Then
                 For riga = 0 To adotabella.Tables(0).Rows.Count - 1
-                    If dadata = adotabella.Tables(0).Rows(riga).Item(2) Then
+                    If TypeOf dadata Is Date AndAlso TypeOf adotabella.Tables(0).Rows(riga).Item(2) Is Date AndAlso dadata = adotabella.Tables(0).Rows(riga).Item(2) Then
                         If Math.Abs(p1y - adotabella.Tables(0).Rows(riga).Item(3)) < ((maxass - minass) / 100) Then
                             rntab2 = adotabella.Tables(0).Rows(riga).Item(12)
                             Exit For
