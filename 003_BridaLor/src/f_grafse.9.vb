@@ -10,9 +10,23 @@ Partial Public Class f_grafse
         On Error Resume Next
 
         Dim m As Double
-        ' A vertical segment gets m = 0, the same as a horizontal one, so neither enters any
-        ' branch and both are left unclipped.
+        ' A vertical segment gets m = 0, the same as a horizontal one, so both are clipped by
+        ' the two branches below that tell them apart by p2x - p1x.
         If p2x - p1x <> 0 Then m = (p2y - p1y) / (p2x - p1x) Else m = 0
+
+        If m = 0 And p2x - p1x <> 0 Then
+            If p1x < ogx Then p1x = ogx
+            If p1x > ogx + lgra Then p1x = ogx + lgra
+            If p2x < ogx Then p2x = ogx
+            If p2x > ogx + lgra Then p2x = ogx + lgra
+        End If
+
+        If p2x - p1x = 0 Then
+            If p1y < ogy Then p1y = ogy
+            If p1y > ogy + hgra Then p1y = ogy + hgra
+            If p2y < ogy Then p2y = ogy
+            If p2y > ogy + hgra Then p2y = ogy + hgra
+        End If
 
         If m > 0 And p2x - p1x > 0 Then
             ' Example: p1 (0,0), p2 (10,20), ogy 0 and hgra 10 give m 2, so p2 becomes (5,10).
