@@ -451,7 +451,7 @@ Public Class f_anap
 
 	Private Sub DataGridView1_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
 
-		If DataGridView1.Rows.Count <= 0 Then Exit Sub
+		If DataGridView1.Rows.Count <= 0 Or e.RowIndex < 0 Then Exit Sub
 
 		' The shared rntitolo and ascan are set before the chart form is created. FormClosed
 		' resets ascan to 0.

@@ -192,7 +192,7 @@ Public Class f_gridalarm
     ''' A double click on any column opens the same chart as the image column.
     ''' </summary>
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
-        If DataGridView1.Rows.Count > 0 Then
+        If DataGridView1.Rows.Count > 0 And e.RowIndex >= 0 Then
             rntitolo = CLng(DataGridView1.Item(9, DataGridView1.CurrentCell.RowIndex).Value)
 
             ascan = 2

@@ -88,7 +88,7 @@ Public Class f_gridgene
     ''' A double click on any cell applies the row just like the Applica column does.
     ''' </summary>
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
-        If DataGridView1.Rows.Count > 0 AndAlso DataGridView1.CurrentCell.RowIndex >= 0 Then
+        If DataGridView1.Rows.Count > 0 AndAlso DataGridView1.CurrentCell.RowIndex >= 0 AndAlso e.RowIndex >= 0 Then
             If SeiSicuro("Vuoi sovrascrivere i Parametri correnti del Titolo con quelli di questa riga ?") = 0 Then Exit Sub
 
             f_titoli.t_tsprggmm1.Text = DataGridView1(8, DataGridView1.CurrentCell.RowIndex).Value

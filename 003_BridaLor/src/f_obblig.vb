@@ -283,7 +283,7 @@ Public Class f_obblig
     End Sub
 
     Private Sub DataGridView1_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
-        If DataGridView1.Rows.Count > 0 Then
+        If DataGridView1.Rows.Count > 0 And e.RowIndex >= 0 Then
             ' rntitolo and ascan are set before f_grafse is created and shown. Keep this order.
             rntitolo = DataGridView1.Item(20, DataGridView1.CurrentCell.RowIndex).Value
             ascan = 5

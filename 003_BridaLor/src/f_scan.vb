@@ -1512,7 +1512,7 @@ Public Class f_scan
 
         Dim f_g As f_grafse
 
-        If DataGridView1.Rows.Count > 0 Then
+        If DataGridView1.Rows.Count > 0 And e.RowIndex >= 0 Then
             rntitolo = DataGridView1(11, DataGridView1.CurrentCell.RowIndex).Value
             ascan = 1
             f_g = New f_grafse

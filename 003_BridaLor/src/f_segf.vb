@@ -1015,7 +1015,7 @@ Public Class f_segf
     End Sub
 
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
-        If DataGridView1.Rows.Count > 0 Then
+        If DataGridView1.Rows.Count > 0 And e.RowIndex >= 0 Then
             ' The security comes from the row of CurrentCell, not from e.RowIndex. Each
             ' double-click opens another f_grafse window.
             rntitolo = DataGridView1(20, DataGridView1.CurrentCell.RowIndex).Value
