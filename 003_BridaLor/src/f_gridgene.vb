@@ -62,9 +62,9 @@ Public Class f_gridgene
         With sqlCmd
             .Connection = DBConnessione2
             .CommandType = CommandType.Text
-            ' This removes every DatiGenetico row of the security, including rows with TipoTSPr
-            ' other than 0 that the grid does not show.
-            .CommandText = "DELETE FROM DatiGenetico WHERE RNTitolo=" & Str(Trim(rntitolo))
+            ' This removes the DatiGenetico rows of the security with TipoTSPr=0, the ones the
+            ' grid shows.
+            .CommandText = "DELETE FROM DatiGenetico WHERE RNTitolo=" & Str(Trim(rntitolo)) & " AND TipoTSPr=0"
             .ExecuteNonQuery()
         End With
         sqlCmd = Nothing
