@@ -110,7 +110,7 @@ errore1:
         DBAdapterOper.DeleteCommand.Parameters.Add("@Operazioni.RN", OleDbType.Integer, 32, "Operazioni.RN")
 
         Dim param4 As OleDbParameter
-        param4 = DBAdapterOper.UpdateCommand.Parameters.AddWithValue("@Operazioni.RN", OleDbType.Integer)
+        param4 = DBAdapterOper.UpdateCommand.Parameters(5)
         param4.SourceColumn = "Operazioni.RN"
         param4.SourceVersion = DataRowVersion.Original
 
