@@ -32,8 +32,12 @@ fine:
 
 
     Private Sub salva_Click(sender As System.Object, e As System.EventArgs) Handles salva.Click
+        On Error GoTo fine
         fscegli = 0
         DBAdapterTmp.Update(DBResultTmp, "Titoli")
+        Exit Sub
+fine:
+        PrintMsg("Errore nel salvataggio dei record !!!")
     End Sub
 
     Private Sub titoli_Click(sender As System.Object, e As System.EventArgs) Handles titoli.Click
@@ -202,8 +206,9 @@ fine:
             drow = DataGridView1.DataSource.Select("RN = " & Trim(Str(MMain.rntitolo)))
             If drow.Length > 0 Then
                 DataGridView1.ClearSelection()
-                DataGridView1.Rows(DataGridView1.DataSource.Rows.IndexOf(drow(0))).Selected = True
-                DataGridView1.CurrentCell = DataGridView1(0, DataGridView1.DataSource.Rows.IndexOf(drow(0)))
+                Dim rigaGriglia As Integer = IndiceRigaGriglia(drow(0))
+                DataGridView1.Rows(rigaGriglia).Selected = True
+                DataGridView1.CurrentCell = DataGridView1(0, rigaGriglia)
             Else
                 ' When the RN is not in the table, the first row is selected and MMain.rntitolo is
                 ' set to its RN from column 48, so it then names a row that is shown.
@@ -214,6 +219,14 @@ fine:
             End If
         End If
     End Sub
+
+    Private Function IndiceRigaGriglia(ByVal riga As DataRow) As Integer
+        For Each gr As DataGridViewRow In DataGridView1.Rows
+            Dim drv As DataRowView = TryCast(gr.DataBoundItem, DataRowView)
+            If drv IsNot Nothing AndAlso drv.Row Is riga Then Return gr.Index
+        Next
+        Return -1
+    End Function
 
     Private Sub proprieta_Click(sender As System.Object, e As System.EventArgs) Handles proprieta.Click
         On Error GoTo fine
