@@ -75,10 +75,12 @@ Public Class f_importanag
                 MyReader.TextFieldType = FileIO.FieldType.Delimited
                 MyReader.SetDelimiters(";")
                 Dim currentRow As String()
+                Dim riga As Long
                 'Loop through all fields in the file. 
                 'If any lines are corrupt, report an error and continue parsing. 
                 While Not MyReader.EndOfData
                     Try
+                        riga = MyReader.LineNumber
                         currentRow = MyReader.ReadFields()
                         ' Any row whose trimmed first field is "Nome" is skipped as a header,
                         ' wherever it appears in the file.
@@ -166,9 +168,11 @@ Public Class f_importanag
                             End If
                         End If
                     Catch ex As Microsoft.VisualBasic.FileIO.MalformedLineException
-                        ' Only malformed lines are caught. The parser then carries on with the
-                        ' next line.
+                        ' Malformed lines and rows with bad or missing fields are caught. The
+                        ' parser then carries on with the next line.
                         MsgBox("Line " & ex.Message & "is not valid and will be skipped.")
+                    Catch ex2 As Exception When TypeOf ex2 Is InvalidCastException OrElse TypeOf ex2 Is OverflowException OrElse TypeOf ex2 Is IndexOutOfRangeException
+                        MsgBox("Line " & riga & " is not valid and will be skipped.")
                     End Try
 
                 End While
@@ -194,7 +198,7 @@ Public Class f_importanag
             .AddWithValue("@Nome", Trim(campi(0)))
             .AddWithValue("@Tipo", Trim(campi(1)))
             .AddWithValue("@Paniere", Trim(campi(2)))
-            .AddWithValue("@Ticker1", Trim(campi(3)))
+            .AddWithValue("@Ticker1", Trim(ClearNPC(campi(3))))
             .AddWithValue("@Ticker3", Trim(campi(4)))
             .AddWithValue("@TickerIsin", Trim(campi(5)))
             .AddWithValue("@TickerBloomberg", Trim(campi(6)))
