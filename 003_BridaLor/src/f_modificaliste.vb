@@ -74,10 +74,11 @@ Public Class f_modificaliste
             Exit Sub
         Else
             ' The file is written only if it already exists, so a list just deleted is never
-            ' recreated here. It is deleted and appended line by line, so an empty list leaves no
-            ' file.
+            ' recreated here. It is deleted, recreated empty and appended line by line, so an empty
+            ' list leaves an empty file.
             If My.Computer.FileSystem.FileExists(path_db & "Liste Titoli Yahoo\" & strlistacorr & ".lis") Then
                 Kill(path_db & "Liste Titoli Yahoo\" & strlistacorr & ".lis")
+                My.Computer.FileSystem.WriteAllText(path_db & "Liste Titoli Yahoo\" & strlistacorr & ".lis", "", False)
                 For ii = 0 To listtit.Items.Count - 1
                     ' Every entry is the name field padded or cut to 24 characters, a space, then
                     ' the ticker, so position 25 is that space and Trim drops it. "Eni" with
@@ -249,8 +250,8 @@ Public Class f_modificaliste
         nome = InputBox("Digita il Nome della nuova Lista:" & vbCrLf & " (massimo 20 caratteri)", _
                         "Creazione di una nuova Lista Titoli ...", "")
         If nome = "" Then Exit Sub
-        ' Cuts the last four characters, assuming ".lis" is at the end.
-        If InStr(LCase(nome), ".lis") > 0 Then nome = Mid(nome, 1, Len(nome) - 4)
+        ' Cuts the last four characters when the name ends with ".lis".
+        If LCase(Microsoft.VisualBasic.Right(nome, 4)) = ".lis" Then nome = Mid(nome, 1, Len(nome) - 4)
         If Len(nome) > 20 Then nome = Mid(nome, 1, 20)
         While bRipeti
             For ii = 0 To c_listaliste.Items.Count - 1
@@ -260,9 +261,9 @@ Public Class f_modificaliste
                                     " già presente !!!  Digitare un Nome diverso da quelli già utilizzati:", _
                                     "Inserisci il Nome", nome)
                     If nome = "" Then Exit Sub
-                    If InStr(LCase(nome), ".lis") > 0 Then nome = Mid(nome, 1, Len(nome) - 4)
+                    If LCase(Microsoft.VisualBasic.Right(nome, 4)) = ".lis" Then nome = Mid(nome, 1, Len(nome) - 4)
                     If Len(nome) > 20 Then nome = Mid(nome, 1, 20)
-                    bRipeti = True : ii = 0
+                    bRipeti = True : ii = -1
                 Else
                     bRipeti = False
                 End If
@@ -298,6 +299,8 @@ Public Class f_modificaliste
                 listtit.Items.Remove(listtit.SelectedItems(0))
                 listtit.Items.Add(streditticker)
                 flagmodifica = True
+            Else
+                listtit.SetSelected(listtit.SelectedIndices(0), False)
             End If
         Next iv
     End Sub

@@ -1325,7 +1325,7 @@ Public Class f_portafogli
         testo = InputBox("Digita il Nome della nuova Lista Yahoo:" & vbCrLf & " (massimo 20 caratteri)", "Creazione di una nuova Lista Titoli ...", l_prop.Text)
         If testo = "" Then Exit Sub
         ' A name ending in .lis loses its last four characters, so the extension is not doubled.
-        If InStr(LCase(testo), ".lis") > 0 Then testo = Mid(testo, 1, Len(testo) - 4)
+        If LCase(Microsoft.VisualBasic.Right(testo, 4)) = ".lis" Then testo = Mid(testo, 1, Len(testo) - 4)
 
         If Len(testo) > 20 Then testo = Mid(testo, 1, 20)
         ' The existing file is removed because each line below is appended.
