@@ -161,7 +161,7 @@ Public Class f_obblig
         DataGridView1.Visible = False
         ' The loop overwrites the shared rntitolo for every row, so the caller's value is saved
         ' here and restored at the end.
-        rntitlocal = rntitolo
+        Dim rntitlocal As Long = rntitolo
         If DataGridView1.RowCount >= 1 Then
             For i As Integer = 0 To DataGridView1.RowCount - 1
                 Dim anniscad As Single = 0

@@ -25,10 +25,6 @@ Public Class f_segf
     Dim v_mm3() As Single
     Dim v_sts() As Integer
     Dim sortdir As Integer
-    ''' <summary>
-    ''' Holds the caller's rntitolo while ElabGrid overwrites it row by row.
-    ''' </summary>
-    Dim rntitlocal As Long
     Dim noloadgr As Integer
 
 
@@ -252,7 +248,7 @@ Public Class f_segf
 
         ' The loop overwrites the shared rntitolo for each row. Its value is saved here and
         ' restored at the end, so the caller's current security is unchanged.
-        rntitlocal = rntitolo
+        Dim rntitlocal As Long = rntitolo
 
         l_titoli.Text = "Lista dei Titoli Selezionati:"
 
