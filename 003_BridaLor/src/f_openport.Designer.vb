@@ -87,7 +87,7 @@ Partial Class f_openport
     Me.listaport.Location = New System.Drawing.Point(7, 21)
     Me.listaport.Name = "listaport"
     Me.listaport.Size = New System.Drawing.Size(275, 368)
-    Me.listaport.Sorted = True
+    Me.listaport.Sorted = False
     Me.listaport.TabIndex = 0
     '
     'f_openport

@@ -64,8 +64,8 @@ Public Class f_openport
       numport = 0
       For Each rr In dtSet.Tables(0).Rows
         listaport.Items.Add(Trim(MMain.ChkDBNull(rr("Nome"))))
-        ' SelectedIndex looks up this array, so the self-sorting list box must keep the same order
-        ' as ORDER BY Nome.
+        ' SelectedIndex looks up this array, so the list box is not sorted and keeps the order of
+        ' ORDER BY Nome.
         vlistaport(numport) = rr("RN")
         numport = numport + 1
       Next

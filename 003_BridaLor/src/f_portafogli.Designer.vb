@@ -844,7 +844,7 @@ Partial Class f_portafogli
         Me.listaport.Margin = New System.Windows.Forms.Padding(4)
         Me.listaport.Name = "listaport"
         Me.listaport.Size = New System.Drawing.Size(267, 404)
-        Me.listaport.Sorted = True
+        Me.listaport.Sorted = False
         Me.listaport.TabIndex = 0
         '
         'Label1
