@@ -42,10 +42,9 @@ Partial Public Class f_opzioni
         PreferenzeGenerali.YahooAzioniElimina = ch_eliminatxt.CheckState
 
         PreferenzeGenerali.YahooTemporizzaCicla = ch_ciclico.CheckState
-        ' CSng throws on empty or non-numeric text, while the Val calls below give 0. When it
-        ' throws, the save stops here and every later setting keeps its previous value. The field
-        ' is read even when disabled by ch_ciclico.
-        PreferenzeGenerali.YahooTemporizzaCiclaMinuti = CSng(t_minuti.Text)
+        ' Empty or non-numeric text keeps the previous value, while the Val calls below give 0.
+        ' The field is read even when disabled by ch_ciclico.
+        If IsNumeric(t_minuti.Text) Then PreferenzeGenerali.YahooTemporizzaCiclaMinuti = CSng(t_minuti.Text)
         PreferenzeGenerali.YahooTemporizzaLimitaIntervallo = ch_lintervallo.CheckState
         PreferenzeGenerali.YahooTemporizzaLimitaIntervalloDalle = t_dahhmm.Text
         PreferenzeGenerali.YahooTemporizzaLimitaIntervalloAlle = t_ahhmm.Text
