@@ -238,6 +238,7 @@ Partial Public Class f_opzioni
             ' Loading a template replaces the whole list instead of adding to it.
             listtitbarra.Items.Clear()
             reader = My.Computer.FileSystem.OpenTextFileReader(nomelista)
+            Try
             ' The template holds one RN per line, in bar order, as written by salvalistat. An RN
             ' with no row in Titoli is dropped.
             Do While Not reader.EndOfStream
@@ -269,11 +270,13 @@ Partial Public Class f_opzioni
                     DataSet = Nothing
                     Adapter = Nothing
                     DBCmd = Nothing
-                Catch ex As Microsoft.VisualBasic.FileIO.MalformedLineException
+                Catch ex As InvalidCastException
                     MsgBox("Line " & ex.Message & "is not valid and will be skipped.")
                 End Try
             Loop
+            Finally
             reader.Close()
+            End Try
 
         End If
 
@@ -289,7 +292,7 @@ Partial Public Class f_opzioni
             If icount > 0 Then
                 ' The item is taken out and put back one place higher. Setting SelectedIndex again
                 ' keeps the same item selected, so repeated clicks keep moving it.
-                listtitbarra.Items.Remove(sel)
+                listtitbarra.Items.RemoveAt(icount)
                 listtitbarra.Items.Insert(icount - 1, sel)
                 listtitbarra.SelectedIndex = icount - 1
             End If
@@ -306,7 +309,7 @@ Partial Public Class f_opzioni
             If icount < listtitbarra.Items.Count - 1 Then
                 ' The item is taken out and put back one place lower, and reselected so repeated
                 ' clicks keep moving it.
-                listtitbarra.Items.Remove(sel)
+                listtitbarra.Items.RemoveAt(icount)
                 listtitbarra.Items.Insert(icount + 1, sel)
                 listtitbarra.SelectedIndex = icount + 1
             End If
