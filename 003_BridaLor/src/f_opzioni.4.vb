@@ -64,6 +64,7 @@ Partial Public Class f_opzioni
                 PreferenzeGenerali.LineareTitolo12 = Val(sr.ReadLine)
                 t_Titolo12.Text = GetNameTitolo(PreferenzeGenerali.LineareTitolo12)
             End If
+            sr.Close()
         End If
     End Sub
 
