@@ -236,11 +236,22 @@ Public Class f_portafogli
         l_analisip.Text = ""
     End Sub
     ''' <summary>
-    ''' Writes every field back to the row named locportcurrent. A changed t_nome renames the row.
+    ''' Writes every field back to the row named locportcurrent. A changed t_nome renames the row,
+    ''' unless another portfolio already has that name.
     ''' If no row has that name, nothing is updated.
     ''' </summary>
     Private Sub SaveCampi()
         'SANDBOX: Salva i campi inseriti
+        If UCase(Trim(locportcurrent)) <> UCase(Trim(t_nome.Text)) Then
+            cmdsql = "SELECT Count(*) FROM Portafogli WHERE Nome=%s "
+            SetParSQL(cmdsql, CheckBlankSQL(ClearPercent(Trim(t_nome.Text))))
+            Dim cmdchk As New System.Data.OleDb.OleDbCommand(cmdsql, DBConnessione2)
+            If CInt(cmdchk.ExecuteScalar()) > 0 Then
+                MsgBox("Portafoglio " & UCase(Trim(t_nome.Text)) & " già presente in Archivio. Il Nome non è stato modificato.")
+                t_nome.Text = locportcurrent
+            End If
+            cmdchk = Nothing
+        End If
         cmdsql = "UPDATE Portafogli SET Nome=%s, Gestore=%s, Tipologia=%s, Commento=%s, PercSICAV=%n, PercAzionari=%n, PercBilanciati=%n, PercFlessibili=%n, PercObbligazionari=%n, PercLiquidita=%n, Analisi=%s WHERE Nome=%s "
         ' Arguments fill the %s and %n placeholders in order, twelve of each kind in total, so a
         ' new column needs its placeholder and argument at the same position. Val reads only a
@@ -281,6 +292,7 @@ Public Class f_portafogli
     ''' </summary>
     Private Sub ButtonAttiva_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonAttiva.Click
         fscegli = 0
+        If listaport.SelectedItems.Count = 0 Then Exit Sub
         PreferenzeGenerali.GeneraleNomeUltimoPortafoglio = listaport.SelectedItem.ToString
         rnportafoglio = vlistaport(listaport.SelectedIndex)
         PreferenzeGenerali.GeneraleRNUltimoPortafoglio = rnportafoglio
@@ -320,7 +332,7 @@ Public Class f_portafogli
 
         LoadLPortafogli()
 
-        listaport.SelectedItem = 0
+        If listaport.Items.Count > 0 Then listaport.SelectedIndex = 0
 
         ' With no portfolios left, LoadTDati finds no row and clears the grid.
         LoadTDati()
@@ -922,10 +934,10 @@ Public Class f_portafogli
             If (risult >= 78.1666 And risult < 156.3332) Then
                 l_analisip.Text = "PRUDENTE"
             Else
-                If (risult >= 156.3332 And risult < 223.4998) Then
+                If (risult >= 156.3332 And risult < 234.4998) Then
                     l_analisip.Text = "EQUILIBRATO"
                 Else
-                    If (risult >= 223.4998 And risult < 312.6664) Then
+                    If (risult >= 234.4998 And risult < 312.6664) Then
                         l_analisip.Text = "DINAMICO"
                     Else
                         If (risult >= 312.6664 And risult < 390.833) Then
@@ -1114,7 +1126,7 @@ Public Class f_portafogli
                                                     'Derivati
                                                     val1 = val1 + tmpquote
                                                 Else
-                                                    If Mid(UCase(Trim(ChkDBNull(tmprowdata(1)))), 1, 5) = "MATER" Or Mid(UCase(Trim(ChkDBNull(tmprowdata(1)))), 1, 5) = "COMMOD" Then
+                                                    If Mid(UCase(Trim(ChkDBNull(tmprowdata(1)))), 1, 5) = "MATER" Or Mid(UCase(Trim(ChkDBNull(tmprowdata(1)))), 1, 6) = "COMMOD" Then
                                                         'Materie Commodities
                                                         val2 = val2 + tmpquote
                                                     Else
@@ -1251,10 +1263,10 @@ Public Class f_portafogli
             If (somma >= 78.1666 And somma < 156.3332) Then
                 l_analisi.Text = "PRUDENTE"
             Else
-                If (somma >= 156.3332 And somma < 223.4998) Then
+                If (somma >= 156.3332 And somma < 234.4998) Then
                     l_analisi.Text = "EQUILIBRATO"
                 Else
-                    If (somma >= 223.4998 And somma < 312.6664) Then
+                    If (somma >= 234.4998 And somma < 312.6664) Then
                         l_analisi.Text = "DINAMICO"
                     Else
                         If (somma >= 312.6664 And somma < 390.833) Then

@@ -24,6 +24,12 @@ Namespace Global.System.Data.OleDb
             End Using
         End Function
 
+        Public Function ExecuteScalar() As Object
+            Using c As Mono.Data.Sqlite.SqliteCommand = Prepara(Nothing)
+                Return c.ExecuteScalar()
+            End Using
+        End Function
+
         ' Every marker is "?" after the translation; parameters are bound in the order added, and
         ' those beyond the markers are left unused by SQLite. Text bound to a Date column is read as a
         ' date, as Jet reads it by the regional settings, and stored as the dates are.
