@@ -270,6 +270,15 @@ Public Class f_segf
 
                 ' Column 20 is RNTitolo from the LoadGrid query.
                 rntitolo = DataGridView1(20, r).Value
+
+                ' Clears the signal images 1 to 6 and the flags 28 to 33 before this run sets them.
+                If Not DataGridView1.Rows(r).IsNewRow Then
+                    For c As Integer = 1 To 6
+                        If TypeOf DataGridView1(c, r).Value Is System.Drawing.Image Then DirectCast(DataGridView1(c, r).Value, System.Drawing.Image).Dispose()
+                        DataGridView1(c, r).Value = Nothing
+                        DataGridView1(c + 27, r).Value = "0"
+                    Next
+                End If
                 Dim tparam As StructParamAT = ReadParTitolo(rntitolo)
 
                 ' Read Data of Minimum Date
@@ -450,7 +459,7 @@ Public Class f_segf
                     If tparam.AttivazioneTSSec Then
                         If v_ind(nbead - 1) < v_indm(nbead - 1) And v_ind(nbead) > v_indm(nbead) Then
                             If Math.Abs(v_indm(nbead)) >= 50 + (tparam.TSSecSogliaPercRSI / 100) * 50 Or Math.Abs(v_ind(nbead)) <= 50 - (tparam.TSSecSogliaPercRSI / 100) * 50 Then
-                                bm = New System.Drawing.Bitmap(My.Resources.sup2)
+                                bm = My.Resources.sup2
                                 cell = DirectCast(DataGridView1.Rows(r).Cells(1), DataGridViewImageCell)
                                 cell.Value = bm
                                 ' Column 28 gets "1" for the upward cross and "2" for the downward
@@ -461,7 +470,7 @@ Public Class f_segf
                             End If
                         ElseIf v_ind(nbead - 1) > v_indm(nbead - 1) And v_ind(nbead) < v_indm(nbead) Then
                             If Math.Abs(v_indm(nbead)) >= 50 + (tparam.TSSecSogliaPercRSI / 100) * 50 Or Math.Abs(v_ind(nbead)) <= 50 - (tparam.TSSecSogliaPercRSI / 100) * 50 Then
-                                bm = New System.Drawing.Bitmap(My.Resources.giup2)
+                                bm = My.Resources.giup2
                                 cell = DirectCast(DataGridView1.Rows(r).Cells(1), DataGridViewImageCell)
                                 cell.Value = bm
                                 DataGridView1(28, r).Value = "2"
@@ -546,14 +555,14 @@ Public Class f_segf
                             ' Example: TSSecSogliaPercROC 50 with BMax 12 requires a signal line
                             ' of at least 6 in absolute value.
                             If Math.Abs(v_indm(nbead)) >= (tparam.TSSecSogliaPercROC / 100) * BMax Then
-                                bm = New System.Drawing.Bitmap(My.Resources.sup2)
+                                bm = My.Resources.sup2
                                 cell = DirectCast(DataGridView1.Rows(r).Cells(2), DataGridViewImageCell)
                                 cell.Value = bm
                                 DataGridView1(29, r).Value = "1"
                             End If
                         ElseIf v_ind(nbead - 1) > v_indm(nbead - 1) And v_ind(nbead) < v_indm(nbead) Then
                             If Math.Abs(v_indm(nbead)) >= (tparam.TSSecSogliaPercROC / 100) * BMax Then
-                                bm = New System.Drawing.Bitmap(My.Resources.giup2)
+                                bm = My.Resources.giup2
                                 cell = DirectCast(DataGridView1.Rows(r).Cells(2), DataGridViewImageCell)
                                 cell.Value = bm
                                 DataGridView1(29, r).Value = "2"
@@ -668,14 +677,14 @@ Public Class f_segf
                         ' labels above. The other sections use strict comparisons.
                         If v_ind(nbead - 1) <= v_indm(nbead - 1) And v_ind(nbead) > v_indm(nbead) Then
                             If Math.Abs(v_indm(nbead)) >= (tparam.TSSecSogliaPercMACD / 100) * BMax Then
-                                bm = New System.Drawing.Bitmap(My.Resources.sup2)
+                                bm = My.Resources.sup2
                                 cell = DirectCast(DataGridView1.Rows(r).Cells(3), DataGridViewImageCell)
                                 cell.Value = bm
                                 DataGridView1(30, r).Value = "1"
                             End If
                         ElseIf v_ind(nbead - 1) > v_indm(nbead - 1) And v_ind(nbead) <= v_indm(nbead) Then
                             If Math.Abs(v_indm(nbead)) >= (tparam.TSSecSogliaPercMACD / 100) * BMax Then
-                                bm = New System.Drawing.Bitmap(My.Resources.giup2)
+                                bm = My.Resources.giup2
                                 cell = DirectCast(DataGridView1.Rows(r).Cells(3), DataGridViewImageCell)
                                 cell.Value = bm
                                 DataGridView1(30, r).Value = "2"
@@ -775,14 +784,14 @@ Public Class f_segf
                     If tparam.AttivazioneTSSec Then
                         If v_ind(nbead - 1) < v_indm(nbead - 1) And v_ind(nbead) > v_indm(nbead) Then
                             If Math.Abs(v_indm(nbead)) >= (tparam.TSSecSogliaPercPC / 100) * BMax Then
-                                bm = New System.Drawing.Bitmap(My.Resources.sup2)
+                                bm = My.Resources.sup2
                                 cell = DirectCast(DataGridView1.Rows(r).Cells(4), DataGridViewImageCell)
                                 cell.Value = bm
                                 DataGridView1(31, r).Value = "1"
                             End If
                         ElseIf v_ind(nbead - 1) > v_indm(nbead - 1) And v_ind(nbead) < v_indm(nbead) Then
                             If Math.Abs(v_indm(nbead)) >= (tparam.TSSecSogliaPercPC / 100) * BMax Then
-                                bm = New System.Drawing.Bitmap(My.Resources.giup2)
+                                bm = My.Resources.giup2
                                 cell = DirectCast(DataGridView1.Rows(r).Cells(4), DataGridViewImageCell)
                                 cell.Value = bm
                                 DataGridView1(31, r).Value = "2"
@@ -811,7 +820,7 @@ Public Class f_segf
                             If var3 - Pmin <> 0 Then
                                 v_mm1(idx) = 100 * (v_chiu(idx) - Pmin) / (var3 - Pmin)
                             Else
-                                v_mm1(idx) = v_ind(idx - 1)
+                                v_mm1(idx) = v_mm1(idx - 1)
                             End If
                         Else
                             v_mm1(idx) = 50
@@ -879,14 +888,14 @@ Public Class f_segf
                     If tparam.AttivazioneTSSec Then
                         If v_ind(nbead - 1) < v_indm(nbead - 1) And v_ind(nbead) > v_indm(nbead) Then
                             If Math.Abs(v_indm(nbead)) >= (tparam.TSSecSogliaPercPC / 100) * BMax Then
-                                bm = New System.Drawing.Bitmap(My.Resources.sup2)
+                                bm = My.Resources.sup2
                                 cell = DirectCast(DataGridView1.Rows(r).Cells(5), DataGridViewImageCell)
                                 cell.Value = bm
                                 DataGridView1(32, r).Value = "1"
                             End If
                         ElseIf v_ind(nbead - 1) > v_indm(nbead - 1) And v_ind(nbead) < v_indm(nbead) Then
                             If Math.Abs(v_indm(nbead)) >= (tparam.TSSecSogliaPercPC / 100) * BMax Then
-                                bm = New System.Drawing.Bitmap(My.Resources.giup2)
+                                bm = My.Resources.giup2
                                 cell = DirectCast(DataGridView1.Rows(r).Cells(5), DataGridViewImageCell)
                                 cell.Value = bm
                                 DataGridView1(32, r).Value = "2"
@@ -974,12 +983,12 @@ Public Class f_segf
                     ' *************************************************
 
                     If v_sts(nbead) = 2 Then
-                        bm = New System.Drawing.Bitmap(My.Resources.giup)
+                        bm = My.Resources.giup
                         cell = DirectCast(DataGridView1.Rows(r).Cells(6), DataGridViewImageCell)
                         cell.Value = bm
                         DataGridView1(33, r).Value = "2"
                     ElseIf v_sts(nbead) = 1 Then
-                        bm = New System.Drawing.Bitmap(My.Resources.sup)
+                        bm = My.Resources.sup
                         cell = DirectCast(DataGridView1.Rows(r).Cells(6), DataGridViewImageCell)
                         cell.Value = bm
                         DataGridView1(33, r).Value = "1"
@@ -1444,11 +1453,16 @@ Public Class f_segf
 
         ' WriteAllText is called with append True. Deleting an existing file first makes a
         ' same-day rerun replace the file instead of extending it.
+        Err.Clear()
         If My.Computer.FileSystem.FileExists(nomefileHTML) Then
             Kill(nomefileHTML)
         End If
 
         My.Computer.FileSystem.WriteAllText(nomefileHTML, testofileHTML, True)
+        If Err.Number <> 0 Then
+            MsgBox("Impossibile scrivere il file " & nomefileHTML & vbCrLf & Err.Description, MsgBoxStyle.Exclamation)
+            Err.Clear()
+        End If
 
         Cursor.Current = Cursors.Default
 
