@@ -55,7 +55,7 @@ Partial Module MMain
             For i = 0 To NumTitoliStorici - 1
 
                 If cookstr = "" Then cookstr = Trim(Str(t))
-                stdownl.listr.Items.Add(Format(Now(), "hh:mm:ss") + "  Titolo:  " + Lista2DownloadStorici(i).Descrizione + "   [" + Lista2DownloadStorici(i).Lista + "]")
+                stdownl.listr.Items.Add(Format(Now(), "HH:mm:ss") + "  Titolo:  " + Lista2DownloadStorici(i).Descrizione + "   [" + Lista2DownloadStorici(i).Lista + "]")
                 stdownl.listr.Refresh()
                 stdownl.listr.SelectedIndex = stdownl.listr.Items.Count - 1
                 frmMain.ToolStripStatusLabel.Text = "Elaborazione del Titolo: " + Lista2DownloadStorici(i).Descrizione
@@ -124,13 +124,13 @@ Partial Module MMain
             If stopaggstor <> FALSE Then
                 PrintMsg("Caricamento interrotto dall'Utente !")
                 stdownl.listr.Items.Add(" ")
-                stdownl.listr.Items.Add(Format(Now(), "hh:mm:ss") + "  Caricamento interrotto dall'Utente !")
+                stdownl.listr.Items.Add(Format(Now(), "HH:mm:ss") + "  Caricamento interrotto dall'Utente !")
                 stdownl.listr.Refresh()
                 stdownl.listr.SelectedIndex = stdownl.listr.Items.Count - 1
             Else
                 PrintMsg("Fine Elaborazione !")
                 stdownl.listr.Items.Add(" ")
-                stdownl.listr.Items.Add(Format(Now(), "hh:mm:ss") + "  Fine Elaborazione !")
+                stdownl.listr.Items.Add(Format(Now(), "HH:mm:ss") + "  Fine Elaborazione !")
                 stdownl.listr.Refresh()
                 stdownl.listr.SelectedIndex = stdownl.listr.Items.Count - 1
             End If
@@ -173,7 +173,7 @@ Partial Module MMain
 
             For i = 0 To NumTitoliStorici - 1
 
-                stdownl.listr.Items.Add(Format(Now(), "hh:mm:ss") + "  Titolo:  " + Lista2DownloadStorici(i).Descrizione + "   [" + Lista2DownloadStorici(i).Lista + "]")
+                stdownl.listr.Items.Add(Format(Now(), "HH:mm:ss") + "  Titolo:  " + Lista2DownloadStorici(i).Descrizione + "   [" + Lista2DownloadStorici(i).Lista + "]")
                 stdownl.listr.Refresh()
                 stdownl.listr.SelectedIndex = stdownl.listr.Items.Count - 1
                 frmMain.ToolStripStatusLabel.Text = "Elaborazione del Titolo: " + Lista2DownloadStorici(i).Descrizione
@@ -199,13 +199,13 @@ Partial Module MMain
             If stopaggstor <> FALSE Then
                 PrintMsg("Caricamento interrotto dall'Utente !")
                 stdownl.listr.Items.Add(" ")
-                stdownl.listr.Items.Add(Format(Now(), "hh:mm:ss") + "  Caricamento interrotto dall'Utente !")
+                stdownl.listr.Items.Add(Format(Now(), "HH:mm:ss") + "  Caricamento interrotto dall'Utente !")
                 stdownl.listr.Refresh()
                 stdownl.listr.SelectedIndex = stdownl.listr.Items.Count - 1
             Else
                 PrintMsg("Fine Elaborazione !")
                 stdownl.listr.Items.Add(" ")
-                stdownl.listr.Items.Add(Format(Now(), "hh:mm:ss") + "  Fine Elaborazione !")
+                stdownl.listr.Items.Add(Format(Now(), "HH:mm:ss") + "  Fine Elaborazione !")
                 stdownl.listr.Refresh()
                 stdownl.listr.SelectedIndex = stdownl.listr.Items.Count - 1
             End If

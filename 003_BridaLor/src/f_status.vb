@@ -13,8 +13,8 @@ Public Class f_status
     End Sub
 
     Private Sub f_status_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
-        ' "hh" is a 12-hour clock with no AM/PM, so 14:05:09 is logged as 02:05:09.
-        listr.Items.Add(Format(Now, "hh:mm:ss") & "  Inizio caricamento dati storici Yahoo ...")
+        ' "HH" is a 24-hour clock, so 14:05:09 is logged as 14:05:09.
+        listr.Items.Add(Format(Now, "HH:mm:ss") & "  Inizio caricamento dati storici Yahoo ...")
         listr.Refresh()
     End Sub
 
