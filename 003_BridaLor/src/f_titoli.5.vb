@@ -355,10 +355,11 @@ Partial Public Class f_titoli
 
         If xxw.Length > 0 Then
             DataGridView1.ClearSelection()
-            ' The row's index in the data table is used as the grid row index. This works only
-            ' while the grid shows the table's rows in their own order.
-            DataGridView1.Rows(DataGridView1.DataSource.Rows.IndexOf(xxw(0))).Selected = True
-            DataGridView1.CurrentCell = DataGridView1(0, DataGridView1.DataSource.Rows.IndexOf(xxw(0)))
+            ' The grid row bound to the found data row is looked up, so the grid's current sort
+            ' order does not matter.
+            Dim indiceGriglia As Integer = IndiceRigaGriglia(xxw(0))
+            DataGridView1.Rows(indiceGriglia).Selected = True
+            DataGridView1.CurrentCell = DataGridView1(0, indiceGriglia)
             ' The handler ignores its arguments, so it is called directly to save, clear and load
             ' the located record.
             DataGridView1_CellClick(Nothing, Nothing)
@@ -377,6 +378,14 @@ Partial Public Class f_titoli
         End If
 
     End Sub
+
+    Private Function IndiceRigaGriglia(ByVal riga As DataRow) As Integer
+        For Each r As DataGridViewRow In DataGridView1.Rows
+            Dim drv As DataRowView = TryCast(r.DataBoundItem, DataRowView)
+            If drv IsNot Nothing AndAlso drv.Row Is riga Then Return r.Index
+        Next
+        Return -1
+    End Function
 
 
 End Class
