@@ -698,6 +698,7 @@ Partial Public Class f_wizardio
                     ch_tickname.Checked = False
                 End If
             End If
+            objReader.Close()
 
         End If
     End Sub
