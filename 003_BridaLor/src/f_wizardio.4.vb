@@ -267,9 +267,9 @@ Partial Public Class f_wizardio
                             ' Every field ends with the delimiter, so the last character is cut
                             ' off: "a;b;" becomes "a;b". This holds only while the delimiter is a
                             ' single character.
-                            allcampi = allcampi & Mid(DatiCampi, 1, Len(DatiCampi) - 1) & vbCrLf
+                            allcampi = allcampi & Mid(DatiCampi, 1, Math.Max(Len(DatiCampi) - 1, 0)) & vbCrLf
                         End If
-                        allcampi = allcampi & Mid(Dati, 1, Len(Dati) - 1) & vbCrLf
+                        allcampi = allcampi & Mid(Dati, 1, Math.Max(Len(Dati) - 1, 0)) & vbCrLf
                         i = i + 1
                         ' DoEvents lets the status label repaint and the form respond during long
                         ' exports.
