@@ -96,7 +96,7 @@ Partial Public Class f_wizardio
                 Try
                     arr = MyReader.ReadFields()
                     NomeP = ""
-                    For i = 0 To arr.Length - 1
+                    For i = 0 To Math.Min(arr.Length, 11) - 1
                         arrd(i) = arr(i)
                     Next
                     ' The file information is used only for its name.
@@ -114,9 +114,10 @@ Partial Public Class f_wizardio
                     If NomeTitoloB <> NomepT Then ChiusuraB = 0
                     ' Every branch below rewrites the date into day/month/year order with slashes
                     ' and keeps the year at the width it was given. A value one character short of
-                    ' full width gets a leading "0", which assumes the first component lost its
-                    ' zero. Shorter values become "", and the row is then skipped at the store
-                    ' check. A format not listed leaves the text unchanged.
+                    ' full width gets a "0" before its first component, or before the one after a
+                    ' leading four-digit year, which assumes that component lost its zero. Shorter
+                    ' values become "", and the row is then skipped at the store check. A format not
+                    ' listed leaves the text unchanged.
                     datab = arrd(k_data)
                     'controlla formato data
                     Select Case combod.Text
@@ -178,7 +179,7 @@ Partial Public Class f_wizardio
                             End If
                         Case "yyyy/MM/dd"
                             If Len(datab) = 9 Then
-                                datab = "0" & datab
+                                datab = Mid(datab, 1, 5) & "0" & Mid(datab, 6)
                                 datab = Mid(datab, 9, 2) & "/" & Mid(datab, 6, 2) & "/" & Mid(datab, 1, 4)
                             ElseIf Len(datab) < 9 Then
                                 datab = ""
@@ -187,7 +188,7 @@ Partial Public Class f_wizardio
                             End If
                         Case "yyyy/dd/MM"
                             If Len(datab) = 9 Then
-                                datab = "0" & datab
+                                datab = Mid(datab, 1, 5) & "0" & Mid(datab, 6)
                                 datab = Mid(datab, 6, 2) & "/" & Mid(datab, 9, 2) & "/" & Mid(datab, 1, 4)
                             ElseIf Len(datab) < 9 Then
                                 datab = ""
@@ -251,7 +252,7 @@ Partial Public Class f_wizardio
                             End If
                         Case "yyyyMMdd"
                             If Len(datab) = 7 Then
-                                datab = "0" & datab
+                                datab = Mid(datab, 1, 4) & "0" & Mid(datab, 5)
                                 datab = Mid(datab, 7, 2) & "/" & Mid(datab, 5, 2) & "/" & Mid(datab, 1, 4)
                             ElseIf Len(datab) < 7 Then
                                 datab = ""
@@ -260,7 +261,7 @@ Partial Public Class f_wizardio
                             End If
                         Case "yyyyddMM"
                             If Len(datab) = 7 Then
-                                datab = "0" & datab
+                                datab = Mid(datab, 1, 4) & "0" & Mid(datab, 5)
                                 datab = Mid(datab, 5, 2) & "/" & Mid(datab, 7, 2) & "/" & Mid(datab, 1, 4)
                             ElseIf Len(datab) < 7 Then
                                 datab = ""
@@ -277,7 +278,7 @@ Partial Public Class f_wizardio
                             End If
                         Case "yyyy-MM-dd"
                             If Len(datab) = 9 Then
-                                datab = "0" & datab
+                                datab = Mid(datab, 1, 5) & "0" & Mid(datab, 6)
                                 datab = Mid(datab, 9, 2) & "/" & Mid(datab, 6, 2) & "/" & Mid(datab, 1, 4)
                             ElseIf Len(datab) < 9 Then
                                 datab = ""
