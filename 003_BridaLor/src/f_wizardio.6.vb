@@ -7,11 +7,6 @@ Partial Public Class f_wizardio
         Dim colonne As String() = New String(11) {}
         Dim filelist As String() = New String(10) {}
         Dim daFileCSV As String = "c:\Sviluppo\Progetto\Software\MicroSD\Impianto\SD10\DATA\Import\Esportazione.csv"
-        If My.Computer.FileSystem.FileExists(daFileCSV) Then
-            ' Deleting the previous export first matters because the write below appends, so the
-            ' file ends up holding only this run's rows.
-            Kill(daFileCSV)
-        End If
         Dim cont As Integer
         Dim datagrid As OleDbDataAdapter
         Dim busInsert As OleDbCommand
@@ -84,7 +79,7 @@ Partial Public Class f_wizardio
                             Try
                                 gatto = parserdellaData.ReadFields
 
-                                If Trim(gatto(0)) = "Data" Then
+                                If gatto.Length < 94 OrElse Trim(gatto(0)) = "Data" Then
                                 Else
 
                                     appoDat = Trim(gatto(0))
@@ -136,9 +131,16 @@ Partial Public Class f_wizardio
 
         Application.DoEvents()
 
-        ' Runs once after all files are read, even when the dialog is cancelled, in which case
-        ' suffo is empty.
-        My.Computer.FileSystem.WriteAllText(daFileCSV, suffo, True)
+        ' Runs once after all files are read; when the dialog is cancelled or nothing is parsed,
+        ' suffo is empty and the previous export is kept.
+        If suffo <> "" Then
+            If My.Computer.FileSystem.FileExists(daFileCSV) Then
+                ' Deleting the previous export first matters because the write below appends, so the
+                ' file ends up holding only this run's rows.
+                Kill(daFileCSV)
+            End If
+            My.Computer.FileSystem.WriteAllText(daFileCSV, suffo, True)
+        End If
 
         Application.DoEvents()
 
