@@ -48,10 +48,17 @@ Partial Public Class frmMain
         Dim obcompact As New JRO.JetEngine         ' definisce l'oggetto che effettura la compattazione
         ' Only name_db2 is compacted, into a separate file under path_db. CompactDatabase will not
         ' write over an existing target, so "new.mdb" must be absent when this runs.
+        Err.Clear()
         obcompact.CompactDatabase("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & name_db2, "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & path_db & "new.mdb;Jet OLEDB:Engine Type=4")
         ' The compacted copy goes back under the original name, so every connection string built
         ' on name_db2 keeps working without change.
-        FileCopy(path_db & "new.mdb", name_db2)
+        If Err.Number = 0 Then
+            FileCopy(path_db & "new.mdb", name_db2)
+        Else
+            MsgBox("Errore: " & Trim(Str(Err.Number)) & "  Compattazione non riuscita del Data Base " & name_db2, MsgBoxStyle.Exclamation, "Applicazione Miroto ...")
+            ' Told here, so that the checks below do not read it as a database not found.
+            Err.Clear()
+        End If
         ' Deleting the temporary file here lets the next compaction create "new.mdb" again.
         Kill(path_db & "new.mdb")
 
