@@ -90,7 +90,7 @@ Partial Class frmMain
         If PreferenzeGenerali.YahooTemporizzaLimitaFeriali And (Weekday(Now) <> vbSunday) And (Weekday(Now) <> vbSaturday) Or PreferenzeGenerali.YahooTemporizzaLimitaFeriali = 0 Then
             ' Same grouping as above. The window bounds are today's date joined to the saved time
             ' strings, and CDate parses them with the current culture.
-            If PreferenzeGenerali.YahooTemporizzaLimitaIntervallo And Now >= CDate(Format(Today, "dd/MM/yyyy") + " " + PreferenzeGenerali.YahooTemporizzaLimitaIntervalloDalle) And Now <= CDate(Format(Today, "dd/MM/yyyy") + " " + PreferenzeGenerali.YahooTemporizzaLimitaIntervalloAlle) Or PreferenzeGenerali.YahooTemporizzaLimitaIntervallo = 0 Then
+            If PreferenzeGenerali.YahooTemporizzaLimitaIntervallo And Now >= CDate(CStr(Today) + " " + PreferenzeGenerali.YahooTemporizzaLimitaIntervalloDalle) And Now <= CDate(CStr(Today) + " " + PreferenzeGenerali.YahooTemporizzaLimitaIntervalloAlle) Or PreferenzeGenerali.YahooTemporizzaLimitaIntervallo = 0 Then
                 ' The download runs once more than YahooTemporizzaCiclaMinuti minutes have passed
                 ' since oralancio. For example, with a launch at 10:00 and 15 minutes set, the
                 ' next one runs on the first tick after 10:15.

@@ -426,7 +426,7 @@ Partial Public Class frmMain
                 cmdsql = "SELECT Data, Chiusura, Differenza FROM Valori WHERE RNTitolo=%n AND Data=%d "
                 ' The date is cut to day precision, so only a Valori row for today matches. With
                 ' no row, both values stay 0 and the bar shows the "uguale" image.
-                SetParSQL(cmdsql, rn_temp, CDate(Format(Now, "dd/MM/yyyy")))
+                SetParSQL(cmdsql, rn_temp, Today)
                 cmd.CommandText = cmdsql
                 da = New OleDbDataAdapter
                 da.SelectCommand = cmd
