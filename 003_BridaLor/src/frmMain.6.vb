@@ -353,12 +353,19 @@ Partial Public Class frmMain
             ' Assigning Today sets the system date, not a local variable. Each pass then moves it
             ' one day forward from the current clock. For numg = 90 the passes test 90, 89, … 1
             ' days back, and the date ends at today before it is restored below.
+            Err.Clear()
             Today = DateAdd("d", -numg, Now)
-            For ng = 1 To numg
-                pbar1.Value = 0
-                TestTrendline()
-                Today = DateAdd("d", 1, Now)
-            Next
+            If Err.Number <> 0 Then
+                MsgBox("Impossibile modificare la data di sistema: il test sugli ultimi N. giorni non è stato eseguito.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, PGLABEL)
+            Else
+                For ng = 1 To numg
+                    pbar1.Value = 0
+                    TestTrendline()
+                    Err.Clear()
+                    Today = DateAdd("d", 1, Now)
+                    If Err.Number <> 0 Then Exit For
+                Next
+            End If
         End If
         ' The system date is restored to the value saved before the loop. Only the date part is
         ' applied when assigning to Today.

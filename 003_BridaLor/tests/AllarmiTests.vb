@@ -139,12 +139,13 @@ Public Class AllarmiTests
                                 End Sub
         giorni.Start()
 
-        Messaggi(Sub() f.TestDegliAllarmiDiPerforazioneTrendlineToolStripMenuItem.PerformClick(), DialogResult.No)
+        Dim testi As List(Of String) = Messaggi(Sub() f.TestDegliAllarmiDiPerforazioneTrendlineToolStripMenuItem.PerformClick(), DialogResult.No)
         giorni.Stop()
-        ' Mono's VB runtime refuses to set the system date (Today = throws and is skipped): the
-        ' three passes all test today's closes, so only today's break is found.
+        ' Mono's VB runtime refuses to set the system date (Today = throws): the user is told, and
+        ' no pass tests today's closes in place of the days back.
         Assert.Equal(oggi, Today)
-        Assert.Equal({"Cross-Up DELTA 7"}, Scattati())
+        Assert.Contains("Impossibile modificare la data di sistema: il test sugli ultimi N. giorni non è stato eseguito.", testi)
+        Assert.Empty(Scattati())
     End Sub
 
     <Fact>
