@@ -61,6 +61,7 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
+        On Error GoTo ErroreCaricamento
         Dim psi As New System.Diagnostics.ProcessStartInfo(Mid(PreferenzeGenerali.MetastockCartellaPrincipale, 1, Len(PreferenzeGenerali.MetastockCartellaPrincipale) - 3) & "\WINBORSA.EXE")
         psi.WindowStyle = ProcessWindowStyle.Normal
         ' This drops only two characters, so the working directory keeps the trailing separator
@@ -164,11 +165,21 @@ Partial Public Class frmMain
             End If
 
             fscegli = False
-            ' This pairs with CursorOff above. Both are reached only when the main folder is set.
+            ' This pairs with CursorOff above.
             CursorOn()
 
         End If
 
+        Exit Sub
+ErroreCaricamento:
+        Interrompi.Visible = False
+        stopaggstor = False
+        pbar1.Value = 0
+        fscegli = False
+        ' CursorOn rewrites the status bar, so it runs before the failure is written there.
+        CursorOn()
+        ToolStripStatusLabel.Text = "Caricamento della Base Dati Metastock non completato."
+        MsgBox("Errore durante l'aggiornamento o il caricamento della Base Dati Metastock: " & Err.Description, MsgBoxStyle.Exclamation)
     End Sub
 
     Private Sub ToolStripMenuItem13_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem13.Click
