@@ -136,7 +136,7 @@ Public Class YahooTests
             y.Giorno("UCG.MI", Today.AddDays(-1), 30.5, 31, 30, 30.8, 500)
             Dim testi As List(Of String) = Messaggi(Sub() f.EODDownload.PerformClick())
             Assert.StartsWith("In questo download", testi(0))
-            Assert.Equal(Enumerable.Repeat("Fine Download file CSV YahooEOD", 3), testi.Skip(1))
+            Assert.Equal({"Fine Download file CSV YahooEOD"}, testi.Skip(1))
             ' The last three days only; the day already stored is updated, not doubled.
             Assert.Equal({New Object() {Today.AddDays(-5), 0.0, 0.0, 0.0, 3.0, 0.0, 0.0}, New Object() {Today.AddDays(-2), 3.1, 3.2, 3.0, 3.15, 1000.0, 5.0}, New Object() {Today.AddDays(-1), 3.15, 3.3, 3.1, 3.3, 2000.0, 4.7619}}, Valori("ISP.MI"))
             Assert.Equal({New Object() {Today.AddDays(-1), 30.5, 31.0, 30.0, 30.8, 500.0, 0.0}}, Valori("UCG.MI"))
