@@ -38,4 +38,21 @@ Public Class GriglieTests
         Assert.Equal({"20/03/2024", "12", "9.091", "0", CStr(rntitolo)}, v.Rows(2).ItemArray.Select(Function(x) If(TypeOf x Is Date, Format(x, "dd/MM/yyyy"), CStr(Math.Round(CDbl(x), 3)))))
     End Sub
 
+    <Fact>
+    Public Sub NellaGrigliaDeiPrezziUnaChiusuraCambiataRifaLaDifferenzaDellaRigaSeguente()
+        Avvia()
+        Esegui("INSERT INTO Titoli (Nome) VALUES ('Acme')")
+        rntitolo = CInt(Leggi("SELECT RN FROM Titoli").Rows(0)(0))
+        Esegui("INSERT INTO Valori (RNTitolo, Data, Chiusura, Differenza) VALUES (?, ?, 10, 0)", rntitolo, New Date(2024, 3, 14))
+        Esegui("INSERT INTO Valori (RNTitolo, Data, Chiusura, Differenza) VALUES (?, ?, 11, 10)", rntitolo, New Date(2024, 3, 15))
+        Dim f As f_griddati = Forms.f_griddati
+        f.Show()
+        Dim g As DataGridView = f.DataGridView1
+        Scrivi(g, 1, 0, "8")
+        g.CurrentCell = g(0, 1)
+        f.salva.PerformClick()
+        f.Close()
+        Assert.Equal({37.5}, Leggi("SELECT Differenza FROM Valori WHERE Data=#03/15/2024#").Rows.Cast(Of DataRow).Select(Function(r) Math.Round(CDbl(r(0)), 3)))
+    End Sub
+
 End Class
