@@ -23,6 +23,15 @@ Public Class JetTests
     End Sub
 
     <Fact>
+    Public Sub SetParSQLScriveITestiConBarraECifreComeSono()
+        Avvia()
+        Dim sql As String = "INSERT INTO Titoli (Nome, FileMetastock) VALUES (%s, %s)"
+        Assert.True(SetParSQL(sql, "Fondo 1\100", "D:\Borsa\2024\F1.dat"))
+        Esegui(sql)
+        Assert.Equal({"Fondo 1\100", "D:\Borsa\2024\F1.dat"}, Leggi("SELECT Nome, FileMetastock FROM Titoli").Rows(0).ItemArray)
+    End Sub
+
+    <Fact>
     Public Sub TopParametriPerPosizioneENomiDoppiDiColonna()
         Avvia()
         For Each n As String In {"Gamma", "Alfa", "Beta"}
