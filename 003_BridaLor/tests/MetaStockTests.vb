@@ -183,6 +183,32 @@ Public Class MetaStockTests
     End Sub
 
     <Fact>
+    Public Sub IlTickerMetastockSceltoDallArchivioTitoliNonImportaNulla()
+        Dim d As String = Avvia()
+        CartellaMaster(d & "/MS/BD/ETF", Tre, 20, 21)
+        Preferenze(d & "/MS/BD")
+        Esegui("INSERT INTO Titoli (Nome, Tipo, Paniere) VALUES ('Beta', 'TITOLI', 'FTSE MIB')")
+        Dim f As f_titoli = Forms.f_titoli
+        f.Show()
+        Dim c As Control = f.cercatickerms.Parent
+        Do Until TypeOf c Is TabPage
+            c = c.Parent
+        Loop
+        CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
+        Dialoghi(Sub() f.cercatickerms.PerformClick(),
+                 Sub(w)
+                     Dim v As ExplorerStyleViewer = TryCast(w, ExplorerStyleViewer)
+                     If v Is Nothing Then Return
+                     v.ListaCartelle.SelectedItem = "ETF"
+                     Controlli(v).OfType(Of FileListView).Single().Items(0).Selected = True
+                     v.OK_Button.PerformClick()
+                 End Sub)
+        Assert.Equal("ETFA", f.t_ticker1.Text)
+        Assert.Equal({"Beta"}, Righe("SELECT Nome FROM Titoli"))
+        Assert.Empty(Righe("SELECT RN FROM Valori"))
+    End Sub
+
+    <Fact>
     Public Sub IlWizardImportaDaUnaCartellaMetastockITitoliScelti()
         Dim d As String = Avvia()
         CartellaMaster(d & "/MS/FONDI", Tre, 20, 21, 22)
