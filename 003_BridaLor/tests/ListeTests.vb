@@ -173,6 +173,19 @@ Public Class ListeTests
     End Sub
 
     <Fact>
+    Public Sub AnnullataLaSceltaDelTitoloNonSiEliminaNulla()
+        Avvia()
+        Archivio({"Enel", "AZIONI", "FTSE MIB", "ENEL.MI"}, {"Eni", "AZIONI", "FTSE MIB", "ENI.MI"})
+        Forms.frmMain.Show()
+        Forms.frmMain.FunzioniAvanzateDiEliminazioneDeiTitoliToolStripMenuItem.PerformClick()
+        Dim f As f_elimina = Forms.f_elimina
+        f.r_titolo.Checked = True
+        Messaggi(Sub() Dialoghi(Sub() f.eseguicancellazione.PerformClick(), Sub(w) CType(w, f_scegli).Cancel_Button.PerformClick()), DialogResult.Yes)
+        Assert.Equal({"Enel", "Eni"}, Righe("SELECT Nome FROM Titoli ORDER BY RN"))
+        Assert.Equal(8, Leggi("SELECT RN FROM Valori").Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub OgniVoceDiMenuEliminaLeSueRigheDiTuttiITitoli()
         Avvia()
         Archivio({"Enel", "AZIONI", "FTSE MIB", "ENEL.MI"}, {"Eni", "AZIONI", "FTSE MIB", "ENI.MI"})
