@@ -299,6 +299,16 @@ Public Class PortafogliTests
     End Sub
 
     <Fact>
+    Public Sub LaVenditaDiTutteLeQuoteFrazionarieChiudeLAcquisto()
+        Avvia()
+        Titoli({"Fondo", "FONDI", "", "", ""})
+        Operazione(1, 1, 10.1, 11, #11/15/2024#)
+        Assert.Empty(Vendi(1, "10.1"))
+        Dim r As DataRow = Leggi("SELECT RNOperazione, Quote FROM Operazioni WHERE RN=1").Rows(0)
+        Assert.Equal({2.0F, 10.1F}, {CSng(r(0)), CSng(r(1))})
+    End Sub
+
+    <Fact>
     Public Sub LaGrigliaOperazioniModificaMostraTutteEdEliminaQuelleDelPortafoglio()
         Avvia()
         Titoli({"ENI", "TITOLI", "", "", ""})
@@ -354,6 +364,22 @@ Public Class PortafogliTests
             Assert.Equal({{1000.0, 10, 100, 1100, 10, 50}(c - 6), {1000.0, 20, 200, 1200, 20, 100}(c - 6)}, Celle(g, c).Select(Function(x) Math.Round(CDbl(x), 2)))
         Next
         Assert.Equal({"2,000.000", "30.000", "300.000", "2,300.000", "15.00", "75.00"}, {f.t_importo.Text, f.t_quote.Text, f.t_margine.Text, f.t_capitale.Text, f.t_perctot.Text, f.t_percann.Text})
+    End Sub
+
+    <Fact>
+    Public Sub UnAcquistoNelGiornoDellUltimaChiusuraNonEscludeQuelliSeguenti()
+        Avvia()
+        Titoli({"Alfa SpA", "TITOLI", "FTSE MIB", "", ""})
+        Esegui("INSERT INTO Portafogli (Nome) VALUES ('Uno')")
+        Chiusura(1, #3/14/2024#, 110)
+        Operazione(1, 1, 10, 100, #3/14/2024#)
+        Operazione(1, 1, 5, 100, #3/18/2024#)
+        rnportafoglio = 2
+        Dim f As New f_anap
+        f.Show()
+        Dialoghi(Sub() f.scegli.PerformClick(), Sub(w) Scegli(w, "Uno"))
+        ' Amount, units and capital at the close of 14/3 count both purchases.
+        Assert.Equal({1500.0, 15, 1650}, {6, 7, 9}.Select(Function(c) Math.Round(CDbl(f.DataGridView1(c, 0).Value), 2)))
     End Sub
 
     <Fact>
