@@ -221,6 +221,21 @@ Public Class GraficoTests
     End Sub
 
     <Fact>
+    Public Sub UnaCancellazioneCliccataFuoriDalleBarreNonToccaLeEntita()
+        Avvia()
+        Dim g As f_grafse = Apri(Titolo("Alfa", 200))
+        Immagine(g)
+        Dim n As Integer = CInt(Campo(g, "numval"))
+        g.PuntoPrezzo.PerformClick()
+        Clic(g, X(g, n - 50), Y(g, 10.5))
+        ' A click at the same price but left of the first visible bar hits no entity.
+        g.EraseEntity.PerformClick()
+        Clic(g, X(g, n - CInt(Campo(g, "numval2"))) - 2, Y(g, 10.5))
+        Assert.Equal(1, Leggi("SELECT * FROM ElementiGrafici WHERE Tipo='LABQ'").Rows.Count)
+        g.Close()
+    End Sub
+
+    <Fact>
     Public Sub StopLossETakeProfitSiInserisconoSpengonoSpostanoECancellanoSulGrafico()
         Avvia()
         Dim rn As Integer = Titolo("Alfa", 200)
