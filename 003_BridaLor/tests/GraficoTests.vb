@@ -556,6 +556,23 @@ Public Class GraficoTests
     End Sub
 
     <Fact>
+    Public Sub UnPortafoglioDemaDiPiuDiCentoOperazioniSiCaricaTutto()
+        Dim d As String = Avvia()
+        LicDEMA = -1
+        Dim g As f_grafse = Apri(Titolo("Alfa", 200))
+        Immagine(g)
+        Dim v() As DatiGiorno = Barre(g)
+        Dim n As Integer = CInt(Campo(g, "numval"))
+        ' 120 operations on the last 120 bars, a buy and a sell in turn: the last one a sell today.
+        File.WriteAllLines(Path.Combine(d, "Export", "Ascii", "alfa.dem"), Enumerable.Range(0, 120).Select(Function(k) Format(CDate(v(n - 119 + k).Data), "dd/MM/yy") & If(k Mod 2 = 0, "  ----- Operazione di Acquisto Superamento DEMA -----", "  ----- Operazione di Vendita Stop Loss -----")))
+        Dialoghi(Sub() g.ApriPortDEMA.PerformClick(), Sub(f) Conferma(f, "alfa.dem"))
+        g.VisualDEMA.PerformClick()
+        Dim b As Bitmap = Immagine(g)
+        Assert.True(Colonna(b, X(g, n), Y(g, v(n).Massimo) - 25, Y(g, v(n).Massimo), Color.FromArgb(PreferenzeGenerali.GraficoTitoli.OperazioniSellColore)))
+        g.Close()
+    End Sub
+
+    <Fact>
     Public Sub UnTitoloLegatoAMetastockPrendeIPrezziDalFileEIPiuRecentiDalDatabase()
         Dim d As String = Avvia()
         ' F1.dat: 150 days up to yesterday, 28-byte records of MBF singles (date as yyymmdd).
