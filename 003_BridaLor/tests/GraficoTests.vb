@@ -402,6 +402,40 @@ Public Class GraficoTests
     End Sub
 
     <Fact>
+    Public Sub StocasticoECmoRestanoNellaLoroScalaQuandoIPrezziSiFermano()
+        Avvia()
+        Esegui("INSERT INTO Titoli (Nome, Tipo, Paniere, GGBaseStocastico, GGMediaStocastico, GGBaseCMO, GGMediaCMO, Aux1) VALUES ('Ferma', 'Azioni', 'Prova', 14, 3, 4, 3, '')")
+        ' Closes that rise by one a day up to 200, then stand still at 200 for the last 40 days.
+        For i As Integer = 0 To 139
+            Dim c As Double = Math.Min(100 + i, 200)
+            Esegui("INSERT INTO Valori (RNTitolo, Data, Apertura, Minimo, Massimo, Chiusura, Volume) VALUES (1, ?, ?, ?, ?, ?, 1000)", Today.AddDays(i - 139), c, c, c, c)
+        Next
+        Dim g As f_grafse = Apri(1)
+        ' The close on top of a still window keeps the stochastic at the top of 0..100.
+        g.combo1.Text = "Stocastico"
+        Immagine(g)
+        Dim n As Integer = CInt(Campo(g, "numval"))
+        Assert.Equal(100, Barre(g)(n).Indicatore, 3)
+        g.combo1.Text = "CMO Comp.Mom."
+        Immagine(g)
+        Assert.False(Single.IsNaN(Barre(g)(n).Indicatore))
+        Assert.InRange(Barre(g)(n).Indicatore, -100, 100)
+        g.Close()
+    End Sub
+
+    <Fact>
+    Public Sub QuindiciAnniInAvantiTengonoQuindiciAnni()
+        Avvia()
+        Dim g As f_grafse = Apri(Titolo("Alfa", 100))
+        g.combo2.Text = "15 Anni"
+        Dim fine As Date = g.t_data2.Value.Date
+        g.ZIndietro.PerformClick()
+        g.ZAvanti.PerformClick()
+        Assert.Equal({fine, fine.AddYears(-15)}, {g.t_data2.Value.Date, g.t_data1.Value.Date})
+        g.Close()
+    End Sub
+
+    <Fact>
     Public Sub ZoomPanERotellaSpostanoIlPeriodo()
         Avvia()
         Dim rn As Integer = Titolo("Alfa", 300)
