@@ -233,6 +233,29 @@ Public Class TitoliTests
     End Sub
 
     <Fact>
+    Public Sub LAnagraficaMirotoDataClientSaltaLaRigaSenzaLottoEProsegue()
+        Dim d As String = Avvia()
+        Esegui("INSERT INTO Titoli (Nome, Ticker1) VALUES ('Enel', 'ENEL.MI')")
+        File.WriteAllLines(Path.Combine(d, "Import", "anagrafica.csv"), {
+            "Eni SpA;TITOLI;FTSE MIB;ENI.MI;ENI.MI;IT0003132476;ENI IM;EUR;MTA;Eni;01/01/2100;;0;0;A;ITA",
+            "BTP 2030;OBBLIGAZIONI;BTP;BTP30;BTP30.MI;IT0005383309;BTPS;EUR;MOT;Tesoro;31/12/2030;1000;1.35;3.2;BBB;ITA"})
+        rntitolo = 1
+        Dim f As f_titoli = Forms.f_titoli
+        f.Show()
+        Dim testi As List(Of String) = Messaggi(Sub() Dialoghi(Sub() f.importanagrafica.PerformClick(), Sub(w)
+                                                                                                          If TypeOf w Is f_importanag Then
+                                                                                                              CType(w, f_importanag).importanagrafica.PerformClick()
+                                                                                                          Else
+                                                                                                              ScegliFile(w, "anagrafica.csv")
+                                                                                                          End If
+                                                                                                      End Sub))
+        ' The line with no lot size is told and skipped; the next one is still imported.
+        Assert.Equal({"Line 1 is not valid and will be skipped."}, testi)
+        f.Close()
+        Assert.Equal({"Enel", "BTP 2030"}, Leggi("SELECT Nome FROM Titoli ORDER BY RN").Rows.Cast(Of DataRow).Select(Function(r) r(0)).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub LAnagraficaFidaImportaUnaVoltaIPanieriScelti()
         Dim d As String = Avvia()
         Esegui("INSERT INTO Titoli (Nome, Tipo, Paniere) VALUES ('Beta', 'TITOLI', 'FTSE MIB')")
