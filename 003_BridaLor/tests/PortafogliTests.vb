@@ -79,6 +79,18 @@ Public Class PortafogliTests
     End Sub
 
     <Fact>
+    Public Sub ApriUnPortafoglioConLoSpazioInTestaAlNomeAttivaIlSuo()
+        Avvia()
+        ' The name is shown trimmed, but Jet orders it by its leading space.
+        Esegui("INSERT INTO Portafogli (Nome) VALUES (' Zeta')")
+        Esegui("INSERT INTO Portafogli (Nome) VALUES ('Alfa')")
+        Dim f As f_openport = Forms.f_openport
+        f.Show()
+        Scegli(f, "Alfa")
+        Assert.Equal(2, rnportafoglio)
+    End Sub
+
+    <Fact>
     Public Sub LArchivioCreaRinominaEliminaPortafogliDaiNomiUnici()
         Avvia()
         Dim f As f_portafogli = Forms.f_portafogli
@@ -149,6 +161,23 @@ Public Class PortafogliTests
         Assert.Equal({Drawing.Color.Blue, Drawing.Color.Red}, {f.t_percazionaria.ForeColor, f.t_percobbligazionaria.ForeColor})
         ' 60*4.69 + 20*2.44 + 20*0.58 = 341.8 against the target 50*4.69 + 50*0.58 = 263.5.
         Assert.Equal({"AGGRESSIVO", "DINAMICO"}, {f.l_analisi.Text, f.l_analisip.Text})
+    End Sub
+
+    <Fact>
+    Public Sub UnPortafoglioAl41PercentoDiAzionarioEEquilibratoESiSalvaCosi()
+        Avvia()
+        Titoli({"ENI", "TITOLI", "", "", ""}, {"Bond", "ETF", "", "Obbligazionario", ""})
+        Esegui("INSERT INTO Portafogli (Nome, PercAzionari, PercObbligazionari) VALUES ('Alfa', 41, 59)")
+        For Each t As Integer() In {New Integer() {1, 41}, New Integer() {2, 59}}
+            Operazione(1, t(0), t(1), 1, #1/2/2024#)
+            Chiusura(t(0), #1/2/2024#, 1)
+        Next
+        Dim f As f_portafogli = Forms.f_portafogli
+        f.Show()
+        ' 41*4.69 + 59*0.58 = 226.51, both for the target and for the holdings.
+        Assert.Equal({"EQUILIBRATO", "EQUILIBRATO"}, {f.l_analisi.Text, f.l_analisip.Text})
+        f.ButtonChiudi.PerformClick()
+        Assert.Equal({"EQUILIBRATO"}, Colonna("SELECT Analisi FROM Portafogli"))
     End Sub
 
     ' The six target percentages that the generator gives to the archive.
