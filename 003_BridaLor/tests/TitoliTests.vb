@@ -172,6 +172,24 @@ Public Class TitoliTests
     End Sub
 
     <Fact>
+    Public Sub LaRicercaApreIlTitoloSceltoAncheColleRigheRiordinate()
+        Avvia()
+        For Each nome As String In {"Alfa", "Beta", "Gamma"}
+            Esegui("INSERT INTO Titoli (Nome, Ticker3) VALUES (?, ?)", nome, nome & ".MI")
+        Next
+        rntitolo = 2
+        Dim f As f_titoli = Forms.f_titoli
+        f.Show()
+        ' The user sorts the list by name from Z to A, as a click on its header does, then looks for Alfa.
+        f.DataGridView1.Sort(f.DataGridView1.Columns(0), System.ComponentModel.ListSortDirection.Descending)
+        Dialoghi(Sub() f.cercatit.PerformClick(), Sub(w)
+                                                     CType(w, f_scegli).t_cercaticker.Text = "alfa.mi"
+                                                     CType(w, f_scegli).cercaticker.PerformClick()
+                                                 End Sub)
+        Assert.Equal({"Alfa", "Alfa"}, {f.t_nome.Text, f.DataGridView1.CurrentRow.Cells(0).Value})
+    End Sub
+
+    <Fact>
     Public Sub LeProprietaScelteSiApplicanoAiTitoliDelPaniere()
         Avvia()
         Esegui("INSERT INTO Titoli (Nome, Tipo, Paniere) VALUES ('Enel', 'TITOLI', 'FTSE MIB')")
