@@ -80,6 +80,19 @@ Public Class DatiTests
     End Sub
 
     <Fact>
+    Public Sub UnaCompattazioneNonRiuscitaNonRiportaIndietroIDati()
+        Dim d As String = Avvia()
+        Dim m As frmMain = Principale()
+        ' A copy left over from an earlier compaction, older than the security added below.
+        File.Copy(Path.Combine(d, "MomDatiVT.mdb"), Path.Combine(d, "new.mdb"))
+        Esegui("INSERT INTO Titoli (Nome) VALUES ('Enel')")
+        Dim testi As List(Of String) = Messaggi(Sub() m.CompattaIlDatabaseCorrenteToolStripMenuItem.PerformClick())
+        m.timer1.Stop()
+        Assert.Contains("Compattazione non riuscita", testi.Single())
+        Assert.Equal("Enel", Leggi("SELECT Nome FROM Titoli").Rows(0)(0))
+    End Sub
+
+    <Fact>
     Public Sub IlBackupInUnoZipSiRipristina()
         Dim d As String = Avvia()
         Dim m As frmMain = Principale()
