@@ -261,6 +261,22 @@ Public Class MetaStockTests
     End Sub
 
     <Fact>
+    Public Sub IlWizardImportaLeDateConAnnoInTestaEMeseDiUnaCifra()
+        Dim d As String = Avvia()
+        File.WriteAllText(d & "/Import/eni.csv", "ENI,D,2026/1/15,00:00,14.1,14.5,13.9,14.2,120000,0,Eni Spa" & vbCrLf)
+        Dim frmMain As frmMain = Forms.frmMain
+        frmMain.Show()
+        frmMain.Wizard.PerformClick()
+        Dim w As f_wizardio = Forms.f_wizardio
+        w.opti1b.PerformClick()
+        w.c_estensione.SelectedIndex = 1
+        w.ch_test.Checked = False
+        w.combod.SelectedItem = "yyyy/MM/dd"
+        Assert.Empty(Messaggi(Sub() Dialoghi(Sub() w.importa.PerformClick(), Sub(f) Conferma(f, "eni.csv"))))
+        Assert.Equal({"15/01/2026 00:00:00"}, Righe("SELECT Data FROM Valori"))
+    End Sub
+
+    <Fact>
     Public Sub IlWizardEsportaIlPaniereSuFileAscii()
         Dim d As String = Avvia()
         Esegui("INSERT INTO Titoli (Nome, Paniere, Ticker1) VALUES ('Lux Uno', 'Lusso', 'LUX1'), ('Lux Due', 'Lusso', 'LUX2'), ('Altro', 'Banche', 'BNK')")
