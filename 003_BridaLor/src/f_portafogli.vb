@@ -34,7 +34,7 @@ Public Class f_portafogli
     ''' Saves the shown portfolio whenever the window closes, including through the title bar.
     ''' </summary>
     Private Sub f_portafogli_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        'SANDBOX: Salva archivio
+        'Salva archivio
         SaveCampi()
     End Sub
 
@@ -241,7 +241,7 @@ Public Class f_portafogli
     ''' If no row has that name, nothing is updated.
     ''' </summary>
     Private Sub SaveCampi()
-        'SANDBOX: Salva i campi inseriti
+        'Salva i campi inseriti
         If UCase(Trim(locportcurrent)) <> UCase(Trim(t_nome.Text)) Then
             cmdsql = "SELECT Count(*) FROM Portafogli WHERE Nome=%s "
             SetParSQL(cmdsql, CheckBlankSQL(ClearPercent(Trim(t_nome.Text))))
@@ -807,7 +807,7 @@ Public Class f_portafogli
     ''' After the allocation generator closes, both target and current ratings are recomputed.
     ''' </summary>
     Private Sub ButtonGeneraAsset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonGeneraAsset.Click
-        'SANDBOX: Visualizza Form per la generazione di un Asset Allocation adeguato
+        'Visualizza Form per la generazione di un Asset Allocation adeguato
         Dim f_contr As New f_genass
         f_contr.ShowDialog()
         AnalisiAssetPrevisto()
@@ -820,7 +820,7 @@ Public Class f_portafogli
     ''' reruns the target analysis through TextChanged.
     ''' </summary>
     Private Sub ButtonCaricaAsset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCaricaAsset.Click
-        'SANDBOX: Carica Asset Allocation da un Modello salvato
+        'Carica Asset Allocation da un Modello salvato
         Dim titolofile As String
 
         Dim dlg As New OpenFileDialog
@@ -849,7 +849,7 @@ Public Class f_portafogli
     ''' them.
     ''' </summary>
     Private Sub ButtonSalvaAsset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSalvaAsset.Click
-        'SANDBOX: Salva Asset Allocation corrente su di un Modello
+        'Salva Asset Allocation corrente su di un Modello
         Dim titolofile As String
         Dim contenutofile As String
 
@@ -1315,7 +1315,7 @@ Public Class f_portafogli
     ''' order. It then refreshes the main window's list of such files.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        'SANDBOX: Esporta Lista Titoli in un file Lis() compatibile con Yahoo Quote Manager
+        'Esporta Lista Titoli in un file Lis() compatibile con Yahoo Quote Manager
 
         Dim testo As String
         Dim riga As String
