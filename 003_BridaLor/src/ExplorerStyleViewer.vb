@@ -853,10 +853,10 @@ Public Class ExplorerStyleViewer
         lvaa1 = Nothing
         lvaa2 = "https://www.guida-software.example/guida-online/apertura-titolo-direttamente-da-winborsa-mdc"
         lvaa3 = Nothing
-        ' The working folder is the root of the drive the program runs from. The last argument, 1,
+        ' The working folder is the root of the drive the program runs from. The last argument, SW_SHOWNORMAL,
         ' asks for a normally shown window.
         lvaa4 = Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\"
-        ShellExecute(lvaanum, lvaa1, lvaa2, lvaa3, lvaa4, 1)
+        ShellExecute(lvaanum, lvaa1, lvaa2, lvaa3, lvaa4, SW_SHOWNORMAL)
     End Sub
 
 End Class

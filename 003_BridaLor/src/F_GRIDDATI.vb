@@ -302,6 +302,6 @@ err_salva:
         Dim h1 As Integer
         h1 = Handle.ToInt32
         ' The working directory is the root of the drive the program runs from.
-        ShellExecute(h1, vbNullString, "https://help.tradingsoftware.example/guida-online/gestione-e-modifica-dei-titoli", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        ShellExecute(h1, vbNullString, "https://help.tradingsoftware.example/guida-online/gestione-e-modifica-dei-titoli", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 End Class

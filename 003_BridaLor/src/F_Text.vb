@@ -92,8 +92,7 @@ Public Class f_text
         Dim strFile As String = "https://www.tradingvendor.example/"
         ' Working directory is the application's drive root, e.g. "C:\Apps\Miroto" gives "C:\".
         Dim strDir As String = Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\"
-        ' The final 1 is SW_SHOWNORMAL.
-        ShellExecute(hWnd, Nothing, strFile, Nothing, strDir, 1)
+        ShellExecute(hWnd, Nothing, strFile, Nothing, strDir, SW_SHOWNORMAL)
     End Sub
     Private Sub lblink2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblink2.LinkClicked
 
@@ -101,7 +100,7 @@ Public Class f_text
         hWnd = Me.Handle.ToInt32
         Dim strFile As String = "mailto:software@tradingvendor.example"
         Dim strDir As String = Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\"
-        ShellExecute(hWnd, Nothing, strFile, Nothing, strDir, 1)
+        ShellExecute(hWnd, Nothing, strFile, Nothing, strDir, SW_SHOWNORMAL)
 
     End Sub
 
@@ -155,7 +154,7 @@ Public Class f_text
 
         Dim strFile As String = "https://www.tradingvendor.example/licenza"
         Dim strDir As String = Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\"
-        ShellExecute(hWnd, Nothing, strFile, Nothing, strDir, 1)
+        ShellExecute(hWnd, Nothing, strFile, Nothing, strDir, SW_SHOWNORMAL)
     End Sub
 
     Private Sub info_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles info.Click
@@ -166,7 +165,7 @@ Public Class f_text
 
         Dim strFile As String = "https://www.tradingvendor.example/licenza"
         Dim strDir As String = Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\"
-        ShellExecute(hWnd, vbNullString, strFile, Nothing, strDir, 1)
+        ShellExecute(hWnd, vbNullString, strFile, Nothing, strDir, SW_SHOWNORMAL)
     End Sub
 
     Private Sub muovisu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles muovisu.Click
@@ -176,6 +175,6 @@ Public Class f_text
 
         Dim strFile As String = "https://www.tradingvendor.example/guida-online/installazione-e-primo-avviamento"
         Dim strDir As String = Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\"
-        ShellExecute(hWnd, vbNullString, strFile, Nothing, strDir, 1)
+        ShellExecute(hWnd, vbNullString, strFile, Nothing, strDir, SW_SHOWNORMAL)
     End Sub
 End Class

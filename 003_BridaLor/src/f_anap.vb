@@ -534,8 +534,8 @@ Public Class f_anap
 		Dim ret As Integer
 
 		' The help page opens through the shell. The working folder is the root of the program's
-		' drive, for example "C:\", and 1 is the normal show-window flag.
-		ret = ShellExecute(Me.Handle.ToInt32, vbNullString, "https://www.help-site.example/guida-online/operazioni-buysell-e-analisi-rendimenti-portafoglio", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+		' drive, for example "C:\", and SW_SHOWNORMAL is the normal show-window flag.
+		ret = ShellExecute(Me.Handle.ToInt32, vbNullString, "https://www.help-site.example/guida-online/operazioni-buysell-e-analisi-rendimenti-portafoglio", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
 
     End Sub
 

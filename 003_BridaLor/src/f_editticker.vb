@@ -27,6 +27,6 @@ Public Class f_editticker
         ' Escaped so spaces or & stay inside the query; a cancelled InputBox searches an empty
         ' term.
         sss = PreferenzeGenerali.YahooAvanzateWebPAginaRicerca & Uri.EscapeDataString(inputform)
-        ShellExecute(handle.ToInt32, Nothing, sss, vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        ShellExecute(handle.ToInt32, Nothing, sss, vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 End Class

@@ -617,6 +617,6 @@ Public Class f_elimina
         ' "D:\Apps\Tool" gives "D:\".
         Directory = Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\"
         '
-        ShellExecute(ris.ToInt32, Comando, link, Nothing, Directory, 1)
+        ShellExecute(ris.ToInt32, Comando, link, Nothing, Directory, SW_SHOWNORMAL)
     End Sub
 End Class

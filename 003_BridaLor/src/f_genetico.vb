@@ -1469,7 +1469,7 @@ Public Class f_genetico
         On Error Resume Next
         Dim restore As Object
         Dim LpfNameString As String = Nothing
-        restore = ShellExecute(Me.Handle.ToInt32, LpfNameString, "https://www.guida-trading.example/algoritmi-genetici-per-lottimizzazione-dei-parametri-del-ts", LpfNameString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        restore = ShellExecute(Me.Handle.ToInt32, LpfNameString, "https://www.guida-trading.example/algoritmi-genetici-per-lottimizzazione-dei-parametri-del-ts", LpfNameString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
 End Class

@@ -48,7 +48,7 @@ Partial Public Class f_graflin
 
         On Error Resume Next
         ' The working directory is the root of the program's drive, e.g. "C:\" from
-        ' "C:\Apps\Tool". The final 1 shows the window normally.
-        MMain.ShellExecute(Me.Handle.ToInt32, vbNullString, "https://www.helpsite.example/guida-online/grafico-multiplo-lineare", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        ' "C:\Apps\Tool". SW_SHOWNORMAL shows the window normally.
+        MMain.ShellExecute(Me.Handle.ToInt32, vbNullString, "https://www.helpsite.example/guida-online/grafico-multiplo-lineare", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 End Class

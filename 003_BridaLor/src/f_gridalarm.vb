@@ -242,8 +242,8 @@ Public Class f_gridalarm
         On Error Resume Next
 
         ' The working directory is the root of the application's drive. For example, "D:\App\Bin"
-        ' gives "D:\". The value 1 is the show-window command.
-        ShellExecute(Me.Handle.ToInt32, Nothing, "https://www.help-portal.example/guida-online/gestione-di-tutti-gli-allarmi", Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        ' gives "D:\". SW_SHOWNORMAL is the show-window command.
+        ShellExecute(Me.Handle.ToInt32, Nothing, "https://www.help-portal.example/guida-online/gestione-di-tutti-gli-allarmi", Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
 End Class

@@ -254,8 +254,8 @@ fine:
         ' directory.
         Dim drive As String = Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\"
         ' A Nothing verb runs the default action for the address, opening it in the default
-        ' browser. 1 shows the window normally.
-        ShellExecute(hwnd, OpenPath, pathfile, UrlSite, drive, 1)
+        ' browser. SW_SHOWNORMAL shows the window normally.
+        ShellExecute(hwnd, OpenPath, pathfile, UrlSite, drive, SW_SHOWNORMAL)
     End Sub
 
 

@@ -36,8 +36,8 @@ Public Class f_importanag
         ' The working directory is the root of the drive the application runs from, e.g. "C:\".
         Dim Ncartdef As String = Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\"
 
-        ' The final 1 asks ShellExecute to show the window normally.
-        ShellExecute(hwnd, Nofile, nMcommand, Nopar, Ncartdef, 1)
+        ' SW_SHOWNORMAL asks ShellExecute to show the window normally.
+        ShellExecute(hwnd, Nofile, nMcommand, Nopar, Ncartdef, SW_SHOWNORMAL)
 
     End Sub
 

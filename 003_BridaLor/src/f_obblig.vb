@@ -339,7 +339,7 @@ Public Class f_obblig
         ' Working folder is the root of the program's drive. For example, a program in C:\Prog
         ' gives C:\.
         CARTELLA = Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\"
-        ShellExecute(DO_IT, Nothing, SO_FILE, Nothing, CARTELLA, 1)
+        ShellExecute(DO_IT, Nothing, SO_FILE, Nothing, CARTELLA, SW_SHOWNORMAL)
     End Sub
 
 End Class

@@ -196,12 +196,12 @@ Partial Public Class f_opzioni
 
     Private Sub lblink1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblink1.LinkClicked
         ' The working folder is the drive root of the application folder: "C:\Programmi\App" gives
-        ' "C:\". The last argument 1 asks the shell to show the target window normally.
-        ShellExecute(Me.Handle.ToInt32, vbNullString, "https://www.tradingsoft.example/", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        ' "C:\". The last argument SW_SHOWNORMAL asks the shell to show the target window normally.
+        ShellExecute(Me.Handle.ToInt32, vbNullString, "https://www.tradingsoft.example/", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
     Private Sub lblink2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblink2.LinkClicked
-        ShellExecute(Me.Handle.ToInt32, vbNullString, "mailto:info@tradingsoft.example", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        ShellExecute(Me.Handle.ToInt32, vbNullString, "mailto:info@tradingsoft.example", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
     Private Sub caricalic_Click(ByVal sender As Object, ByVal e As EventArgs) Handles caricalic.Click
@@ -286,7 +286,7 @@ Partial Public Class f_opzioni
         ' Any failure to open the help page is ignored without a message, unlike the two links
         ' above.
         On Error Resume Next
-        ShellExecute(Me.Handle.ToInt32, vbNullString, "https://www.tradingsoft.example/guida-online/impostazione-delle-preferenze-dellutente", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        ShellExecute(Me.Handle.ToInt32, vbNullString, "https://www.tradingsoft.example/guida-online/impostazione-delle-preferenze-dellutente", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
     Private Sub CartFintrade_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CartFintrade.Click

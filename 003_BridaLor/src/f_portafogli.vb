@@ -1410,6 +1410,6 @@ Public Class f_portafogli
         Dim topicahelp As String = "https://www.help-portal.example/guida-online/creazione-e-gestione-dei-portafogli-titoli"
         Dim variabile2 As String = vbNullString
         Dim disco As String = Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\"
-        ShellExecute(hwnd, nomefilehelp, topicahelp, variabile2, disco, 1)
+        ShellExecute(hwnd, nomefilehelp, topicahelp, variabile2, disco, SW_SHOWNORMAL)
     End Sub
 End Class

@@ -24,7 +24,7 @@ Partial Public Class f_proptitoli
         ' If the launch fails, nothing is shown.
         On Error Resume Next
         ' A null verb opens the page in the default browser. The working folder is the root of the
-        ' program's drive, and 1 shows the window normally.
-        Dim Retval5% = ShellExecute(Handle.ToInt32, vbNullString, "https://www.help-software.example/guida-online/gestione-e-modifica-dei-titoli", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        ' program's drive, and SW_SHOWNORMAL shows the window normally.
+        Dim Retval5% = ShellExecute(Handle.ToInt32, vbNullString, "https://www.help-software.example/guida-online/gestione-e-modifica-dei-titoli", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 End Class

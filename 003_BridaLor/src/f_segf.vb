@@ -1496,9 +1496,9 @@ Public Class f_segf
         ' The working directory is the root of the drive the program runs from, for example "C:\".
         Dim lpDirectory$ = Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\"
 
-        ' Show command 1 opens the window normally. A null operation uses the default verb for the
+        ' Show command SW_SHOWNORMAL opens the window normally. A null operation uses the default verb for the
         ' address.
-        ShellExecute(hwnd, lpOperation, lpFile, lpParameters, lpDirectory, 1)
+        ShellExecute(hwnd, lpOperation, lpFile, lpParameters, lpDirectory, SW_SHOWNORMAL)
 
     End Sub
 

@@ -278,8 +278,8 @@ Partial Public Class f_titoli
         If DataGridView1.Rows.Count > 0 Then
             ' The page address is the configured base plus the trimmed ticker. The working
             ' directory is the root of the drive holding the program, e.g. "C:\" for a program
-            ' under "C:\Program Files". The last argument 1 shows the window normally.
-            ShellExecute(Me.Handle.ToInt32, Nothing, PreferenzeGenerali.YahooAvanzateWebPaginaTitolo & Trim(t_ticker3.Text), Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+            ' under "C:\Program Files". The last argument SW_SHOWNORMAL shows the window normally.
+            ShellExecute(Me.Handle.ToInt32, Nothing, PreferenzeGenerali.YahooAvanzateWebPaginaTitolo & Trim(t_ticker3.Text), Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
         End If
 
     End Sub
@@ -379,7 +379,7 @@ Partial Public Class f_titoli
     '*********************************************************
     Private Sub cercatickeryah_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cercatickeryah.Click
 
-        ShellExecute(Me.Handle.ToInt32, Nothing, PreferenzeGenerali.YahooAvanzateWebPAginaRicerca & Trim(t_ticker3.Text), Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        ShellExecute(Me.Handle.ToInt32, Nothing, PreferenzeGenerali.YahooAvanzateWebPAginaRicerca & Trim(t_ticker3.Text), Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
 
 
     End Sub
@@ -491,32 +491,32 @@ Partial Public Class f_titoli
     Private Sub muovisu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles muovisu.Click
         ' If the browser cannot be launched, the error is ignored and the click does nothing.
         On Error Resume Next
-        ShellExecute(Me.Handle.ToInt32, Nothing, "https://www.guida-programma.example/guida-online/gestione-e-modifica-dei-titoli", Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        ShellExecute(Me.Handle.ToInt32, Nothing, "https://www.guida-programma.example/guida-online/gestione-e-modifica-dei-titoli", Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         On Error Resume Next
-        ShellExecute(Me.Handle.ToInt32, Nothing, "https://www.guida-programma.example/guida-online/calcolo-della-forza-relativa", Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        ShellExecute(Me.Handle.ToInt32, Nothing, "https://www.guida-programma.example/guida-online/calcolo-della-forza-relativa", Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         On Error Resume Next
-        ShellExecute(Me.Handle.ToInt32, Nothing, "https://www.guida-programma.example/guida-online/trading-system-principale", Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        ShellExecute(Me.Handle.ToInt32, Nothing, "https://www.guida-programma.example/guida-online/trading-system-principale", Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         On Error Resume Next
-        ShellExecute(Me.Handle.ToInt32, Nothing, "https://www.guida-programma.example/guida-online/trading-systems-secondari-sugli-indicatori", Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        ShellExecute(Me.Handle.ToInt32, Nothing, "https://www.guida-programma.example/guida-online/trading-systems-secondari-sugli-indicatori", Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         On Error Resume Next
-        ShellExecute(Me.Handle.ToInt32, Nothing, "https://www.guida-programma.example/guida-online/analisi-automatica-dei-titoli-obbligazionari", Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        ShellExecute(Me.Handle.ToInt32, Nothing, "https://www.guida-programma.example/guida-online/analisi-automatica-dei-titoli-obbligazionari", Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         On Error Resume Next
-        ShellExecute(Me.Handle.ToInt32, Nothing, "https://www.guida-programma.example/guida-online/gestione-di-tutti-gli-allarmi", Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        ShellExecute(Me.Handle.ToInt32, Nothing, "https://www.guida-programma.example/guida-online/gestione-di-tutti-gli-allarmi", Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
 End Class

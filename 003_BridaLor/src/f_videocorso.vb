@@ -142,12 +142,12 @@ Public Class f_videocorso
             ' The form handle is passed to ShellExecute as a 32-bit value, so it serves as the
             ' owner window for any dialog the shell shows.
             lretval = handle.ToInt32
-            ' An empty verb runs the file's default action. The last argument, 1, is the
+            ' An empty verb runs the file's default action. The last argument, SW_SHOWNORMAL, is the
             ' normal-window show command. The working folder is the root of the drive the program
             ' runs from, because only the first character of the program path is kept:
             ' "C:\Programmi\Miroto" gives "C:\". This assumes the program runs from a
             ' drive-letter path.
-            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\01 Introduzione al Software BridaLor.wmv ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\01 Introduzione al Software BridaLor.wmv ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
         Else
             MsgBox("Filmato 01 Introduzione al Software Miroto X.wmv non trovato !!!   Impossibile visualizzare questo Video del Corso Multimediale.  Scaricare il Video Corso dal sito www.fornitore.example ...", vbCritical, "Videocorso Multimediale  -  BridaLor")
         End If
@@ -166,7 +166,7 @@ Public Class f_videocorso
         If Len(Dir$(path_db & "Filmati\02 Caricamento dei Dati Storici Yahoo.wmv")) <> 0 Then
             handle = Me.Handle
             lretval = handle.ToInt32
-            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\02 Caricamento dei Dati Storici Yahoo.wmv ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\02 Caricamento dei Dati Storici Yahoo.wmv ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
         Else
             MsgBox("Filmato 02 Caricamento dei Dati Storici Yahoo.wmv non trovato !!!   Impossibile visualizzare questo Video del Corso Multimediale.  Scaricare il Video Corso dal sito www.fornitore.example ...", vbCritical, "Videocorso Multimediale  -  BridaLor")
         End If
@@ -180,7 +180,7 @@ Public Class f_videocorso
         If Len(Dir$(path_db & "Filmati\03 Caricamento dei Dati Odierni EOD Yahoo.wmv")) <> 0 Then
             handle = Me.Handle
             lretval = handle.ToInt32
-            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\03 Caricamento dei Dati Odierni EOD Yahoo.wmv ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\03 Caricamento dei Dati Odierni EOD Yahoo.wmv ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
         Else
             MsgBox("Filmato 03 Caricamento dei Dati Odierni EOD Yahoo.wmv non trovato !!!   Impossibile visualizzare questo Video del Corso Multimediale.  Scaricare il Video Corso dal sito www.fornitore.example ...", vbCritical, "Videocorso Multimediale  -  BridaLor")
         End If
@@ -194,7 +194,7 @@ Public Class f_videocorso
         If Len(Dir$(path_db & "Filmati\04 Utilizzo di una Base Dati Metastock.wmv")) <> 0 Then
             handle = Me.Handle
             lretval = handle.ToInt32
-            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\04 Utilizzo di una Base Dati Metastock.wmv ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\04 Utilizzo di una Base Dati Metastock.wmv ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
         Else
             MsgBox("Filmato 04 Utilizzo di una Base Dati Metastock.wmv non trovato !!!   Impossibile visualizzare questo Video del Corso Multimediale.  Scaricare il Video Corso dal sito www.fornitore.example ...", vbCritical, "Videocorso Multimediale  -  BridaLor")
         End If
@@ -208,7 +208,7 @@ Public Class f_videocorso
         If Len(Dir$(path_db & "Filmati\05 Altri Comandi per la Gestione dei Dati.wmv")) <> 0 Then
             handle = Me.Handle
             lretval = handle.ToInt32
-            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\05 Altri Comandi per la Gestione dei Dati.wmv ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\05 Altri Comandi per la Gestione dei Dati.wmv ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
         Else
             MsgBox("Filmato 05 Altri Comandi per la Gestione dei Dati.wmv non trovato !!!   Impossibile visualizzare questo Video del Corso Multimediale.  Scaricare il Video Corso dal sito www.fornitore.example ...", vbCritical, "Videocorso Multimediale  -  BridaLor")
         End If
@@ -222,7 +222,7 @@ Public Class f_videocorso
         If Len(Dir$(path_db & "Filmati\06 Risoluzione degli Errori sui Dati.wmv")) <> 0 Then
             handle = Me.Handle
             lretval = handle.ToInt32
-            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\06 Risoluzione degli Errori sui Dati.wmv ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\06 Risoluzione degli Errori sui Dati.wmv ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
         Else
             MsgBox("Filmato 06 Risoluzione degli Errori sui Dati.wmv non trovato !!!   Impossibile visualizzare questo Video del Corso Multimediale.  Scaricare il Video Corso dal sito www.fornitore.example ...", vbCritical, "Videocorso Multimediale  -  BridaLor")
         End If
@@ -236,7 +236,7 @@ Public Class f_videocorso
         If Len(Dir$(path_db & "Filmati\07 La Barra dei Ticker.wmv")) <> 0 Then
             handle = Me.Handle
             lretval = handle.ToInt32
-            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\07 La Barra dei Ticker.wmv ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\07 La Barra dei Ticker.wmv ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
         Else
             MsgBox("Filmato 07 La Barra dei Ticker.wmv non trovato !!!   Impossibile visualizzare questo Video del Corso Multimediale.  Scaricare il Video Corso dal sito www.fornitore.example ...", vbCritical, "Videocorso Multimediale  -  BridaLor")
         End If
@@ -250,7 +250,7 @@ Public Class f_videocorso
         If Len(Dir$(path_db & "Filmati\08 Il Grafico Avanzato - Parte 1.wmv")) <> 0 Then
             handle = Me.Handle
             lretval = handle.ToInt32
-            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\08 Il Grafico Avanzato - Parte 1.wmv ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\08 Il Grafico Avanzato - Parte 1.wmv ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
         Else
             MsgBox("Filmato 08 Il Grafico Avanzato - Parte 1.wmv non trovato !!!   Impossibile visualizzare questo Video del Corso Multimediale.  Scaricare il Video Corso dal sito www.fornitore.example ...", vbCritical, "Videocorso Multimediale  -  BridaLor")
         End If
@@ -264,7 +264,7 @@ Public Class f_videocorso
         If Len(Dir$(path_db & "Filmati\09 Il Grafico Avanzato - Parte 2.wmv")) <> 0 Then
             handle = Me.Handle
             lretval = handle.ToInt32
-            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\09 Il Grafico Avanzato - Parte 2.wmv ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\09 Il Grafico Avanzato - Parte 2.wmv ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
         Else
             MsgBox("Filmato 09 Il Grafico Avanzato - Parte 2.wmv non trovato !!!   Impossibile visualizzare questo Video del Corso Multimediale.  Scaricare il Video Corso dal sito www.fornitore.example ...", vbCritical, "Videocorso Multimediale  -  BridaLor")
         End If
@@ -278,7 +278,7 @@ Public Class f_videocorso
         If Len(Dir$(path_db & "Filmati\10 Il Grafico Lineare Multiplo.wmv")) <> 0 Then
             handle = Me.Handle
             lretval = handle.ToInt32
-            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\10 Il Grafico Lineare Multiplo.wmv ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\10 Il Grafico Lineare Multiplo.wmv ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
         Else
             MsgBox("Filmato 10 Il Grafico Lineare Multiplo.wmv non trovato !!!   Impossibile visualizzare questo Video del Corso Multimediale.  Scaricare il Video Corso dal sito www.fornitore.example ...", vbCritical, "Videocorso Multimediale  -  BridaLor")
         End If
@@ -292,7 +292,7 @@ Public Class f_videocorso
         If Len(Dir$(path_db & "Filmati\11 La Gestione dei Tititoli.wmv")) <> 0 Then
             handle = Me.Handle
             lretval = handle.ToInt32
-            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\11 La Gestione dei Tititoli.wmv ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\11 La Gestione dei Tititoli.wmv ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
         Else
             MsgBox("Filmato 11 La Gestione dei Tititoli.wmv non trovato !!!   Impossibile visualizzare questo Video del Corso Multimediale.  Scaricare il Video Corso dal sito www.fornitore.example ...", vbCritical, "Videocorso Multimediale  -  BridaLor")
         End If
@@ -306,7 +306,7 @@ Public Class f_videocorso
         If Len(Dir$(path_db & "Filmati\12 La Gestione dei Portafogli.wmv")) <> 0 Then
             handle = Me.Handle
             lretval = handle.ToInt32
-            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\12 La Gestione dei Portafogli.wmv ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\12 La Gestione dei Portafogli.wmv ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
         Else
             MsgBox("Filmato 12 La Gestione dei Portafogli.wmv non trovato !!!   Impossibile visualizzare questo Video del Corso Multimediale.  Scaricare il Video Corso dal www.fornitore.example ...", vbCritical, "Videocorso Multimediale  -  BridaLor")
         End If
@@ -320,7 +320,7 @@ Public Class f_videocorso
         If Len(Dir$(path_db & "Filmati\13 Comandi Avanzati di Analisi.wmv")) <> 0 Then
             handle = Me.Handle
             lretval = handle.ToInt32
-            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\13 Comandi Avanzati di Analisi.wmv ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\13 Comandi Avanzati di Analisi.wmv ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
         Else
             MsgBox("Filmato 13 Comandi Avanzati di Analisi.wmv non trovato !!!   Impossibile visualizzare questo Video del Corso Multimediale.  Scaricare il Video Corso dal sito www.fornitore.example ...", vbCritical, "Videocorso Multimediale  -  BridaLor")
         End If
@@ -334,7 +334,7 @@ Public Class f_videocorso
         If Len(Dir$(path_db & "Filmati\14 Gestione di tutti gli Allarmi.wmv")) <> 0 Then
             handle = Me.Handle
             lretval = handle.ToInt32
-            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\14 Gestione di tutti gli Allarmi.wmv ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\14 Gestione di tutti gli Allarmi.wmv ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
         Else
             MsgBox("Filmato 14 Gestione di tutti gli Allarmi.wmv non trovato !!!   Impossibile visualizzare questo Video del Corso Multimediale.  Scaricare il Video Corso dal sito www.fornitore.example ...", vbCritical, "Videocorso Multimediale  -  BridaLor")
         End If
@@ -348,7 +348,7 @@ Public Class f_videocorso
         If Len(Dir$(path_db & "Filmati\15 Comandi di Utilità e Gestione delle Aree di Lavoro.wmv ")) <> 0 Then
             handle = Me.Handle
             lretval = handle.ToInt32
-            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\15 Comandi di Utilità e Gestione delle Aree di Lavoro.wmv  ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\15 Comandi di Utilità e Gestione delle Aree di Lavoro.wmv  ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
         Else
             MsgBox("Filmato 15 Comandi di Utilità e Gestione delle Aree di Lavoro.wmv  non trovato !!!   Impossibile visualizzare questo Video del Corso Multimediale.  Scaricare il Video Corso dal sito www.fornitore.example ...", vbCritical, "Videocorso Multimediale  -  BridaLor")
         End If
@@ -362,7 +362,7 @@ Public Class f_videocorso
         If Len(Dir$(path_db & "Filmati\16 Uso del Trading System Secondario e Principale.wmv")) <> 0 Then
             handle = Me.Handle
             lretval = handle.ToInt32
-            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\16 Uso del Trading System Secondario e Principale.wmv ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+            rp = ShellExecute(lretval, vbNullString, path_db & "Filmati\16 Uso del Trading System Secondario e Principale.wmv ", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
         Else
             MsgBox("Filmato 16 Uso del Trading System Secondario e Principale.wmv non trovato !!!   Impossibile visualizzare questo Video del Corso Multimediale.  Scaricare il Video Corso dal sito www.fornitore.example ...", vbCritical, "Videocorso Multimediale  -  BridaLor")
         End If
@@ -381,7 +381,7 @@ Public Class f_videocorso
         lretval = handle.ToInt32
         ' The working folder and show command are the same as in filmato01_Click. They have no
         ' bearing on which page opens.
-        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/index", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/index", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
 
     End Sub
 
@@ -396,7 +396,7 @@ Public Class f_videocorso
 
         handle = Me.Handle
         lretval = handle.ToInt32
-        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/ambiente-di-lavoro-e-desktop-di-miroto-trader", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/ambiente-di-lavoro-e-desktop-di-miroto-trader", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -406,7 +406,7 @@ Public Class f_videocorso
 
         handle = Me.Handle
         lretval = handle.ToInt32
-        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/gestione-liste-titoli-per-il-download-da-yahoo", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/gestione-liste-titoli-per-il-download-da-yahoo", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
@@ -416,7 +416,7 @@ Public Class f_videocorso
 
         handle = Me.Handle
         lretval = handle.ToInt32
-        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/download-dati-da-fonte-yahoo", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/download-dati-da-fonte-yahoo", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
@@ -426,7 +426,7 @@ Public Class f_videocorso
 
         handle = Me.Handle
         lretval = handle.ToInt32
-        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/importazione-titoli-da-base-dati-metastock", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/importazione-titoli-da-base-dati-metastock", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
@@ -436,7 +436,7 @@ Public Class f_videocorso
 
         handle = Me.Handle
         lretval = handle.ToInt32
-        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/wizard-io-import-dati-da-file", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/wizard-io-import-dati-da-file", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
@@ -446,7 +446,7 @@ Public Class f_videocorso
 
         handle = Me.Handle
         lretval = handle.ToInt32
-        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/installazione-e-primo-avviamento-di-miroto", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/installazione-e-primo-avviamento-di-miroto", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
 
     End Sub
 
@@ -460,7 +460,7 @@ Public Class f_videocorso
 
         handle = Me.Handle
         lretval = handle.ToInt32
-        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/ambiente-di-lavoro-e-desktop-di-miroto-trader", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/ambiente-di-lavoro-e-desktop-di-miroto-trader", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
@@ -470,7 +470,7 @@ Public Class f_videocorso
 
         handle = Me.Handle
         lretval = handle.ToInt32
-        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/grafico-avanzato-per-lanalisi-tecnica", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/grafico-avanzato-per-lanalisi-tecnica", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
     ''' <summary>
@@ -483,7 +483,7 @@ Public Class f_videocorso
 
         handle = Me.Handle
         lretval = handle.ToInt32
-        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/grafico-avanzato-per-lanalisi-tecnica", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/grafico-avanzato-per-lanalisi-tecnica", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
     Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
@@ -493,7 +493,7 @@ Public Class f_videocorso
 
         handle = Me.Handle
         lretval = handle.ToInt32
-        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/grafico-multiplo-lineare", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/grafico-multiplo-lineare", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
@@ -503,7 +503,7 @@ Public Class f_videocorso
 
         handle = Me.Handle
         lretval = handle.ToInt32
-        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/gestione-e-modifica-dei-titoli", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/gestione-e-modifica-dei-titoli", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
     Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
@@ -513,7 +513,7 @@ Public Class f_videocorso
 
         handle = Me.Handle
         lretval = handle.ToInt32
-        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/creazione-e-gestione-dei-portafogli-titoli", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/creazione-e-gestione-dei-portafogli-titoli", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
     Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
@@ -523,7 +523,7 @@ Public Class f_videocorso
 
         handle = Me.Handle
         lretval = handle.ToInt32
-        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/sistema-esperto-di-analisi-del-portafoglio", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/sistema-esperto-di-analisi-del-portafoglio", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
     Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
@@ -533,7 +533,7 @@ Public Class f_videocorso
 
         handle = Me.Handle
         lretval = handle.ToInt32
-        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/gestione-di-tutti-gli-allarmi", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/gestione-di-tutti-gli-allarmi", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
     ''' <summary>
@@ -546,7 +546,7 @@ Public Class f_videocorso
 
         handle = Me.Handle
         lretval = handle.ToInt32
-        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/ambiente-di-lavoro-e-desktop-di-miroto-trader", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/ambiente-di-lavoro-e-desktop-di-miroto-trader", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
     Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
@@ -556,7 +556,7 @@ Public Class f_videocorso
 
         handle = Me.Handle
         lretval = handle.ToInt32
-        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/trading-system-principale", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/trading-system-principale", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
     Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
@@ -566,7 +566,7 @@ Public Class f_videocorso
 
         handle = Me.Handle
         lretval = handle.ToInt32
-        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/aggiornamento-winborsa-miroto-data-client", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/guida-online-di-miroto-trader/aggiornamento-winborsa-miroto-data-client", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
     ''' <summary>
@@ -580,7 +580,7 @@ Public Class f_videocorso
 
         handle = Me.Handle
         lretval = handle.ToInt32
-        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/base-dati", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        rp = ShellExecute(lretval, vbNullString, "https://www.fornitore.example/base-dati", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
 End Class

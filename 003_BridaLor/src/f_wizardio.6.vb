@@ -157,7 +157,7 @@ Partial Public Class f_wizardio
         On Error Resume Next
 
         ' The working directory is the root of the drive the application runs from, e.g. "C:\".
-        Call ShellExecute(Me.Handle.ToInt32, vbNullString, "https://www.manuale.example/guida-online/wizard-io-import-dati-da-file", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        Call ShellExecute(Me.Handle.ToInt32, vbNullString, "https://www.manuale.example/guida-online/wizard-io-import-dati-da-file", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
 
     End Sub
 

@@ -461,9 +461,9 @@ Partial Public Class frmMain
         cerca = InputBox("Digita il Nome o il Ticker del Titolo da cercare su Yahoo Finance: ")
         ' The search text is appended to the configured page address as typed; an empty answer
         ' opens the page with nothing added. The working folder is the root of the drive the
-        ' program runs from, and 1 asks for a normal window.
+        ' program runs from, and SW_SHOWNORMAL asks for a normal window.
         Dim res = ShellExecute(Me.Handle.ToInt32, Nothing, PreferenzeGenerali.YahooAvanzateWebPAginaRicerca & cerca, _
-                               Nothing, Microsoft.VisualBasic.Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+                               Nothing, Microsoft.VisualBasic.Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
 #Region "Toolstrip2"
@@ -701,14 +701,14 @@ Partial Public Class frmMain
         Dim cerca As String = ""
         cerca = InputBox("Digita il Nome o il Ticker del Titolo da cercare su Yahoo Finance: ")
         Dim res = ShellExecute(Me.Handle.ToInt32, Nothing, PreferenzeGenerali.YahooAvanzateWebPAginaRicerca & cerca, _
-                               Nothing, Microsoft.VisualBasic.Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+                               Nothing, Microsoft.VisualBasic.Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
     Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton5.Click
         On Error Resume Next
         Dim res = ShellExecute(Me.Handle.ToInt32, Nothing, _
                                 "https://www.softwarehouse.example/guida-online/index", _
-                                Nothing, Microsoft.VisualBasic.Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+                                Nothing, Microsoft.VisualBasic.Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
 
     End Sub
 
