@@ -47,7 +47,7 @@ Partial Module MMain
 
         ' The download options are written one key per member. Each value is written as it stands,
         ' with no check against the others.
-        SaveSetting(My.Application.Info.Title, "Settings\Options", "YahooStoriciListaTitoli", CStr(PreferenzeGenerali.YahooStoriciListaTitoli))
+        SaveSetting(My.Application.Info.Title, "Settings\Options", "YahooStoriciListaTitoli", PreferenzeGenerali.YahooStoriciListaTitoli)
         SaveSetting(My.Application.Info.Title, "Settings\Options", "YahooStoriciScaricaUltimi5Anni", CStr(PreferenzeGenerali.YahooStoriciScaricaUltimi5Anni))
         SaveSetting(My.Application.Info.Title, "Settings\Options", "YahooStoriciScaricaPeriodo", CStr(PreferenzeGenerali.YahooStoriciScaricaPeriodo))
         ' The period bounds are stored whether or not YahooStoriciScaricaPeriodo is set, so
@@ -56,7 +56,7 @@ Partial Module MMain
         ' text form.
         SaveSetting(My.Application.Info.Title, "Settings\Options", "YahooStoriciScaricaPeriodoDal", CStr(PreferenzeGenerali.YahooStoriciScaricaPeriodoDal))
         SaveSetting(My.Application.Info.Title, "Settings\Options", "YahooStoriciScaricaPeriodoAl", CStr(PreferenzeGenerali.YahooStoriciScaricaPeriodoAl))
-        SaveSetting(My.Application.Info.Title, "Settings\Options", "YahooEODListaTitoli", CStr(PreferenzeGenerali.YahooEODListaTitoli))
+        SaveSetting(My.Application.Info.Title, "Settings\Options", "YahooEODListaTitoli", PreferenzeGenerali.YahooEODListaTitoli)
         SaveSetting(My.Application.Info.Title, "Settings\Options", "YahooAzioniImporta", CStr(PreferenzeGenerali.YahooAzioniImporta))
         SaveSetting(My.Application.Info.Title, "Settings\Options", "YahooAzioniCreaTitoli", CStr(PreferenzeGenerali.YahooAzioniCreaTitoli))
         SaveSetting(My.Application.Info.Title, "Settings\Options", "YahooAzioniImportDescrizione", CStr(PreferenzeGenerali.YahooAzioniImportDescrizione))
@@ -94,18 +94,18 @@ Partial Module MMain
         ' This is written after the rewrite above, so the stored value is the one already
         ' rewritten. Only this historical-data address is rewritten. The EOD parts P1 to P3 and
         ' the two page addresses are written exactly as held.
-        SaveSetting(My.Application.Info.Title, "Settings\Options", "YahooAvanzateWebStoriciP1", CStr(PreferenzeGenerali.YahooAvanzateWebStoriciP1))
-        SaveSetting(My.Application.Info.Title, "Settings\Options", "YahooAvanzateWebEODP1", CStr(PreferenzeGenerali.YahooAvanzateWebEODP1))
-        SaveSetting(My.Application.Info.Title, "Settings\Options", "YahooAvanzateWebEODP2", CStr(PreferenzeGenerali.YahooAvanzateWebEODP2))
-        SaveSetting(My.Application.Info.Title, "Settings\Options", "YahooAvanzateWebEODP3", CStr(PreferenzeGenerali.YahooAvanzateWebEODP3))
-        SaveSetting(My.Application.Info.Title, "Settings\Options", "YahooAvanzateWebPaginaTitolo", CStr(PreferenzeGenerali.YahooAvanzateWebPaginaTitolo))
-        SaveSetting(My.Application.Info.Title, "Settings\Options", "YahooAvanzateWebPAginaRicerca", CStr(PreferenzeGenerali.YahooAvanzateWebPAginaRicerca))
+        SaveSetting(My.Application.Info.Title, "Settings\Options", "YahooAvanzateWebStoriciP1", PreferenzeGenerali.YahooAvanzateWebStoriciP1)
+        SaveSetting(My.Application.Info.Title, "Settings\Options", "YahooAvanzateWebEODP1", PreferenzeGenerali.YahooAvanzateWebEODP1)
+        SaveSetting(My.Application.Info.Title, "Settings\Options", "YahooAvanzateWebEODP2", PreferenzeGenerali.YahooAvanzateWebEODP2)
+        SaveSetting(My.Application.Info.Title, "Settings\Options", "YahooAvanzateWebEODP3", PreferenzeGenerali.YahooAvanzateWebEODP3)
+        SaveSetting(My.Application.Info.Title, "Settings\Options", "YahooAvanzateWebPaginaTitolo", PreferenzeGenerali.YahooAvanzateWebPaginaTitolo)
+        SaveSetting(My.Application.Info.Title, "Settings\Options", "YahooAvanzateWebPAginaRicerca", PreferenzeGenerali.YahooAvanzateWebPAginaRicerca)
 
         ' The Metastock import options follow. The two folders are stored as plain strings.
         ' Nothing here checks that they exist or that one lies inside the other.
         SaveSetting(My.Application.Info.Title, "Settings\Options", "MetastockVisualizzaOpzioni", CStr(PreferenzeGenerali.MetastockVisualizzaOpzioni))
-        SaveSetting(My.Application.Info.Title, "Settings\Options", "MetastockCartellaPrincipale", CStr(PreferenzeGenerali.MetastockCartellaPrincipale))
-        SaveSetting(My.Application.Info.Title, "Settings\Options", "MetastockCartellaTitoli", CStr(PreferenzeGenerali.MetastockCartellaTitoli))
+        SaveSetting(My.Application.Info.Title, "Settings\Options", "MetastockCartellaPrincipale", PreferenzeGenerali.MetastockCartellaPrincipale)
+        SaveSetting(My.Application.Info.Title, "Settings\Options", "MetastockCartellaTitoli", PreferenzeGenerali.MetastockCartellaTitoli)
         SaveSetting(My.Application.Info.Title, "Settings\Options", "MetastockImportaTuttiDati", CStr(PreferenzeGenerali.MetastockImportaTuttiDati))
         ' The field count and the number of recent days are stored as numbers converted with CStr.
         ' No bounds are applied.
@@ -120,8 +120,8 @@ Partial Module MMain
         ' The Excel update options follow. Each column definition is a separate key. Nothing here
         ' prevents two quantities from pointing at the same column.
         SaveSetting(My.Application.Info.Title, "Settings\Options", "ExcelVisualizzaOpzioni", CStr(PreferenzeGenerali.ExcelVisualizzaOpzioni))
-        SaveSetting(My.Application.Info.Title, "Settings\Options", "ExcelFilePerAggiornamento", CStr(PreferenzeGenerali.ExcelFilePerAggiornamento))
-        SaveSetting(My.Application.Info.Title, "Settings\Options", "ExcelNomeFoglioPerAggiornamento", CStr(PreferenzeGenerali.ExcelNomeFoglioPerAggiornamento))
+        SaveSetting(My.Application.Info.Title, "Settings\Options", "ExcelFilePerAggiornamento", PreferenzeGenerali.ExcelFilePerAggiornamento)
+        SaveSetting(My.Application.Info.Title, "Settings\Options", "ExcelNomeFoglioPerAggiornamento", PreferenzeGenerali.ExcelNomeFoglioPerAggiornamento)
         SaveSetting(My.Application.Info.Title, "Settings\Options", "ExcelDefColonnaTicker", CStr(PreferenzeGenerali.ExcelDefColonnaTicker))
         SaveSetting(My.Application.Info.Title, "Settings\Options", "ExcelDefColonnaData", CStr(PreferenzeGenerali.ExcelDefColonnaData))
         SaveSetting(My.Application.Info.Title, "Settings\Options", "ExcelDefColonnaClose", CStr(PreferenzeGenerali.ExcelDefColonnaClose))
@@ -138,8 +138,8 @@ Partial Module MMain
 
         ' The ticker-bar settings follow. The list and the shown ticker are independent keys, so
         ' the shown ticker need not appear in the list when it is saved.
-        SaveSetting(My.Application.Info.Title, "Settings\Options", "TickerBarTickerVisualizzato", CStr(PreferenzeGenerali.TickerBarTickerVisualizzato))
-        SaveSetting(My.Application.Info.Title, "Settings\Options", "TickerBarListaTitoli", CStr(PreferenzeGenerali.TickerBarListaTitoli))
+        SaveSetting(My.Application.Info.Title, "Settings\Options", "TickerBarTickerVisualizzato", PreferenzeGenerali.TickerBarTickerVisualizzato)
+        SaveSetting(My.Application.Info.Title, "Settings\Options", "TickerBarListaTitoli", PreferenzeGenerali.TickerBarListaTitoli)
         SaveSetting(My.Application.Info.Title, "Settings\Options", "TickerBarRipetiCiclicamenteSecondi", CStr(PreferenzeGenerali.TickerBarRipetiCiclicamenteSecondi))
 
 
