@@ -278,7 +278,7 @@ errore1:
         parentHWnd = Me.Handle.ToInt32
         ' The working directory is the root of the application's drive, e.g. "C:\" when running
         ' from C:. The last argument SW_SHOWNORMAL shows the window normally.
-        ShellExecute(parentHWnd, vbNullString, "https://help.example/guida-online/operazioni-buysell-e-analisi-rendimenti-portafoglio", vbNullString, CStr(Mid(My.Application.Info.DirectoryPath, 1, 1)) & ":\", SW_SHOWNORMAL)
+        ShellExecute(parentHWnd, vbNullString, "https://help.example/guida-online/operazioni-buysell-e-analisi-rendimenti-portafoglio", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
 
     End Sub
 
