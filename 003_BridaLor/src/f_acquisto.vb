@@ -415,8 +415,6 @@ Public Class f_acquisto
         ' A failure to open the help page is ignored. The start folder is the root of the drive
         ' holding the application.
         On Error Resume Next
-        Dim hWnd4 As Long
-        hWnd4 = Me.Handle
-        Call ShellExecute(hWnd4, vbNullString, "https://www.guida.example/operazioni-buysell-e-analisi-rendimenti-portafoglio", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
+        Call ShellExecute(Me.Handle.ToInt32, vbNullString, "https://www.guida.example/operazioni-buysell-e-analisi-rendimenti-portafoglio", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 End Class

@@ -273,12 +273,9 @@ errore1:
 
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         On Error Resume Next
-        Dim parentHWnd As Integer
-
-        parentHWnd = Me.Handle.ToInt32
         ' The working directory is the root of the application's drive, e.g. "C:\" when running
         ' from C:. The last argument SW_SHOWNORMAL shows the window normally.
-        ShellExecute(parentHWnd, vbNullString, "https://help.example/guida-online/operazioni-buysell-e-analisi-rendimenti-portafoglio", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
+        ShellExecute(Me.Handle.ToInt32, vbNullString, "https://help.example/guida-online/operazioni-buysell-e-analisi-rendimenti-portafoglio", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
 
     End Sub
 
