@@ -299,9 +299,7 @@ err_salva:
     Private Sub ToolStripLabel2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripLabel2.Click
         ' If the help page cannot be opened, the error is ignored.
         On Error Resume Next
-        Dim h1 As Integer
-        h1 = Handle.ToInt32
         ' The working directory is the root of the drive the program runs from.
-        ShellExecute(h1, vbNullString, "https://help.tradingsoftware.example/guida-online/gestione-e-modifica-dei-titoli", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
+        ShellExecute(Handle.ToInt32, vbNullString, "https://help.tradingsoftware.example/guida-online/gestione-e-modifica-dei-titoli", vbNullString, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 End Class

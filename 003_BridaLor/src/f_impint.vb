@@ -42,16 +42,12 @@ Public Class f_impint
     End Sub
     Private Sub guidaexcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles guidaexcel.Click
         On Error Resume Next
-        Dim valax As Integer
-        valax = Me.Handle.ToInt32
         ' The working folder is the root of the application's drive, for example "C:\". Show mode
         ' SW_SHOWNORMAL opens a normal window, and any failure is skipped silently.
-        ShellExecute(valax, vbNullString, path_db & "Documenti\ImpostazioniExcel.pdf", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
+        ShellExecute(Me.Handle.ToInt32, vbNullString, path_db & "Documenti\ImpostazioniExcel.pdf", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
     Private Sub muovisu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles muovisu.Click
         On Error Resume Next
-        Dim valax As Integer
-        valax = Me.Handle.ToInt32
-        ShellExecute(valax, vbNullString, "https://www.software-help.example/guida-online/installazione-e-primo-avviamento", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
+        ShellExecute(Me.Handle.ToInt32, vbNullString, "https://www.software-help.example/guida-online/installazione-e-primo-avviamento", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 End Class

@@ -366,8 +366,6 @@ Public Class f_modificaliste
 
     Private Sub muovisu_Click(sender As Object, e As EventArgs) Handles muovisu.Click
         On Error Resume Next
-        Dim pointer As IntPtr = Me.Handle
-        Dim i As Integer = pointer.ToInt32()
-        ShellExecute(i, Nothing, "https://www.docs.example/guida-online/gestione-liste-titoli-per-il-download-da-yahoo", Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
+        ShellExecute(Me.Handle.ToInt32, Nothing, "https://www.docs.example/guida-online/gestione-liste-titoli-per-il-download-da-yahoo", Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 End Class

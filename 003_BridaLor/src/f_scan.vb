@@ -1659,10 +1659,7 @@ Public Class f_scan
 
         On Error Resume Next
 
-        Dim h As Integer
-
-        h = Me.Handle.ToInt32
-        ShellExecute(h, vbNullString, "https://www.helpdocs.example/guida-online/scansione-parametrica-dei-titoli-in-archivio", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
+        ShellExecute(Me.Handle.ToInt32, vbNullString, "https://www.helpdocs.example/guida-online/scansione-parametrica-dei-titoli-in-archivio", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
 
     End Sub
 End Class

@@ -1105,11 +1105,9 @@ Public Class f_scegli
 
     Private Sub muovisu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles muovisu.Click
         On Error Resume Next
-        Dim hold As Integer
-        hold = Me.Handle.ToInt32
         ' The working folder is the root of the drive holding the program, so "D:\Apps\Miroto"
         ' gives "D:\".
-        ShellExecute(hold, vbNullString, "https://www.guida-programma.example/guida-online/ricerca-e-selezione-dei-titoli", vbNullString, _
+        ShellExecute(Me.Handle.ToInt32, vbNullString, "https://www.guida-programma.example/guida-online/ricerca-e-selezione-dei-titoli", vbNullString, _
             Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
