@@ -284,7 +284,7 @@ Partial Public Class f_grafse
         On Error Resume Next
         Dim esito As Int32
         ' The working folder is the root of the drive the program runs from.
-        esito = ShellExecute(Me.Handle.ToInt32, Nothing, "https://help.example/guida-online/grafico-avanzato-per-lanalisi-tecnica", Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\" & Nothing, SW_SHOWNORMAL)
+        esito = ShellExecute(Me.Handle.ToInt32, Nothing, "https://help.example/guida-online/grafico-avanzato-per-lanalisi-tecnica", Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
 
     End Sub
 
