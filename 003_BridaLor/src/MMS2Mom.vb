@@ -1728,15 +1728,10 @@ Module MMS2Mom
         Dim rivalore As Long
         Dim sticker As String
         Dim okupdate As Integer
-        Dim oldola As Integer
         Dim oldlastdate As String
         Dim oldlasttit As String
         Dim oldlastdett As String
-        Dim chguppu As Integer
         Dim vok() As Integer
-        Dim okl As Integer
-        Dim cspval As String
-        Dim cspdat As String
         On Error Resume Next
 
         ScanDirMS = ListaTitoliMS(pathdir, 0)

@@ -49,8 +49,6 @@ Partial Public Class f_wizardio
 
         Acquisizione.FileName = ""
 
-        Dim Loydir As String = Acquisizione.InitialDirectory
-
         If Acquisizione.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
             Cursor.Current = Cursors.WaitCursor
             For x = 0 To Acquisizione.FileNames.Length - 1

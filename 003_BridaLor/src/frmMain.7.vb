@@ -149,7 +149,7 @@ Partial Public Class frmMain
     Private Sub CercaSuMSConPrezzo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CercaSuMSConPrezzo.Click
 
 
-        Dim plm, oknow, oksk As Integer
+        Dim plm, oknow As Integer
         ' Both values are reset so that a nonzero rntitolo after the scan can only come from this
         ' search.
         oktrovatoms = 0
@@ -168,7 +168,6 @@ Partial Public Class frmMain
         If FilbFolderBrowser1.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
             PreferenzeGenerali.MetastockCartellaPrincipale = FilbFolderBrowser1.SelectedPath
 
-            Dim firstp As Integer
             Dim ret As Integer
             Dim Esit As String = ""
             Dim Esitp As String = ""
