@@ -22,7 +22,7 @@ Partial Public Class f_titoli
     ''' called. It runs on every close, whether from the window's close box, a call to Close or the
     ''' application exiting, so the screen's values are saved each time.
     ''' </summary>
-    Private Sub f_portafogli_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub f_titoli_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Saving here, before the form closes, lets the values still be read from the controls.
         ' e.Cancel is never set, so the close always goes ahead once saving returns.
         SaveCampi()

@@ -271,7 +271,7 @@ Partial Public Class f_titoli
     '****************************************************
     'APRI PAGINA YAHOO per il TITOLO
     '****************************************************
-    Private Sub apriyahoo_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles apriyahoo.Click
+    Private Sub apriyahoo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles apriyahoo.Click
 
         Call SaveCampi()
 
@@ -314,7 +314,7 @@ Partial Public Class f_titoli
     '**********************************************************************
     'MODIFICA LE PROPRIETA' DI UN TITOLO
     '**********************************************************************
-    Private Sub proprieta_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles proprieta.Click
+    Private Sub proprieta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles proprieta.Click
 
         Dim fprop As f_proptitoli
         fprop = New f_proptitoli

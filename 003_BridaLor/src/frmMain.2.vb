@@ -12,7 +12,7 @@ Partial Class frmMain
             NomeFileDest = MyFileDlg.FileName
         End If
     End Sub
-    Private Sub ExitToolsStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click, UscitaStripButton.Click
+    Private Sub ExitToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click, UscitaStripButton.Click
         On Error Resume Next
         Application.Exit()
     End Sub
@@ -33,7 +33,7 @@ Partial Class frmMain
         FinestreButton.ToolTipText = "Sovrapponi"
         LayoutMdi(MdiLayout.Cascade)
     End Sub
-    Private Sub TileVerticleToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TileVerticalToolStripMenuItem.Click, AffiancaVert2.Click
+    Private Sub TileVerticalToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TileVerticalToolStripMenuItem.Click, AffiancaVert2.Click
         On Error Resume Next
         FinestreButton.Tag = 2
         FinestreButton.Image = My.Resources.ArrangeSideBySideHS
@@ -140,7 +140,7 @@ Partial Class frmMain
     End Sub
 
     ' Mono takes a form out of OpenForms before FormClosed (and its Application.Exit raises no FormClosed): the layout is written at FormClosing.
-    Private Sub frmMain_FormClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosing
+    Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosing
         On Error Resume Next
 
 

@@ -254,7 +254,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub EODTestSLTP_Click_1(sender As Object, e As EventArgs) Handles EODTestSLTP.Click
+    Private Sub EODTestSLTP_Click(sender As Object, e As EventArgs) Handles EODTestSLTP.Click
         On Error Resume Next
 
         If EODTestSLTP.Checked = True Then
@@ -270,7 +270,7 @@ Partial Public Class frmMain
         PreferenzeGenerali.YahooAzioniTestSLTP = EODTestSLTP.Checked
     End Sub
 
-    Private Sub EODTestPTL_Click_1(sender As Object, e As EventArgs) Handles EODTestPTL.Click
+    Private Sub EODTestPTL_Click(sender As Object, e As EventArgs) Handles EODTestPTL.Click
         On Error Resume Next
         If EODTestPTL.Checked = True Then
             EODTestPTL.Image = My.Resources.CheckBoxHS
@@ -284,7 +284,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub EODTestTS_Click_1(sender As Object, e As EventArgs) Handles EODTestTS.Click
+    Private Sub EODTestTS_Click(sender As Object, e As EventArgs) Handles EODTestTS.Click
         On Error Resume Next
         If EODTestTS.Checked = True Then
             EODTestTS.Image = My.Resources.CheckBoxHS
@@ -332,7 +332,7 @@ Partial Public Class frmMain
     Private Sub EffettuaIlTestSugliStopLossETakeProfitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EffettuaIlTestSugliStopLossETakeProfitToolStripMenuItem.Click
         On Error Resume Next
 
-        ' This mirrors EODTestSLTP_Click_1 the other way round. The menu item and toolbar button
+        ' This mirrors EODTestSLTP_Click the other way round. The menu item and toolbar button
         ' must always show the same state.
         If EffettuaIlTestSugliStopLossETakeProfitToolStripMenuItem.Checked = True Then
             EODTestSLTP.Image = My.Resources.CheckBoxHS

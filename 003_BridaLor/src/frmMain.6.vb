@@ -213,7 +213,7 @@ Partial Public Class frmMain
             Case 1 ' Tile Horizontal
                 TileHorizontalToolStripMenuItem_Click(Nothing, Nothing)
             Case 2 ' Tile Vertical
-                TileVerticleToolStripMenuItem_Click(Nothing, Nothing)
+                TileVerticalToolStripMenuItem_Click(Nothing, Nothing)
             Case 3 ' Cascade
                 CascadeToolStripMenuItem_Click(Nothing, Nothing)
             Case 4 ' Close ALL

@@ -138,7 +138,7 @@ Partial Public Class frmMain
 
 #End Region
 
-    Private Sub ToolStripMenuItem11_Click(sender As System.Object, e As System.EventArgs) Handles AnalisiBacktestDEMA.Click
+    Private Sub AnalisiBacktestDEMA_Click(sender As System.Object, e As System.EventArgs) Handles AnalisiBacktestDEMA.Click
         Dim Form_DEMA As New f_DEMA
         Form_DEMA.Show()
 
