@@ -35,7 +35,7 @@ Partial Class ExplorerStyleViewer
         Me.Label2 = New System.Windows.Forms.Label()
         Me.OK_Button = New System.Windows.Forms.Button()
         Me.Cancel_Button = New System.Windows.Forms.Button()
-        Me.muovisu = New System.Windows.Forms.Button()
+        Me.aiuto = New System.Windows.Forms.Button()
         Me.cercadescr = New System.Windows.Forms.Button()
         Me.ListaCartelle = New System.Windows.Forms.ListBox()
         Me.sfogliams = New System.Windows.Forms.Button()
@@ -227,20 +227,20 @@ Partial Class ExplorerStyleViewer
         Me.Cancel_Button.TabIndex = 12
         Me.Cancel_Button.Text = "&Esci"
         '
-        'muovisu
+        'aiuto
         '
-        Me.muovisu.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.muovisu.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.muovisu.Image = My.Resources.Resources.Help
-        Me.muovisu.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.muovisu.Location = New System.Drawing.Point(427, 635)
-        Me.muovisu.Margin = New System.Windows.Forms.Padding(4)
-        Me.muovisu.Name = "muovisu"
-        Me.muovisu.Size = New System.Drawing.Size(68, 30)
-        Me.muovisu.TabIndex = 15
-        Me.muovisu.Text = "&Aiuto"
-        Me.muovisu.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.muovisu.UseVisualStyleBackColor = True
+        Me.aiuto.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.aiuto.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.aiuto.Image = My.Resources.Resources.Help
+        Me.aiuto.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.aiuto.Location = New System.Drawing.Point(427, 635)
+        Me.aiuto.Margin = New System.Windows.Forms.Padding(4)
+        Me.aiuto.Name = "aiuto"
+        Me.aiuto.Size = New System.Drawing.Size(68, 30)
+        Me.aiuto.TabIndex = 15
+        Me.aiuto.Text = "&Aiuto"
+        Me.aiuto.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.aiuto.UseVisualStyleBackColor = True
         '
         'cercadescr
         '
@@ -359,7 +359,7 @@ Partial Class ExplorerStyleViewer
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.OK_Button)
         Me.Controls.Add(Me.Cancel_Button)
-        Me.Controls.Add(Me.muovisu)
+        Me.Controls.Add(Me.aiuto)
         Me.Controls.Add(Me.cercadescr)
         Me.Controls.Add(Me.ListaCartelle)
         Me.Controls.Add(Me.sfogliams)
@@ -394,7 +394,7 @@ Partial Class ExplorerStyleViewer
     Friend WithEvents Label2 As Label
     Friend WithEvents OK_Button As Button
     Friend WithEvents Cancel_Button As Button
-    Friend WithEvents muovisu As Button
+    Friend WithEvents aiuto As Button
     Friend WithEvents cercadescr As Button
     Friend WithEvents ListaCartelle As ListBox
     Friend WithEvents sfogliams As Button

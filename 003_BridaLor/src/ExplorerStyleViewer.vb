@@ -840,7 +840,7 @@ Public Class ExplorerStyleViewer
 
     End Sub
 
-    Private Sub muovisu_Click(sender As Object, e As EventArgs) Handles muovisu.Click
+    Private Sub aiuto_Click(sender As Object, e As EventArgs) Handles aiuto.Click
         On Error Resume Next
 
         Dim lvaa1 As String

@@ -45,7 +45,7 @@ Partial Class f_text
         Me.Label2 = New System.Windows.Forms.Label
         Me.Button1 = New System.Windows.Forms.Button
         Me.LogoPictureBox = New System.Windows.Forms.PictureBox
-        Me.muovisu = New System.Windows.Forms.Button
+        Me.aiuto = New System.Windows.Forms.Button
         Me.GroupBox1.SuspendLayout()
         Me.GroupBox2.SuspendLayout()
         CType(Me.LogoPictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -280,19 +280,19 @@ Partial Class f_text
         Me.LogoPictureBox.TabIndex = 0
         Me.LogoPictureBox.TabStop = False
         '
-        'muovisu
+        'aiuto
         '
-        Me.muovisu.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.muovisu.Image = My.Resources.Resources.Help
-        Me.muovisu.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.muovisu.Location = New System.Drawing.Point(749, 16)
-        Me.muovisu.Margin = New System.Windows.Forms.Padding(4)
-        Me.muovisu.Name = "muovisu"
-        Me.muovisu.Size = New System.Drawing.Size(78, 32)
-        Me.muovisu.TabIndex = 75
-        Me.muovisu.Text = "Aiuto"
-        Me.muovisu.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.muovisu.UseVisualStyleBackColor = True
+        Me.aiuto.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.aiuto.Image = My.Resources.Resources.Help
+        Me.aiuto.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.aiuto.Location = New System.Drawing.Point(749, 16)
+        Me.aiuto.Margin = New System.Windows.Forms.Padding(4)
+        Me.aiuto.Name = "aiuto"
+        Me.aiuto.Size = New System.Drawing.Size(78, 32)
+        Me.aiuto.TabIndex = 75
+        Me.aiuto.Text = "Aiuto"
+        Me.aiuto.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.aiuto.UseVisualStyleBackColor = True
         '
         'f_text
         '
@@ -302,7 +302,7 @@ Partial Class f_text
         Me.CancelButton = Me.Button1
         Me.ClientSize = New System.Drawing.Size(843, 604)
         Me.ControlBox = False
-        Me.Controls.Add(Me.muovisu)
+        Me.Controls.Add(Me.aiuto)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.GroupBox2)
         Me.Controls.Add(Me.GroupBox1)
@@ -342,6 +342,6 @@ Partial Class f_text
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents acquista As System.Windows.Forms.Button
     Friend WithEvents info As System.Windows.Forms.Button
-    Friend WithEvents muovisu As System.Windows.Forms.Button
+    Friend WithEvents aiuto As System.Windows.Forms.Button
 
 End Class

@@ -168,7 +168,7 @@ Public Class f_text
         ShellExecute(hWnd, vbNullString, strFile, Nothing, strDir, SW_SHOWNORMAL)
     End Sub
 
-    Private Sub muovisu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles muovisu.Click
+    Private Sub aiuto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles aiuto.Click
         On Error Resume Next
         Dim hWnd As Int32
         hWnd = Me.Handle.ToInt32

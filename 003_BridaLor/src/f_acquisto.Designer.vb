@@ -41,7 +41,7 @@ Partial Class f_acquisto
         Me.l_nomet = New System.Windows.Forms.TextBox()
         Me.Label5 = New System.Windows.Forms.Label()
         Me.Label8 = New System.Windows.Forms.Label()
-        Me.muovisu = New System.Windows.Forms.Button()
+        Me.aiuto = New System.Windows.Forms.Button()
         Me.GroupBox2.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -257,19 +257,19 @@ Partial Class f_acquisto
         Me.Label8.TabIndex = 33
         Me.Label8.Text = "Titolo selezionato:"
         '
-        'muovisu
+        'aiuto
         '
-        Me.muovisu.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.muovisu.Image = My.Resources.Resources.Help
-        Me.muovisu.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.muovisu.Location = New System.Drawing.Point(13, 356)
-        Me.muovisu.Margin = New System.Windows.Forms.Padding(4)
-        Me.muovisu.Name = "muovisu"
-        Me.muovisu.Size = New System.Drawing.Size(68, 32)
-        Me.muovisu.TabIndex = 72
-        Me.muovisu.Text = "Aiuto"
-        Me.muovisu.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.muovisu.UseVisualStyleBackColor = True
+        Me.aiuto.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.aiuto.Image = My.Resources.Resources.Help
+        Me.aiuto.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.aiuto.Location = New System.Drawing.Point(13, 356)
+        Me.aiuto.Margin = New System.Windows.Forms.Padding(4)
+        Me.aiuto.Name = "aiuto"
+        Me.aiuto.Size = New System.Drawing.Size(68, 32)
+        Me.aiuto.TabIndex = 72
+        Me.aiuto.Text = "Aiuto"
+        Me.aiuto.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.aiuto.UseVisualStyleBackColor = True
         '
         'f_acquisto
         '
@@ -277,7 +277,7 @@ Partial Class f_acquisto
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.annulla
         Me.ClientSize = New System.Drawing.Size(903, 396)
-        Me.Controls.Add(Me.muovisu)
+        Me.Controls.Add(Me.aiuto)
         Me.Controls.Add(Me.o_tipo2)
         Me.Controls.Add(Me.o_tipo1)
         Me.Controls.Add(Me.Label1)
@@ -320,5 +320,5 @@ Partial Class f_acquisto
     Friend WithEvents t_importon As System.Windows.Forms.TextBox
     Friend WithEvents t_quote As System.Windows.Forms.TextBox
     Friend WithEvents t_eta As System.Windows.Forms.DateTimePicker
-    Friend WithEvents muovisu As System.Windows.Forms.Button
+    Friend WithEvents aiuto As System.Windows.Forms.Button
 End Class

@@ -411,7 +411,7 @@ Public Class f_acquisto
 
     End Sub
 
-    Private Sub muovisu_Click(sender As System.Object, e As System.EventArgs) Handles muovisu.Click
+    Private Sub aiuto_Click(sender As System.Object, e As System.EventArgs) Handles aiuto.Click
         ' A failure to open the help page is ignored. The start folder is the root of the drive
         ' holding the application.
         On Error Resume Next

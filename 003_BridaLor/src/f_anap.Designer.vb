@@ -39,7 +39,7 @@ Partial Class f_anap
         Me.DataGridView1 = New System.Windows.Forms.DataGridView()
         Me.Grafico = New System.Windows.Forms.DataGridViewImageColumn()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
-        Me.muovisu = New System.Windows.Forms.Button()
+        Me.aiuto = New System.Windows.Forms.Button()
         Me.scegli = New System.Windows.Forms.Button()
         Me.Label6 = New System.Windows.Forms.Label()
         Me.t_dt1 = New System.Windows.Forms.DateTimePicker()
@@ -242,7 +242,7 @@ Partial Class f_anap
         Me.GroupBox1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.GroupBox1.Controls.Add(Me.muovisu)
+        Me.GroupBox1.Controls.Add(Me.aiuto)
         Me.GroupBox1.Controls.Add(Me.scegli)
         Me.GroupBox1.Controls.Add(Me.Label6)
         Me.GroupBox1.Controls.Add(Me.t_dt1)
@@ -262,19 +262,19 @@ Partial Class f_anap
         Me.GroupBox1.TabStop = False
         Me.GroupBox1.Text = "Dati Portafoglio da analizzare:"
         '
-        'muovisu
+        'aiuto
         '
-        Me.muovisu.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.muovisu.Image = My.Resources.Resources.Help
-        Me.muovisu.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.muovisu.Location = New System.Drawing.Point(1212, 25)
-        Me.muovisu.Margin = New System.Windows.Forms.Padding(4)
-        Me.muovisu.Name = "muovisu"
-        Me.muovisu.Size = New System.Drawing.Size(78, 32)
-        Me.muovisu.TabIndex = 76
-        Me.muovisu.Text = "Aiuto"
-        Me.muovisu.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.muovisu.UseVisualStyleBackColor = True
+        Me.aiuto.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.aiuto.Image = My.Resources.Resources.Help
+        Me.aiuto.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.aiuto.Location = New System.Drawing.Point(1212, 25)
+        Me.aiuto.Margin = New System.Windows.Forms.Padding(4)
+        Me.aiuto.Name = "aiuto"
+        Me.aiuto.Size = New System.Drawing.Size(78, 32)
+        Me.aiuto.TabIndex = 76
+        Me.aiuto.Text = "Aiuto"
+        Me.aiuto.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.aiuto.UseVisualStyleBackColor = True
         '
         'scegli
         '
@@ -561,5 +561,5 @@ Partial Class f_anap
     Friend WithEvents t_margine As System.Windows.Forms.TextBox
     Friend WithEvents DockWindow As System.Windows.Forms.Button
     Friend WithEvents UnDockWindow As System.Windows.Forms.Button
-    Friend WithEvents muovisu As System.Windows.Forms.Button
+    Friend WithEvents aiuto As System.Windows.Forms.Button
 End Class

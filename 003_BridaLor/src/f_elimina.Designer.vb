@@ -53,7 +53,7 @@ Partial Class f_elimina
         Me.listacanc = New System.Windows.Forms.ListBox()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.ButtonChiudi = New System.Windows.Forms.Button()
-        Me.muovisu = New System.Windows.Forms.Button()
+        Me.aiuto = New System.Windows.Forms.Button()
         Me.Panel1.SuspendLayout()
         Me.GroupBox1.SuspendLayout()
         Me.Panel3.SuspendLayout()
@@ -442,19 +442,19 @@ Partial Class f_elimina
         Me.ButtonChiudi.Text = "&Chiudi"
         Me.ButtonChiudi.UseVisualStyleBackColor = True
         '
-        'muovisu
+        'aiuto
         '
-        Me.muovisu.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.muovisu.Image = My.Resources.Resources.Help
-        Me.muovisu.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.muovisu.Location = New System.Drawing.Point(80, 412)
-        Me.muovisu.Margin = New System.Windows.Forms.Padding(4)
-        Me.muovisu.Name = "muovisu"
-        Me.muovisu.Size = New System.Drawing.Size(68, 32)
-        Me.muovisu.TabIndex = 72
-        Me.muovisu.Text = "Aiuto"
-        Me.muovisu.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.muovisu.UseVisualStyleBackColor = True
+        Me.aiuto.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.aiuto.Image = My.Resources.Resources.Help
+        Me.aiuto.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.aiuto.Location = New System.Drawing.Point(80, 412)
+        Me.aiuto.Margin = New System.Windows.Forms.Padding(4)
+        Me.aiuto.Name = "aiuto"
+        Me.aiuto.Size = New System.Drawing.Size(68, 32)
+        Me.aiuto.TabIndex = 72
+        Me.aiuto.Text = "Aiuto"
+        Me.aiuto.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.aiuto.UseVisualStyleBackColor = True
         '
         'f_elimina
         '
@@ -463,7 +463,7 @@ Partial Class f_elimina
         Me.BackColor = System.Drawing.SystemColors.Control
         Me.CancelButton = Me.ButtonChiudi
         Me.ClientSize = New System.Drawing.Size(1032, 586)
-        Me.Controls.Add(Me.muovisu)
+        Me.Controls.Add(Me.aiuto)
         Me.Controls.Add(Me.ButtonChiudi)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.listacanc)
@@ -517,5 +517,5 @@ End Sub
     Friend WithEvents r_alldata As System.Windows.Forms.RadioButton
     Friend WithEvents r_titolo As System.Windows.Forms.RadioButton
     Friend WithEvents c_paniere As System.Windows.Forms.ComboBox
-    Friend WithEvents muovisu As System.Windows.Forms.Button
+    Friend WithEvents aiuto As System.Windows.Forms.Button
 End Class

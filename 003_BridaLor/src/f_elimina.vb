@@ -601,7 +601,7 @@ Public Class f_elimina
         End If
     End Sub
 
-    Private Sub muovisu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles muovisu.Click
+    Private Sub aiuto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles aiuto.Click
         Dim link As String = Nothing
         Dim Comando As String = Nothing
         Dim Directory As String

@@ -46,7 +46,7 @@ Partial Class f_genetico
         Me.Preferenze = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripContainer = New System.Windows.Forms.ToolStripContainer()
         Me.GroupBox3 = New System.Windows.Forms.GroupBox()
-        Me.muovisu = New System.Windows.Forms.Button()
+        Me.aiuto = New System.Windows.Forms.Button()
         Me.CopiaReport = New System.Windows.Forms.Button()
         Me.listr = New System.Windows.Forms.ListBox()
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
@@ -269,7 +269,7 @@ Partial Class f_genetico
         '
         'GroupBox3
         '
-        Me.GroupBox3.Controls.Add(Me.muovisu)
+        Me.GroupBox3.Controls.Add(Me.aiuto)
         Me.GroupBox3.Controls.Add(Me.CopiaReport)
         Me.GroupBox3.Controls.Add(Me.listr)
         Me.GroupBox3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -282,19 +282,19 @@ Partial Class f_genetico
         Me.GroupBox3.TabStop = False
         Me.GroupBox3.Text = "Report:"
         '
-        'muovisu
+        'aiuto
         '
-        Me.muovisu.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.muovisu.Image = Global.BridaLor.My.Resources.Resources.Help
-        Me.muovisu.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.muovisu.Location = New System.Drawing.Point(393, 446)
-        Me.muovisu.Margin = New System.Windows.Forms.Padding(4)
-        Me.muovisu.Name = "muovisu"
-        Me.muovisu.Size = New System.Drawing.Size(68, 32)
-        Me.muovisu.TabIndex = 72
-        Me.muovisu.Text = "Aiuto"
-        Me.muovisu.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.muovisu.UseVisualStyleBackColor = True
+        Me.aiuto.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.aiuto.Image = Global.BridaLor.My.Resources.Resources.Help
+        Me.aiuto.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.aiuto.Location = New System.Drawing.Point(393, 446)
+        Me.aiuto.Margin = New System.Windows.Forms.Padding(4)
+        Me.aiuto.Name = "aiuto"
+        Me.aiuto.Size = New System.Drawing.Size(68, 32)
+        Me.aiuto.TabIndex = 72
+        Me.aiuto.Text = "Aiuto"
+        Me.aiuto.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.aiuto.UseVisualStyleBackColor = True
         '
         'CopiaReport
         '
@@ -865,5 +865,5 @@ Partial Class f_genetico
     Friend WithEvents listr As System.Windows.Forms.ListBox
     Friend WithEvents CopiaReport As System.Windows.Forms.Button
     Friend WithEvents Preferenze As System.Windows.Forms.ToolStripButton
-    Friend WithEvents muovisu As System.Windows.Forms.Button
+    Friend WithEvents aiuto As System.Windows.Forms.Button
 End Class

@@ -1465,7 +1465,7 @@ Public Class f_genetico
     ''' Launches the help page through the shell; On Error Resume Next ignores any failure to
     ''' launch.
     ''' </summary>
-    Private Sub muovisu_Click(sender As Object, e As EventArgs) Handles muovisu.Click
+    Private Sub aiuto_Click(sender As Object, e As EventArgs) Handles aiuto.Click
         On Error Resume Next
         Dim restore As Object
         Dim LpfNameString As String = Nothing

@@ -44,7 +44,7 @@ Partial Class f_impint
         Me.Label3 = New System.Windows.Forms.Label
         Me.Label11 = New System.Windows.Forms.Label
         Me.ch_nonmostrare = New System.Windows.Forms.CheckBox
-        Me.muovisu = New System.Windows.Forms.Button
+        Me.aiuto = New System.Windows.Forms.Button
         Me.Panel1.SuspendLayout()
         Me.p01Benvenuto.SuspendLayout()
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -316,19 +316,19 @@ Partial Class f_impint
         Me.ch_nonmostrare.Text = "Mostra di nuovo questa finestra di avviso"
         Me.ch_nonmostrare.UseVisualStyleBackColor = True
         '
-        'muovisu
+        'aiuto
         '
-        Me.muovisu.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.muovisu.Image = My.Resources.Resources.Help
-        Me.muovisu.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.muovisu.Location = New System.Drawing.Point(443, 576)
-        Me.muovisu.Margin = New System.Windows.Forms.Padding(4)
-        Me.muovisu.Name = "muovisu"
-        Me.muovisu.Size = New System.Drawing.Size(68, 32)
-        Me.muovisu.TabIndex = 72
-        Me.muovisu.Text = "Aiuto"
-        Me.muovisu.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.muovisu.UseVisualStyleBackColor = True
+        Me.aiuto.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.aiuto.Image = My.Resources.Resources.Help
+        Me.aiuto.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.aiuto.Location = New System.Drawing.Point(443, 576)
+        Me.aiuto.Margin = New System.Windows.Forms.Padding(4)
+        Me.aiuto.Name = "aiuto"
+        Me.aiuto.Size = New System.Drawing.Size(68, 32)
+        Me.aiuto.TabIndex = 72
+        Me.aiuto.Text = "Aiuto"
+        Me.aiuto.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.aiuto.UseVisualStyleBackColor = True
         '
         'f_impint
         '
@@ -336,7 +336,7 @@ Partial Class f_impint
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.ButtonChiudi
         Me.ClientSize = New System.Drawing.Size(957, 615)
-        Me.Controls.Add(Me.muovisu)
+        Me.Controls.Add(Me.aiuto)
         Me.Controls.Add(Me.ButtonChiudi)
         Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.ch_nonmostrare)
@@ -381,5 +381,5 @@ Partial Class f_impint
     Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
     Friend WithEvents guidaexcel As System.Windows.Forms.Button
     Friend WithEvents Label8 As System.Windows.Forms.Label
-    Friend WithEvents muovisu As System.Windows.Forms.Button
+    Friend WithEvents aiuto As System.Windows.Forms.Button
 End Class

@@ -46,7 +46,7 @@ Public Class f_impint
         ' SW_SHOWNORMAL opens a normal window, and any failure is skipped silently.
         ShellExecute(Me.Handle.ToInt32, vbNullString, path_db & "Documenti\ImpostazioniExcel.pdf", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
-    Private Sub muovisu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles muovisu.Click
+    Private Sub aiuto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles aiuto.Click
         On Error Resume Next
         ShellExecute(Me.Handle.ToInt32, vbNullString, "https://www.software-help.example/guida-online/installazione-e-primo-avviamento", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub

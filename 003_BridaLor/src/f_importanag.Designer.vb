@@ -24,7 +24,7 @@ Partial Class f_importanag
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(f_importanag))
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
-        Me.muovisu = New System.Windows.Forms.Button()
+        Me.aiuto = New System.Windows.Forms.Button()
         Me.r_importamiroto = New System.Windows.Forms.RadioButton()
         Me.r_importafida = New System.Windows.Forms.RadioButton()
         Me.importanagrafica = New System.Windows.Forms.Button()
@@ -33,7 +33,7 @@ Partial Class f_importanag
         '
         'GroupBox1
         '
-        Me.GroupBox1.Controls.Add(Me.muovisu)
+        Me.GroupBox1.Controls.Add(Me.aiuto)
         Me.GroupBox1.Controls.Add(Me.r_importamiroto)
         Me.GroupBox1.Controls.Add(Me.r_importafida)
         Me.GroupBox1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
@@ -46,19 +46,19 @@ Partial Class f_importanag
         Me.GroupBox1.TabStop = false
         Me.GroupBox1.Text = "Tipologia/Fonte dell'Anagrafica da importare:"
         '
-        'muovisu
+        'aiuto
         '
-        Me.muovisu.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
-        Me.muovisu.Image = My.Resources.Resources.Help
-        Me.muovisu.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.muovisu.Location = New System.Drawing.Point(496, 38)
-        Me.muovisu.Margin = New System.Windows.Forms.Padding(4)
-        Me.muovisu.Name = "muovisu"
-        Me.muovisu.Size = New System.Drawing.Size(68, 32)
-        Me.muovisu.TabIndex = 2
-        Me.muovisu.Text = "Aiuto"
-        Me.muovisu.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.muovisu.UseVisualStyleBackColor = true
+        Me.aiuto.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.aiuto.Image = My.Resources.Resources.Help
+        Me.aiuto.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.aiuto.Location = New System.Drawing.Point(496, 38)
+        Me.aiuto.Margin = New System.Windows.Forms.Padding(4)
+        Me.aiuto.Name = "aiuto"
+        Me.aiuto.Size = New System.Drawing.Size(68, 32)
+        Me.aiuto.TabIndex = 2
+        Me.aiuto.Text = "Aiuto"
+        Me.aiuto.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.aiuto.UseVisualStyleBackColor = true
         '
         'r_importamiroto
         '
@@ -123,5 +123,5 @@ End Sub
     Friend WithEvents importanagrafica As System.Windows.Forms.Button
     Friend WithEvents r_importafida As System.Windows.Forms.RadioButton
     Friend WithEvents r_importamiroto As System.Windows.Forms.RadioButton
-    Friend WithEvents muovisu As System.Windows.Forms.Button
+    Friend WithEvents aiuto As System.Windows.Forms.Button
 End Class

@@ -23,7 +23,7 @@ Public Class f_importanag
         Me.Close()
 
     End Sub
-    Private Sub muovisu_Click(sender As System.Object, e As System.EventArgs) Handles muovisu.Click
+    Private Sub aiuto_Click(sender As System.Object, e As System.EventArgs) Handles aiuto.Click
 
         ' Any failure to open the guide is ignored without a message.
         On Error Resume Next

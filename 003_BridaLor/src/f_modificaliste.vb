@@ -364,7 +364,7 @@ Public Class f_modificaliste
         End If
     End Sub
 
-    Private Sub muovisu_Click(sender As Object, e As EventArgs) Handles muovisu.Click
+    Private Sub aiuto_Click(sender As Object, e As EventArgs) Handles aiuto.Click
         On Error Resume Next
         ShellExecute(Me.Handle.ToInt32, Nothing, "https://www.docs.example/guida-online/gestione-liste-titoli-per-il-download-da-yahoo", Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub

@@ -30,7 +30,7 @@ Partial Class f_obblig
         Me.DataGridView1 = New System.Windows.Forms.DataGridView()
         Me.Grafico = New System.Windows.Forms.DataGridViewImageColumn()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
-        Me.muovisu = New System.Windows.Forms.Button()
+        Me.aiuto = New System.Windows.Forms.Button()
         Me.UnDockWindow = New System.Windows.Forms.Button()
         Me.DockWindow = New System.Windows.Forms.Button()
         Me.Label6 = New System.Windows.Forms.Label()
@@ -123,7 +123,7 @@ Partial Class f_obblig
         Me.GroupBox1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.GroupBox1.Controls.Add(Me.muovisu)
+        Me.GroupBox1.Controls.Add(Me.aiuto)
         Me.GroupBox1.Controls.Add(Me.UnDockWindow)
         Me.GroupBox1.Controls.Add(Me.DockWindow)
         Me.GroupBox1.Controls.Add(Me.Label6)
@@ -142,19 +142,19 @@ Partial Class f_obblig
         Me.GroupBox1.TabStop = False
         Me.GroupBox1.Text = "Data dei Titoli Obbligazionari da analizzare:"
         '
-        'muovisu
+        'aiuto
         '
-        Me.muovisu.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.muovisu.Image = My.Resources.Resources.Help
-        Me.muovisu.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.muovisu.Location = New System.Drawing.Point(876, 25)
-        Me.muovisu.Margin = New System.Windows.Forms.Padding(4)
-        Me.muovisu.Name = "muovisu"
-        Me.muovisu.Size = New System.Drawing.Size(78, 32)
-        Me.muovisu.TabIndex = 75
-        Me.muovisu.Text = "Aiuto"
-        Me.muovisu.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.muovisu.UseVisualStyleBackColor = True
+        Me.aiuto.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.aiuto.Image = My.Resources.Resources.Help
+        Me.aiuto.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.aiuto.Location = New System.Drawing.Point(876, 25)
+        Me.aiuto.Margin = New System.Windows.Forms.Padding(4)
+        Me.aiuto.Name = "aiuto"
+        Me.aiuto.Size = New System.Drawing.Size(78, 32)
+        Me.aiuto.TabIndex = 75
+        Me.aiuto.Text = "Aiuto"
+        Me.aiuto.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.aiuto.UseVisualStyleBackColor = True
         '
         'UnDockWindow
         '
@@ -419,6 +419,6 @@ Partial Class f_obblig
     Friend WithEvents Grafico As System.Windows.Forms.DataGridViewImageColumn
     Friend WithEvents UnDockWindow As System.Windows.Forms.Button
     Friend WithEvents DockWindow As System.Windows.Forms.Button
-    Friend WithEvents muovisu As System.Windows.Forms.Button
+    Friend WithEvents aiuto As System.Windows.Forms.Button
 
 End Class

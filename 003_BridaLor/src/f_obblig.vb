@@ -328,7 +328,7 @@ Public Class f_obblig
         SganciaMdi(Me)
         Me.MdiParent = Nothing
     End Sub
-    Private Sub muovisu_Click(sender As Object, e As EventArgs) Handles muovisu.Click
+    Private Sub aiuto_Click(sender As Object, e As EventArgs) Handles aiuto.Click
         On Error Resume Next
         Dim FORM_HANDLE As IntPtr = Me.Handle
         Dim DO_IT As Integer

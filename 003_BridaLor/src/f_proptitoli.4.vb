@@ -20,7 +20,7 @@ Partial Public Class f_proptitoli
         End If
     End Sub
 
-    Private Sub muovisu_Click(sender As Object, e As EventArgs) Handles muovisu.Click
+    Private Sub aiuto_Click(sender As Object, e As EventArgs) Handles aiuto.Click
         ' If the launch fails, nothing is shown.
         On Error Resume Next
         ' A null verb opens the page in the default browser. The working folder is the root of the

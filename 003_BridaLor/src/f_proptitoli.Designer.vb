@@ -226,7 +226,7 @@ Partial Class f_proptitoli
     Friend WithEvents ch_applica52 As System.Windows.Forms.CheckBox
     Friend WithEvents ch_applica09 As System.Windows.Forms.CheckBox
     Friend WithEvents ck_trading As System.Windows.Forms.CheckBox
-    Friend WithEvents muovisu As System.Windows.Forms.Button
+    Friend WithEvents aiuto As System.Windows.Forms.Button
     Friend WithEvents ch_applica53 As System.Windows.Forms.CheckBox
     Friend WithEvents ch_AttivaTSVol As System.Windows.Forms.CheckBox
 End Class

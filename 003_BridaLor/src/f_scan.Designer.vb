@@ -39,7 +39,7 @@ Partial Class f_scan
         Me.framet = New System.Windows.Forms.GroupBox()
         Me.Label6 = New System.Windows.Forms.Label()
         Me.combo2 = New System.Windows.Forms.ComboBox()
-        Me.muovisu = New System.Windows.Forms.Button()
+        Me.aiuto = New System.Windows.Forms.Button()
         Me.DataGridView1 = New System.Windows.Forms.DataGridView()
         Me.Grafico = New System.Windows.Forms.DataGridViewImageColumn()
         Me.Label4 = New System.Windows.Forms.Label()
@@ -231,7 +231,7 @@ Partial Class f_scan
         Me.TableLayoutPanel1.SetColumnSpan(Me.framet, 2)
         Me.framet.Controls.Add(Me.Label6)
         Me.framet.Controls.Add(Me.combo2)
-        Me.framet.Controls.Add(Me.muovisu)
+        Me.framet.Controls.Add(Me.aiuto)
         Me.framet.Controls.Add(Me.DataGridView1)
         Me.framet.Controls.Add(Me.Label4)
         Me.framet.Controls.Add(Me.t_ngg)
@@ -269,19 +269,19 @@ Partial Class f_scan
         Me.combo2.Size = New System.Drawing.Size(127, 25)
         Me.combo2.TabIndex = 0
         '
-        'muovisu
+        'aiuto
         '
-        Me.muovisu.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.muovisu.Image = My.Resources.Resources.Help
-        Me.muovisu.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.muovisu.Location = New System.Drawing.Point(359, 10)
-        Me.muovisu.Margin = New System.Windows.Forms.Padding(4)
-        Me.muovisu.Name = "muovisu"
-        Me.muovisu.Size = New System.Drawing.Size(78, 32)
-        Me.muovisu.TabIndex = 75
-        Me.muovisu.Text = "Aiuto"
-        Me.muovisu.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.muovisu.UseVisualStyleBackColor = True
+        Me.aiuto.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.aiuto.Image = My.Resources.Resources.Help
+        Me.aiuto.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.aiuto.Location = New System.Drawing.Point(359, 10)
+        Me.aiuto.Margin = New System.Windows.Forms.Padding(4)
+        Me.aiuto.Name = "aiuto"
+        Me.aiuto.Size = New System.Drawing.Size(78, 32)
+        Me.aiuto.TabIndex = 75
+        Me.aiuto.Text = "Aiuto"
+        Me.aiuto.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.aiuto.UseVisualStyleBackColor = True
         '
         'DataGridView1
         '
@@ -588,7 +588,7 @@ Partial Class f_scan
     Friend WithEvents UnDockWindow As Button
     Friend WithEvents DockWindow As Button
     Friend WithEvents Label5 As Label
-    Friend WithEvents muovisu As Button
+    Friend WithEvents aiuto As Button
     Friend WithEvents Label6 As Label
     Friend WithEvents combo2 As ComboBox
 End Class

@@ -1655,7 +1655,7 @@ Public Class f_scan
 
     End Sub
 
-    Private Sub muovisu_Click(sender As Object, e As EventArgs) Handles muovisu.Click
+    Private Sub aiuto_Click(sender As Object, e As EventArgs) Handles aiuto.Click
 
         On Error Resume Next
 

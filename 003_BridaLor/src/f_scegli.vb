@@ -1103,7 +1103,7 @@ Public Class f_scegli
         floading = False
     End Sub
 
-    Private Sub muovisu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles muovisu.Click
+    Private Sub aiuto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles aiuto.Click
         On Error Resume Next
         ' The working folder is the root of the drive holding the program, so "D:\Apps\Miroto"
         ' gives "D:\".

@@ -1481,7 +1481,7 @@ Public Class f_segf
         Me.MdiParent = Nothing
     End Sub
 
-    Private Sub muovisu_Click(sender As Object, e As EventArgs) Handles muovisu.Click
+    Private Sub aiuto_Click(sender As Object, e As EventArgs) Handles aiuto.Click
 
         On Error Resume Next
 

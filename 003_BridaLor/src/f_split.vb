@@ -229,7 +229,7 @@ Public Class f_split
         End If
     End Sub
 
-    Private Sub muovisu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles muovisu.Click
+    Private Sub aiuto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles aiuto.Click
         On Error Resume Next
         System.Diagnostics.Process.Start("https://www.guida-programma.example/guida-online/altre-funzioni-avanzate-di-gestione-dei-dati")
     End Sub

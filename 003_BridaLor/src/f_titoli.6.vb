@@ -488,7 +488,7 @@ Partial Public Class f_titoli
 
     End Sub
 
-    Private Sub muovisu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles muovisu.Click
+    Private Sub aiuto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles aiuto.Click
         ' If the browser cannot be launched, the error is ignored and the click does nothing.
         On Error Resume Next
         ShellExecute(Me.Handle.ToInt32, Nothing, "https://www.guida-programma.example/guida-online/gestione-e-modifica-dei-titoli", Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)

@@ -129,7 +129,7 @@ Partial Public Class f_titoli
     Friend WithEvents c_commento As System.Windows.Forms.ComboBox
     Friend WithEvents Label66 As System.Windows.Forms.Label
     Friend WithEvents EditListeYahoo As System.Windows.Forms.Button
-    Friend WithEvents muovisu As System.Windows.Forms.Button
+    Friend WithEvents aiuto As System.Windows.Forms.Button
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents Button3 As System.Windows.Forms.Button
     Friend WithEvents Button2 As System.Windows.Forms.Button

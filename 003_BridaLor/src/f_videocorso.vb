@@ -372,7 +372,7 @@ Public Class f_videocorso
     ''' Opens the online help index in the default browser. Nothing checks for a connection first,
     ''' and with errors skipped, a launch that fails is silent.
     ''' </summary>
-    Private Sub muovisu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles muovisu.Click
+    Private Sub aiuto_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles aiuto.Click
         On Error Resume Next
         Dim handle As IntPtr, rp As Long
         Dim lretval As Int32

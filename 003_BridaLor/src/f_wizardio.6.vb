@@ -151,7 +151,7 @@ Partial Public Class f_wizardio
 
     End Sub
 
-    Private Sub muovisu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles muovisu.Click
+    Private Sub aiuto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles aiuto.Click
         On Error Resume Next
 
         ' The working directory is the root of the drive the application runs from, e.g. "C:\".

@@ -79,7 +79,7 @@ Partial Class f_wizardio
         Me.PictureBox11 = New System.Windows.Forms.PictureBox()
         Me.Label11 = New System.Windows.Forms.Label()
         Me.l_prop = New System.Windows.Forms.Label()
-        Me.muovisu = New System.Windows.Forms.Button()
+        Me.aiuto = New System.Windows.Forms.Button()
         Me.ButtonChiudi = New System.Windows.Forms.Button()
         Me.avanti = New System.Windows.Forms.Button()
         Me.Indietro = New System.Windows.Forms.Button()
@@ -1004,19 +1004,19 @@ Partial Class f_wizardio
         Me.l_prop.Text = "Benvenuto nel Wizard per l'Import/Export dei Dati Storici !!!"
         Me.l_prop.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        'muovisu
+        'aiuto
         '
-        Me.muovisu.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.muovisu.Image = My.Resources.Resources.Help
-        Me.muovisu.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.muovisu.Location = New System.Drawing.Point(362, 533)
-        Me.muovisu.Margin = New System.Windows.Forms.Padding(4)
-        Me.muovisu.Name = "muovisu"
-        Me.muovisu.Size = New System.Drawing.Size(78, 32)
-        Me.muovisu.TabIndex = 74
-        Me.muovisu.Text = "Aiuto"
-        Me.muovisu.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.muovisu.UseVisualStyleBackColor = True
+        Me.aiuto.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.aiuto.Image = My.Resources.Resources.Help
+        Me.aiuto.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.aiuto.Location = New System.Drawing.Point(362, 533)
+        Me.aiuto.Margin = New System.Windows.Forms.Padding(4)
+        Me.aiuto.Name = "aiuto"
+        Me.aiuto.Size = New System.Drawing.Size(78, 32)
+        Me.aiuto.TabIndex = 74
+        Me.aiuto.Text = "Aiuto"
+        Me.aiuto.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.aiuto.UseVisualStyleBackColor = True
         '
         'ButtonChiudi
         '
@@ -1080,7 +1080,7 @@ Partial Class f_wizardio
         Me.BackColor = System.Drawing.SystemColors.Control
         Me.CancelButton = Me.ButtonChiudi
         Me.ClientSize = New System.Drawing.Size(804, 571)
-        Me.Controls.Add(Me.muovisu)
+        Me.Controls.Add(Me.aiuto)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.Indietro)
         Me.Controls.Add(Me.avanti)

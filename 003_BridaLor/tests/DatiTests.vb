@@ -320,7 +320,7 @@ Public Class DatiTests
         Assert.False(f.OK.Enabled)
         Dim link = Sub(l As LinkLabel) GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l, {New LinkLabelLinkClickedEventArgs(l.Links(0))})
         Assert.Equal({"https://www.tradingvendor.example/", "mailto:software@tradingvendor.example", "https://www.tradingvendor.example/licenza", "https://www.tradingvendor.example/licenza", "https://www.tradingvendor.example/guida-online/installazione-e-primo-avviamento"},
-                     Aperti(Sub() link(f.lblink1), Sub() link(f.lblink2), AddressOf f.acquista.PerformClick, AddressOf f.info.PerformClick, AddressOf f.muovisu.PerformClick))
+                     Aperti(Sub() link(f.lblink1), Sub() link(f.lblink2), AddressOf f.acquista.PerformClick, AddressOf f.info.PerformClick, AddressOf f.aiuto.PerformClick))
         f.Close()
     End Sub
 
@@ -386,7 +386,7 @@ Public Class DatiTests
         Dim testi As List(Of String) = Messaggi(Sub() f.filmato01.PerformClick())
         Assert.Equal({"Filmato 01 Introduzione al Software Miroto X.wmv non trovato !!!   Impossibile visualizzare questo Video del Corso Multimediale.  Scaricare il Video Corso dal sito www.fornitore.example ..."}, testi)
         Assert.Equal({Path.Combine(d, "Filmati", "02 Caricamento dei Dati Storici Yahoo.wmv"), "https://www.fornitore.example/guida-online-di-miroto-trader/index"},
-                     Aperti(AddressOf f.filmato02.PerformClick, AddressOf f.muovisu.PerformClick))
+                     Aperti(AddressOf f.filmato02.PerformClick, AddressOf f.aiuto.PerformClick))
     End Sub
 
     <Fact>
