@@ -29,13 +29,13 @@ Partial Class frmMain
     Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents FunzioniAvanzateDiEliminazioneDeiTitoliToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PreferenzeGraficiAvanzati As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PreferenzeMetastock As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PreferenzeExcel As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PreferenzeAllarmi As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator37 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolStripMenuItem8 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PreferenzeVisualizzazioni As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator39 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents spldatabase As System.Windows.Forms.ToolStripSplitButton
     Friend WithEvents NuovoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -693,7 +693,7 @@ Partial Public Class frmMain
 
     ' ****************************************************************************************
     ' ****************************************************************************************
-    Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
+    Private Sub PreferenzeMetastock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreferenzeMetastock.Click
 
         Dim fstor As New f_opzioni
         On Error Resume Next
@@ -705,7 +705,7 @@ Partial Public Class frmMain
 
     ' ****************************************************************************************
     ' ****************************************************************************************
-    Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem3.Click
+    Private Sub PreferenzeExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreferenzeExcel.Click
 
         Dim fstor As New f_opzioni
         On Error Resume Next
@@ -716,7 +716,7 @@ Partial Public Class frmMain
     End Sub
     ' ****************************************************************************************
     ' ****************************************************************************************
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
+    Private Sub PreferenzeGraficiAvanzati_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreferenzeGraficiAvanzati.Click
 
         Dim fstor As New f_opzioni
         On Error Resume Next
@@ -736,7 +736,7 @@ Partial Public Class frmMain
         fstor.ShowDialog()
     End Sub
 
-    Private Sub ToolStripMenuItem7_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem7.Click
+    Private Sub PreferenzeAllarmi_Click(sender As Object, e As EventArgs) Handles PreferenzeAllarmi.Click
 
         Dim fstor As New f_opzioni
         On Error Resume Next
@@ -745,7 +745,7 @@ Partial Public Class frmMain
         fstor.ShowDialog()
     End Sub
 
-    Private Sub ToolStripMenuItem8_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem8.Click
+    Private Sub PreferenzeVisualizzazioni_Click(sender As Object, e As EventArgs) Handles PreferenzeVisualizzazioni.Click
 
         Dim fstor As New f_opzioni
         On Error Resume Next

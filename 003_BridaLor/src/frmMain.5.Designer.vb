@@ -11,7 +11,7 @@ Partial Class frmMain
     Friend WithEvents ConsultaSito As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator15 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents RipristinaPreferenzeDefault As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CaratteristicheSoftware As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents VideocorsoMultimediale As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TestTrailinStopLoss As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents EffettuaIlTestSuiTrailingStopToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -31,8 +31,8 @@ Partial Class frmMain
     Friend WithEvents ToolStripSeparator22 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents AnalisiForzaRelativa As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator23 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolStripMenuItem11 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CreaListaYahooDaPaniere As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CercaTitoloYahoo As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSplitButton1 As System.Windows.Forms.ToolStripSplitButton
@@ -46,14 +46,14 @@ Partial Class frmMain
     Friend WithEvents AggiornaDaMetastock As System.Windows.Forms.ToolStripButton
     Friend WithEvents ListeYToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents EditListeToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem9 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ModificaListeYahoo2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ModificaListeYahoo As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ListeYahToolStripMenuItem10 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripButton3 As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripButton4 As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripButton5 As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripButton6 As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ToolStripMenuItem10 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AnalisiObbligazioni As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents EODTestTSVol As System.Windows.Forms.ToolStripButton
     Friend WithEvents TestTSVolumi As System.Windows.Forms.ToolStripMenuItem
 End Class

@@ -578,7 +578,7 @@ Partial Public Class frmMain
 
     '*** APRI HOME PAGE NEL PANNELLO DI HELP ONLINE - HTML  ***
     <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining Or System.Runtime.CompilerServices.MethodImplOptions.NoOptimization)> _
-    Private Sub ToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem4.Click
+    Private Sub CaratteristicheSoftware_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CaratteristicheSoftware.Click
         Dim handle As IntPtr
         Dim handleStr As Integer
         Dim pagina As String

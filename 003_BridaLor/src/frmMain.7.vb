@@ -445,7 +445,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub ToolStripMenuItem11_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem11.Click
+    Private Sub CreaListaYahooDaPaniere_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CreaListaYahooDaPaniere.Click
         On Error Resume Next
         DownloadListaTitoliPaniereYahoo()
         ' The Activated handler is called directly to refresh the main window after the download,
@@ -455,7 +455,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub ToolStripMenuItem6_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem6.Click
+    Private Sub CercaTitoloYahoo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CercaTitoloYahoo.Click
         Dim cerca As String = ""
         cerca = InputBox("Digita il Nome o il Ticker del Titolo da cercare su Yahoo Finance: ")
         ' The search text is appended to the configured page address as typed; an empty answer
@@ -662,14 +662,14 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub ToolStripMenuItem5_Click_1(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem5.Click
+    Private Sub ModificaListeYahoo_Click(sender As System.Object, e As System.EventArgs) Handles ModificaListeYahoo.Click
         Dim liste As New f_modificaliste
         ftipolistey = 2
         liste.ShowDialog() 'apre quella che corrisponde alla finestra in Primo Piano
 
     End Sub
 
-    Private Sub ToolStripMenuItem9_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem9.Click
+    Private Sub ModificaListeYahoo2_Click(sender As System.Object, e As System.EventArgs) Handles ModificaListeYahoo2.Click
         Dim liste As New f_modificaliste
         ftipolistey = 2
         liste.ShowDialog() 'apre quella che corrisponde alla finestra in Primo Piano
@@ -712,7 +712,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub ToolStripButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton6.Click, ToolStripMenuItem10.Click
+    Private Sub ToolStripButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton6.Click, AnalisiObbligazioni.Click
         On Error Resume Next
 
         Dim frmOBBLIG As New f_obblig

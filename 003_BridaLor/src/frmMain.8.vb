@@ -41,7 +41,7 @@ Partial Public Class frmMain
         End If
         PreferenzeGenerali.YahooAzioniTestTSVol = EODTestTSVol.Checked
     End Sub
-    Private Sub ToolStripMenuItem12_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem12.Click, ToolStripButton7.Click
+    Private Sub AggiornaWinborsa_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AggiornaWinborsa.Click, ToolStripButton7.Click
 
         Dim f_opzioni As New f_opzioni
         Dim nd As Integer, numdir As Integer
@@ -182,12 +182,12 @@ ErroreCaricamento:
         MsgBox("Errore durante l'aggiornamento o il caricamento della Base Dati Metastock: " & Err.Description, MsgBoxStyle.Exclamation)
     End Sub
 
-    Private Sub ToolStripMenuItem13_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem13.Click
+    Private Sub RichiediAbbonamentoDati_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RichiediAbbonamentoDati.Click
         On Error Resume Next
         ShellExecute(Me.Handle.ToInt32, Nothing, "https://www.dataservice.example/base-dati", Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", vbNormalFocus)
     End Sub
 
-    Private Sub ToolStripMenuItem15_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem15.Click
+    Private Sub RichiediAbbonamentoDati2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RichiediAbbonamentoDati2.Click
         On Error Resume Next
         ShellExecute(Me.Handle.ToInt32, Nothing, "https://www.dataservice.example/base-dati", Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", vbNormalFocus)
     End Sub

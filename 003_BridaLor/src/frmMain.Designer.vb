@@ -28,11 +28,11 @@ Partial Class frmMain
         Me.CompattaIlDatabaseCorrenteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SvuotaCompletamenteIlDatabaseCorrenteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolsMenu = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem9 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ModificaListeYahoo2 = New System.Windows.Forms.ToolStripMenuItem()
         Me.OptionsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ScaricaDaYahooToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.PreferenzeMetastock = New System.Windows.Forms.ToolStripMenuItem()
         Me.ImportaStoriciDaFileMetastockToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator33 = New System.Windows.Forms.ToolStripSeparator()
         Me.WizardImportExportToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -40,14 +40,14 @@ Partial Class frmMain
         Me.EditDiTuttiIDatiToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.OperazioniAvanzateDiCancellazioneDeiDatiToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.DatiToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem12 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.AggiornaWinborsa = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator24 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripMenuItem5 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ModificaListeYahoo = New System.Windows.Forms.ToolStripMenuItem()
         Me.PreferenzeSuiDatiOdierniToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ScaricaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.RipetiCiclicamenteIlDownloadToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator45 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.PreferenzeExcel = New System.Windows.Forms.ToolStripMenuItem()
         Me.AggiornaDaExcel = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator46 = New System.Windows.Forms.ToolStripSeparator()
         Me.EliminaTuttiIDatiDiOggiToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -67,8 +67,8 @@ Partial Class frmMain
         Me.ToolStripSeparator11 = New System.Windows.Forms.ToolStripSeparator()
         Me.FunzioniAvanzateDiEliminazioneDeiTitoliToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator22 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripMenuItem6 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem11 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.CercaTitoloYahoo = New System.Windows.Forms.ToolStripMenuItem()
+        Me.CreaListaYahooDaPaniere = New System.Windows.Forms.ToolStripMenuItem()
         Me.EsportaListeTitoliYahooPanieri = New System.Windows.Forms.ToolStripMenuItem()
         Me.AssegnaTickerYahooDaDTS = New System.Windows.Forms.ToolStripMenuItem()
         Me.PortafogliToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -80,7 +80,7 @@ Partial Class frmMain
         Me.ToolStripSeparator38 = New System.Windows.Forms.ToolStripSeparator()
         Me.FunzioniCancellazionePortToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.GraficiToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.PreferenzeGraficiAvanzati = New System.Windows.Forms.ToolStripMenuItem()
         Me.ApriUnGraficoPerLAnalisiTecnicaAvanzataToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ApriUnGraficoDaFileMetastockToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator40 = New System.Windows.Forms.ToolStripSeparator()
@@ -93,13 +93,13 @@ Partial Class frmMain
         Me.ScansioneAvanzataDeiTitoliPerIlTradingToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator41 = New System.Windows.Forms.ToolStripSeparator()
         Me.StatisticheSuiRendimentiDelPortafoglioToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem10 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.AnalisiObbligazioni = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator16 = New System.Windows.Forms.ToolStripSeparator()
         Me.AnalisiForzaRelativa = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator23 = New System.Windows.Forms.ToolStripSeparator()
         Me.AnalisiBacktestDEMA = New System.Windows.Forms.ToolStripMenuItem()
         Me.AllarmiToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem7 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.PreferenzeAllarmi = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator37 = New System.Windows.Forms.ToolStripSeparator()
         Me.TestSugliAllarmiStopLossETakeProfitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.TestDegliAllarmiDiPerforazioneTrendlineToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -118,7 +118,7 @@ Partial Class frmMain
         Me.ModificaLaPasswordDiAccessoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.DatiDiRegistrazioneDellaLicenzaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ViewMenu = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem8 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.PreferenzeVisualizzazioni = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator39 = New System.Windows.Forms.ToolStripSeparator()
         Me.ToolBarToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.StoriciToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -135,7 +135,7 @@ Partial Class frmMain
         Me.VideocorsoMultimediale = New System.Windows.Forms.ToolStripMenuItem()
         Me.HelpManualePDF = New System.Windows.Forms.ToolStripMenuItem()
         Me.HelpGuidaCandlestick = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem4 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.CaratteristicheSoftware = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator8 = New System.Windows.Forms.ToolStripSeparator()
         Me.InfoLicenza = New System.Windows.Forms.ToolStripMenuItem()
         Me.AcquistaLicenza = New System.Windows.Forms.ToolStripMenuItem()
@@ -243,8 +243,8 @@ Partial Class frmMain
         Me.TickerBarSeparator = New System.Windows.Forms.ToolStripSeparator()
         Me.TimerExcel = New System.Windows.Forms.Timer(Me.components)
         Me.TimerTicker = New System.Windows.Forms.Timer(Me.components)
-        Me.ToolStripMenuItem13 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem15 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.RichiediAbbonamentoDati = New System.Windows.Forms.ToolStripMenuItem()
+        Me.RichiediAbbonamentoDati2 = New System.Windows.Forms.ToolStripMenuItem()
         Me.MenuStrip.SuspendLayout()
         Me.ToolStrip.SuspendLayout()
         Me.StatusStrip.SuspendLayout()
@@ -396,18 +396,18 @@ Partial Class frmMain
         '
         'ToolsMenu
         '
-        Me.ToolsMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem9, Me.OptionsToolStripMenuItem, Me.ScaricaDaYahooToolStripMenuItem, Me.ToolStripSeparator3, Me.ToolStripMenuItem15, Me.ToolStripMenuItem2, Me.ImportaStoriciDaFileMetastockToolStripMenuItem, Me.ToolStripSeparator33, Me.WizardImportExportToolStripMenuItem, Me.ToolStripSeparator35, Me.EditDiTuttiIDatiToolStripMenuItem, Me.OperazioniAvanzateDiCancellazioneDeiDatiToolStripMenuItem})
+        Me.ToolsMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ModificaListeYahoo2, Me.OptionsToolStripMenuItem, Me.ScaricaDaYahooToolStripMenuItem, Me.ToolStripSeparator3, Me.RichiediAbbonamentoDati2, Me.PreferenzeMetastock, Me.ImportaStoriciDaFileMetastockToolStripMenuItem, Me.ToolStripSeparator33, Me.WizardImportExportToolStripMenuItem, Me.ToolStripSeparator35, Me.EditDiTuttiIDatiToolStripMenuItem, Me.OperazioniAvanzateDiCancellazioneDeiDatiToolStripMenuItem})
         Me.ToolsMenu.Name = "ToolsMenu"
         Me.ToolsMenu.Size = New System.Drawing.Size(95, 24)
         Me.ToolsMenu.Text = "Dati &Storici"
         '
-        'ToolStripMenuItem9
+        'ModificaListeYahoo2
         '
-        Me.ToolStripMenuItem9.Image = Global.BridaLor.My.Resources.Resources.PublishPlanHS1
-        Me.ToolStripMenuItem9.Name = "ToolStripMenuItem9"
-        Me.ToolStripMenuItem9.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.Y), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem9.Size = New System.Drawing.Size(447, 24)
-        Me.ToolStripMenuItem9.Text = "Crea/Modifica le Liste Titoli di Download Yahoo"
+        Me.ModificaListeYahoo2.Image = Global.BridaLor.My.Resources.Resources.PublishPlanHS1
+        Me.ModificaListeYahoo2.Name = "ModificaListeYahoo2"
+        Me.ModificaListeYahoo2.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.Y), System.Windows.Forms.Keys)
+        Me.ModificaListeYahoo2.Size = New System.Drawing.Size(447, 24)
+        Me.ModificaListeYahoo2.Text = "Crea/Modifica le Liste Titoli di Download Yahoo"
         '
         'OptionsToolStripMenuItem
         '
@@ -432,14 +432,14 @@ Partial Class frmMain
         Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
         Me.ToolStripSeparator3.Size = New System.Drawing.Size(444, 6)
         '
-        'ToolStripMenuItem2
+        'PreferenzeMetastock
         '
-        Me.ToolStripMenuItem2.Image = Global.BridaLor.My.Resources.Resources.Task
-        Me.ToolStripMenuItem2.ImageTransparentColor = System.Drawing.Color.Fuchsia
-        Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
-        Me.ToolStripMenuItem2.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.M), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem2.Size = New System.Drawing.Size(447, 24)
-        Me.ToolStripMenuItem2.Text = "&Preferenze sull'importazione da File Metastock"
+        Me.PreferenzeMetastock.Image = Global.BridaLor.My.Resources.Resources.Task
+        Me.PreferenzeMetastock.ImageTransparentColor = System.Drawing.Color.Fuchsia
+        Me.PreferenzeMetastock.Name = "PreferenzeMetastock"
+        Me.PreferenzeMetastock.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.M), System.Windows.Forms.Keys)
+        Me.PreferenzeMetastock.Size = New System.Drawing.Size(447, 24)
+        Me.PreferenzeMetastock.Text = "&Preferenze sull'importazione da File Metastock"
         '
         'ImportaStoriciDaFileMetastockToolStripMenuItem
         '
@@ -486,33 +486,33 @@ Partial Class frmMain
         '
         'DatiToolStripMenuItem
         '
-        Me.DatiToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem12, Me.ToolStripSeparator24, Me.ToolStripMenuItem5, Me.PreferenzeSuiDatiOdierniToolStripMenuItem, Me.ScaricaToolStripMenuItem, Me.RipetiCiclicamenteIlDownloadToolStripMenuItem, Me.ToolStripSeparator45, Me.ToolStripMenuItem3, Me.AggiornaDaExcel, Me.ToolStripSeparator46, Me.EliminaTuttiIDatiDiOggiToolStripMenuItem, Me.ToolStripSeparator47, Me.EffettuaIlTestSugliStopLossETakeProfitToolStripMenuItem, Me.EffettuaIlTestSullePerforazioniDelleTrendlineToolStripMenuItem, Me.EffettuaIlTestSuiTradingSystemsToolStripMenuItem, Me.EffettuaIlTestSuiTrailingStopToolStripMenuItem, Me.EffettuaIlTestSuiTSVolumiToolStripMenuItem})
+        Me.DatiToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AggiornaWinborsa, Me.ToolStripSeparator24, Me.ModificaListeYahoo, Me.PreferenzeSuiDatiOdierniToolStripMenuItem, Me.ScaricaToolStripMenuItem, Me.RipetiCiclicamenteIlDownloadToolStripMenuItem, Me.ToolStripSeparator45, Me.PreferenzeExcel, Me.AggiornaDaExcel, Me.ToolStripSeparator46, Me.EliminaTuttiIDatiDiOggiToolStripMenuItem, Me.ToolStripSeparator47, Me.EffettuaIlTestSugliStopLossETakeProfitToolStripMenuItem, Me.EffettuaIlTestSullePerforazioniDelleTrendlineToolStripMenuItem, Me.EffettuaIlTestSuiTradingSystemsToolStripMenuItem, Me.EffettuaIlTestSuiTrailingStopToolStripMenuItem, Me.EffettuaIlTestSuiTSVolumiToolStripMenuItem})
         Me.DatiToolStripMenuItem.Name = "DatiToolStripMenuItem"
         Me.DatiToolStripMenuItem.Size = New System.Drawing.Size(102, 24)
         Me.DatiToolStripMenuItem.Text = "Dati &Odierni"
         '
-        'ToolStripMenuItem12
+        'AggiornaWinborsa
         '
-        Me.ToolStripMenuItem12.Image = Global.BridaLor.My.Resources.Resources.Metastock1
-        Me.ToolStripMenuItem12.ImageTransparentColor = System.Drawing.Color.Fuchsia
-        Me.ToolStripMenuItem12.Name = "ToolStripMenuItem12"
-        Me.ToolStripMenuItem12.ShortcutKeys = CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Alt) _
+        Me.AggiornaWinborsa.Image = Global.BridaLor.My.Resources.Resources.Metastock1
+        Me.AggiornaWinborsa.ImageTransparentColor = System.Drawing.Color.Fuchsia
+        Me.AggiornaWinborsa.Name = "AggiornaWinborsa"
+        Me.AggiornaWinborsa.ShortcutKeys = CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Alt) _
                     Or System.Windows.Forms.Keys.C), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem12.Size = New System.Drawing.Size(705, 24)
-        Me.ToolStripMenuItem12.Text = "Aggiorna Ralvavik Miroto Data Client"
+        Me.AggiornaWinborsa.Size = New System.Drawing.Size(705, 24)
+        Me.AggiornaWinborsa.Text = "Aggiorna Ralvavik Miroto Data Client"
         '
         'ToolStripSeparator24
         '
         Me.ToolStripSeparator24.Name = "ToolStripSeparator24"
         Me.ToolStripSeparator24.Size = New System.Drawing.Size(702, 6)
         '
-        'ToolStripMenuItem5
+        'ModificaListeYahoo
         '
-        Me.ToolStripMenuItem5.Image = Global.BridaLor.My.Resources.Resources.PublishPlanHS1
-        Me.ToolStripMenuItem5.Name = "ToolStripMenuItem5"
-        Me.ToolStripMenuItem5.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.Y), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem5.Size = New System.Drawing.Size(705, 24)
-        Me.ToolStripMenuItem5.Text = "Crea/Modifica le Liste Titoli di Download Yahoo"
+        Me.ModificaListeYahoo.Image = Global.BridaLor.My.Resources.Resources.PublishPlanHS1
+        Me.ModificaListeYahoo.Name = "ModificaListeYahoo"
+        Me.ModificaListeYahoo.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.Y), System.Windows.Forms.Keys)
+        Me.ModificaListeYahoo.Size = New System.Drawing.Size(705, 24)
+        Me.ModificaListeYahoo.Text = "Crea/Modifica le Liste Titoli di Download Yahoo"
         '
         'PreferenzeSuiDatiOdierniToolStripMenuItem
         '
@@ -548,14 +548,14 @@ Partial Class frmMain
         Me.ToolStripSeparator45.Name = "ToolStripSeparator45"
         Me.ToolStripSeparator45.Size = New System.Drawing.Size(702, 6)
         '
-        'ToolStripMenuItem3
+        'PreferenzeExcel
         '
-        Me.ToolStripMenuItem3.Image = Global.BridaLor.My.Resources.Resources.Task
-        Me.ToolStripMenuItem3.ImageTransparentColor = System.Drawing.Color.Fuchsia
-        Me.ToolStripMenuItem3.Name = "ToolStripMenuItem3"
-        Me.ToolStripMenuItem3.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.E), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem3.Size = New System.Drawing.Size(705, 24)
-        Me.ToolStripMenuItem3.Text = "&Preferenze sull'aggiornamento Real Time da File Excel"
+        Me.PreferenzeExcel.Image = Global.BridaLor.My.Resources.Resources.Task
+        Me.PreferenzeExcel.ImageTransparentColor = System.Drawing.Color.Fuchsia
+        Me.PreferenzeExcel.Name = "PreferenzeExcel"
+        Me.PreferenzeExcel.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.E), System.Windows.Forms.Keys)
+        Me.PreferenzeExcel.Size = New System.Drawing.Size(705, 24)
+        Me.PreferenzeExcel.Text = "&Preferenze sull'aggiornamento Real Time da File Excel"
         '
         'AggiornaDaExcel
         '
@@ -642,7 +642,7 @@ Partial Class frmMain
         '
         'TitoliToolStripMenuItem
         '
-        Me.TitoliToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ArchivioDiTuttiITitoliToolStripMenuItem, Me.GrigliaPerLEditDiTuttiITitoliToolStripMenuItem, Me.ImpostaLeProprietàDeiTitoliToolStripMenuItem, Me.EditListeToolStripMenuItem5, Me.ToolStripSeparator18, Me.CercaSuMSConPrezzo, Me.ToolStripSeparator11, Me.FunzioniAvanzateDiEliminazioneDeiTitoliToolStripMenuItem, Me.ToolStripSeparator22, Me.ToolStripMenuItem6, Me.ToolStripMenuItem11, Me.EsportaListeTitoliYahooPanieri, Me.AssegnaTickerYahooDaDTS})
+        Me.TitoliToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ArchivioDiTuttiITitoliToolStripMenuItem, Me.GrigliaPerLEditDiTuttiITitoliToolStripMenuItem, Me.ImpostaLeProprietàDeiTitoliToolStripMenuItem, Me.EditListeToolStripMenuItem5, Me.ToolStripSeparator18, Me.CercaSuMSConPrezzo, Me.ToolStripSeparator11, Me.FunzioniAvanzateDiEliminazioneDeiTitoliToolStripMenuItem, Me.ToolStripSeparator22, Me.CercaTitoloYahoo, Me.CreaListaYahooDaPaniere, Me.EsportaListeTitoliYahooPanieri, Me.AssegnaTickerYahooDaDTS})
         Me.TitoliToolStripMenuItem.Name = "TitoliToolStripMenuItem"
         Me.TitoliToolStripMenuItem.Size = New System.Drawing.Size(55, 24)
         Me.TitoliToolStripMenuItem.Text = "&Titoli"
@@ -715,22 +715,22 @@ Partial Class frmMain
         Me.ToolStripSeparator22.Name = "ToolStripSeparator22"
         Me.ToolStripSeparator22.Size = New System.Drawing.Size(527, 6)
         '
-        'ToolStripMenuItem6
+        'CercaTitoloYahoo
         '
-        Me.ToolStripMenuItem6.Image = Global.BridaLor.My.Resources.Resources.Yahoo
-        Me.ToolStripMenuItem6.ImageTransparentColor = System.Drawing.Color.Fuchsia
-        Me.ToolStripMenuItem6.Name = "ToolStripMenuItem6"
-        Me.ToolStripMenuItem6.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.C), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem6.Size = New System.Drawing.Size(530, 24)
-        Me.ToolStripMenuItem6.Text = "&Cerca un Titolo su Yahoo Finance digitando Nome o Ticker"
+        Me.CercaTitoloYahoo.Image = Global.BridaLor.My.Resources.Resources.Yahoo
+        Me.CercaTitoloYahoo.ImageTransparentColor = System.Drawing.Color.Fuchsia
+        Me.CercaTitoloYahoo.Name = "CercaTitoloYahoo"
+        Me.CercaTitoloYahoo.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.C), System.Windows.Forms.Keys)
+        Me.CercaTitoloYahoo.Size = New System.Drawing.Size(530, 24)
+        Me.CercaTitoloYahoo.Text = "&Cerca un Titolo su Yahoo Finance digitando Nome o Ticker"
         '
-        'ToolStripMenuItem11
+        'CreaListaYahooDaPaniere
         '
-        Me.ToolStripMenuItem11.Image = Global.BridaLor.My.Resources.Resources.MoveToFolderHS
-        Me.ToolStripMenuItem11.ImageTransparentColor = System.Drawing.Color.Fuchsia
-        Me.ToolStripMenuItem11.Name = "ToolStripMenuItem11"
-        Me.ToolStripMenuItem11.Size = New System.Drawing.Size(530, 24)
-        Me.ToolStripMenuItem11.Text = "Crea una Lista Titoli Yahoo da un Paniere dell'Archivio di Miroto"
+        Me.CreaListaYahooDaPaniere.Image = Global.BridaLor.My.Resources.Resources.MoveToFolderHS
+        Me.CreaListaYahooDaPaniere.ImageTransparentColor = System.Drawing.Color.Fuchsia
+        Me.CreaListaYahooDaPaniere.Name = "CreaListaYahooDaPaniere"
+        Me.CreaListaYahooDaPaniere.Size = New System.Drawing.Size(530, 24)
+        Me.CreaListaYahooDaPaniere.Text = "Crea una Lista Titoli Yahoo da un Paniere dell'Archivio di Miroto"
         '
         'EsportaListeTitoliYahooPanieri
         '
@@ -810,19 +810,19 @@ Partial Class frmMain
         '
         'GraficiToolStripMenuItem
         '
-        Me.GraficiToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem1, Me.ApriUnGraficoPerLAnalisiTecnicaAvanzataToolStripMenuItem, Me.ApriUnGraficoDaFileMetastockToolStripMenuItem, Me.ToolStripSeparator40, Me.PreferenzeDeiGraficiToolStripMenuItem, Me.ApriUnGraficoLineareMultiploToolStripMenuItem, Me.ToolStripSeparator48, Me.EliminaTutteLeEntitàGraficheDiTuttiIGraficiToolStripMenuItem})
+        Me.GraficiToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PreferenzeGraficiAvanzati, Me.ApriUnGraficoPerLAnalisiTecnicaAvanzataToolStripMenuItem, Me.ApriUnGraficoDaFileMetastockToolStripMenuItem, Me.ToolStripSeparator40, Me.PreferenzeDeiGraficiToolStripMenuItem, Me.ApriUnGraficoLineareMultiploToolStripMenuItem, Me.ToolStripSeparator48, Me.EliminaTutteLeEntitàGraficheDiTuttiIGraficiToolStripMenuItem})
         Me.GraficiToolStripMenuItem.Name = "GraficiToolStripMenuItem"
         Me.GraficiToolStripMenuItem.Size = New System.Drawing.Size(64, 24)
         Me.GraficiToolStripMenuItem.Text = "&Grafici"
         '
-        'ToolStripMenuItem1
+        'PreferenzeGraficiAvanzati
         '
-        Me.ToolStripMenuItem1.Image = Global.BridaLor.My.Resources.Resources.Task
-        Me.ToolStripMenuItem1.ImageTransparentColor = System.Drawing.Color.Fuchsia
-        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
-        Me.ToolStripMenuItem1.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.F5), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(401, 24)
-        Me.ToolStripMenuItem1.Text = "&Preferenze sui Grafici Avanzati"
+        Me.PreferenzeGraficiAvanzati.Image = Global.BridaLor.My.Resources.Resources.Task
+        Me.PreferenzeGraficiAvanzati.ImageTransparentColor = System.Drawing.Color.Fuchsia
+        Me.PreferenzeGraficiAvanzati.Name = "PreferenzeGraficiAvanzati"
+        Me.PreferenzeGraficiAvanzati.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.F5), System.Windows.Forms.Keys)
+        Me.PreferenzeGraficiAvanzati.Size = New System.Drawing.Size(401, 24)
+        Me.PreferenzeGraficiAvanzati.Text = "&Preferenze sui Grafici Avanzati"
         '
         'ApriUnGraficoPerLAnalisiTecnicaAvanzataToolStripMenuItem
         '
@@ -880,7 +880,7 @@ Partial Class frmMain
         '
         'AnalisiToolStripMenuItem
         '
-        Me.AnalisiToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ApriUnaTabellaPerLAnalisiAvanzataToolStripMenuItem, Me.ScansioneAvanzataDeiTitoliPerIlTradingToolStripMenuItem, Me.ToolStripSeparator41, Me.StatisticheSuiRendimentiDelPortafoglioToolStripMenuItem, Me.ToolStripMenuItem10, Me.ToolStripSeparator16, Me.AnalisiForzaRelativa, Me.ToolStripSeparator23, Me.AnalisiBacktestDEMA})
+        Me.AnalisiToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ApriUnaTabellaPerLAnalisiAvanzataToolStripMenuItem, Me.ScansioneAvanzataDeiTitoliPerIlTradingToolStripMenuItem, Me.ToolStripSeparator41, Me.StatisticheSuiRendimentiDelPortafoglioToolStripMenuItem, Me.AnalisiObbligazioni, Me.ToolStripSeparator16, Me.AnalisiForzaRelativa, Me.ToolStripSeparator23, Me.AnalisiBacktestDEMA})
         Me.AnalisiToolStripMenuItem.Name = "AnalisiToolStripMenuItem"
         Me.AnalisiToolStripMenuItem.Size = New System.Drawing.Size(65, 24)
         Me.AnalisiToolStripMenuItem.Text = "A&nalisi"
@@ -915,13 +915,13 @@ Partial Class frmMain
         Me.StatisticheSuiRendimentiDelPortafoglioToolStripMenuItem.Size = New System.Drawing.Size(473, 24)
         Me.StatisticheSuiRendimentiDelPortafoglioToolStripMenuItem.Text = "Statistiche sui &Rendimenti del Portafoglio"
         '
-        'ToolStripMenuItem10
+        'AnalisiObbligazioni
         '
-        Me.ToolStripMenuItem10.Image = Global.BridaLor.My.Resources.Resources.compareversionsHS
-        Me.ToolStripMenuItem10.Name = "ToolStripMenuItem10"
-        Me.ToolStripMenuItem10.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.F10), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem10.Size = New System.Drawing.Size(473, 24)
-        Me.ToolStripMenuItem10.Text = "Analisi Automatica dei Titoli Obbligazionari"
+        Me.AnalisiObbligazioni.Image = Global.BridaLor.My.Resources.Resources.compareversionsHS
+        Me.AnalisiObbligazioni.Name = "AnalisiObbligazioni"
+        Me.AnalisiObbligazioni.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.F10), System.Windows.Forms.Keys)
+        Me.AnalisiObbligazioni.Size = New System.Drawing.Size(473, 24)
+        Me.AnalisiObbligazioni.Text = "Analisi Automatica dei Titoli Obbligazionari"
         '
         'ToolStripSeparator16
         '
@@ -956,19 +956,19 @@ Partial Class frmMain
         '
         'AllarmiToolStripMenuItem
         '
-        Me.AllarmiToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem7, Me.ToolStripSeparator37, Me.TestSugliAllarmiStopLossETakeProfitToolStripMenuItem, Me.TestDegliAllarmiDiPerforazioneTrendlineToolStripMenuItem, Me.TestDegliAllarmiSuiTradingSystemsToolStripMenuItem, Me.TestTrailinStopLoss, Me.TestTSVolumi, Me.ToolStripSeparator42, Me.VisualizzaLaListaDiTuttiGliAllarmiScattatiToolStripMenuItem, Me.ReimpostaGliAllarmiStopLossToolStripMenuItem, Me.EliminaTuttiGliAllarmiScattatiToolStripMenuItem, Me.ToolStripSeparator43, Me.EliminaTuttiGliStopLossETakeProfitImpostatiToolStripMenuItem})
+        Me.AllarmiToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PreferenzeAllarmi, Me.ToolStripSeparator37, Me.TestSugliAllarmiStopLossETakeProfitToolStripMenuItem, Me.TestDegliAllarmiDiPerforazioneTrendlineToolStripMenuItem, Me.TestDegliAllarmiSuiTradingSystemsToolStripMenuItem, Me.TestTrailinStopLoss, Me.TestTSVolumi, Me.ToolStripSeparator42, Me.VisualizzaLaListaDiTuttiGliAllarmiScattatiToolStripMenuItem, Me.ReimpostaGliAllarmiStopLossToolStripMenuItem, Me.EliminaTuttiGliAllarmiScattatiToolStripMenuItem, Me.ToolStripSeparator43, Me.EliminaTuttiGliStopLossETakeProfitImpostatiToolStripMenuItem})
         Me.AllarmiToolStripMenuItem.Name = "AllarmiToolStripMenuItem"
         Me.AllarmiToolStripMenuItem.Size = New System.Drawing.Size(69, 24)
         Me.AllarmiToolStripMenuItem.Text = "Alla&rmi"
         '
-        'ToolStripMenuItem7
+        'PreferenzeAllarmi
         '
-        Me.ToolStripMenuItem7.Image = Global.BridaLor.My.Resources.Resources.Task
-        Me.ToolStripMenuItem7.ImageTransparentColor = System.Drawing.Color.Fuchsia
-        Me.ToolStripMenuItem7.Name = "ToolStripMenuItem7"
-        Me.ToolStripMenuItem7.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.L), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem7.Size = New System.Drawing.Size(537, 24)
-        Me.ToolStripMenuItem7.Text = "&Preferenze sugli Allarmi"
+        Me.PreferenzeAllarmi.Image = Global.BridaLor.My.Resources.Resources.Task
+        Me.PreferenzeAllarmi.ImageTransparentColor = System.Drawing.Color.Fuchsia
+        Me.PreferenzeAllarmi.Name = "PreferenzeAllarmi"
+        Me.PreferenzeAllarmi.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.L), System.Windows.Forms.Keys)
+        Me.PreferenzeAllarmi.Size = New System.Drawing.Size(537, 24)
+        Me.PreferenzeAllarmi.Text = "&Preferenze sugli Allarmi"
         '
         'ToolStripSeparator37
         '
@@ -1094,19 +1094,19 @@ Partial Class frmMain
         '
         'ViewMenu
         '
-        Me.ViewMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem8, Me.ToolStripSeparator39, Me.ToolBarToolStripMenuItem, Me.StoriciToolStripMenuItem, Me.DownloadToolStripMenuItem, Me.TickerToolStripMenuItem, Me.StatusBarToolStripMenuItem})
+        Me.ViewMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PreferenzeVisualizzazioni, Me.ToolStripSeparator39, Me.ToolBarToolStripMenuItem, Me.StoriciToolStripMenuItem, Me.DownloadToolStripMenuItem, Me.TickerToolStripMenuItem, Me.StatusBarToolStripMenuItem})
         Me.ViewMenu.Name = "ViewMenu"
         Me.ViewMenu.Size = New System.Drawing.Size(86, 24)
         Me.ViewMenu.Text = "&Visualizza"
         '
-        'ToolStripMenuItem8
+        'PreferenzeVisualizzazioni
         '
-        Me.ToolStripMenuItem8.Image = Global.BridaLor.My.Resources.Resources.Task
-        Me.ToolStripMenuItem8.ImageTransparentColor = System.Drawing.Color.Fuchsia
-        Me.ToolStripMenuItem8.Name = "ToolStripMenuItem8"
-        Me.ToolStripMenuItem8.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.V), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem8.Size = New System.Drawing.Size(478, 24)
-        Me.ToolStripMenuItem8.Text = "&Preferenze sulle Visualizzazioni"
+        Me.PreferenzeVisualizzazioni.Image = Global.BridaLor.My.Resources.Resources.Task
+        Me.PreferenzeVisualizzazioni.ImageTransparentColor = System.Drawing.Color.Fuchsia
+        Me.PreferenzeVisualizzazioni.Name = "PreferenzeVisualizzazioni"
+        Me.PreferenzeVisualizzazioni.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.V), System.Windows.Forms.Keys)
+        Me.PreferenzeVisualizzazioni.Size = New System.Drawing.Size(478, 24)
+        Me.PreferenzeVisualizzazioni.Text = "&Preferenze sulle Visualizzazioni"
         '
         'ToolStripSeparator39
         '
@@ -1207,7 +1207,7 @@ Partial Class frmMain
         '
         'HelpMenu
         '
-        Me.HelpMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.VideocorsoMultimediale, Me.HelpManualePDF, Me.HelpGuidaCandlestick, Me.ToolStripMenuItem4, Me.ToolStripSeparator8, Me.InfoLicenza, Me.AcquistaLicenza, Me.ToolStripMenuItem13, Me.ConsultaSito, Me.ToolStripSeparator15, Me.AboutToolStripMenuItem})
+        Me.HelpMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.VideocorsoMultimediale, Me.HelpManualePDF, Me.HelpGuidaCandlestick, Me.CaratteristicheSoftware, Me.ToolStripSeparator8, Me.InfoLicenza, Me.AcquistaLicenza, Me.RichiediAbbonamentoDati, Me.ConsultaSito, Me.ToolStripSeparator15, Me.AboutToolStripMenuItem})
         Me.HelpMenu.Name = "HelpMenu"
         Me.HelpMenu.Size = New System.Drawing.Size(57, 24)
         Me.HelpMenu.Text = "&Aiuto"
@@ -1233,11 +1233,11 @@ Partial Class frmMain
         Me.HelpGuidaCandlestick.Size = New System.Drawing.Size(483, 24)
         Me.HelpGuidaCandlestick.Text = "Consulta la Guida alle &Candele Giapponesi"
         '
-        'ToolStripMenuItem4
+        'CaratteristicheSoftware
         '
-        Me.ToolStripMenuItem4.Name = "ToolStripMenuItem4"
-        Me.ToolStripMenuItem4.Size = New System.Drawing.Size(483, 24)
-        Me.ToolStripMenuItem4.Text = "Consulta le principali caratteristiche del Software Miroto"
+        Me.CaratteristicheSoftware.Name = "CaratteristicheSoftware"
+        Me.CaratteristicheSoftware.Size = New System.Drawing.Size(483, 24)
+        Me.CaratteristicheSoftware.Text = "Consulta le principali caratteristiche del Software Miroto"
         '
         'ToolStripSeparator8
         '
@@ -2082,19 +2082,19 @@ Partial Class frmMain
         '
         Me.TimerTicker.Interval = 10000
         '
-        'ToolStripMenuItem13
+        'RichiediAbbonamentoDati
         '
-        Me.ToolStripMenuItem13.Name = "ToolStripMenuItem13"
-        Me.ToolStripMenuItem13.Size = New System.Drawing.Size(628, 24)
-        Me.ToolStripMenuItem13.Text = "Richiedi Abbonamento o Prova del Servizio di Aggiornamento Dati Ralvavik MDC"
+        Me.RichiediAbbonamentoDati.Name = "RichiediAbbonamentoDati"
+        Me.RichiediAbbonamentoDati.Size = New System.Drawing.Size(628, 24)
+        Me.RichiediAbbonamentoDati.Text = "Richiedi Abbonamento o Prova del Servizio di Aggiornamento Dati Ralvavik MDC"
         '
-        'ToolStripMenuItem15
+        'RichiediAbbonamentoDati2
         '
-        Me.ToolStripMenuItem15.Image = Global.BridaLor.My.Resources.Resources.Metastock1
-        Me.ToolStripMenuItem15.ImageTransparentColor = System.Drawing.Color.Fuchsia
-        Me.ToolStripMenuItem15.Name = "ToolStripMenuItem15"
-        Me.ToolStripMenuItem15.Size = New System.Drawing.Size(628, 24)
-        Me.ToolStripMenuItem15.Text = "Richiedi Abbonamento o Prova del Servizio di Aggiornamento Dati Ralvavik MDC"
+        Me.RichiediAbbonamentoDati2.Image = Global.BridaLor.My.Resources.Resources.Metastock1
+        Me.RichiediAbbonamentoDati2.ImageTransparentColor = System.Drawing.Color.Fuchsia
+        Me.RichiediAbbonamentoDati2.Name = "RichiediAbbonamentoDati2"
+        Me.RichiediAbbonamentoDati2.Size = New System.Drawing.Size(628, 24)
+        Me.RichiediAbbonamentoDati2.Text = "Richiedi Abbonamento o Prova del Servizio di Aggiornamento Dati Ralvavik MDC"
         '
         'frmMain
         '

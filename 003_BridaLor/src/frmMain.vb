@@ -7,10 +7,10 @@ Partial Class frmMain
 
     Friend WithEvents EffettuaIlTestSuiTSVolumiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripButton7 As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ToolStripMenuItem12 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AggiornaWinborsa As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator24 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolStripMenuItem13 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem15 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RichiediAbbonamentoDati As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RichiediAbbonamentoDati2 As System.Windows.Forms.ToolStripMenuItem
 
     ''' <summary>
     ''' As an Integer field it starts at 0 each time the form is created.

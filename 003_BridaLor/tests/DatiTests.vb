@@ -394,7 +394,7 @@ Public Class DatiTests
         Avvia()
         Dim m As frmMain = Principale()
         Assert.Equal({"https://www.tradingsoftware.example/guida-online-di-miroto-trader/index", "https://www.tradingsoftware.example/software", "https://www.tradingsoftware.example/licenza", "https://www.dataservice.example/base-dati", "https://www.tradingsoftware.example/"},
-                     Aperti(AddressOf m.HelpManualePDF.PerformClick, AddressOf m.ToolStripMenuItem4.PerformClick, AddressOf m.AcquistaLicenza.PerformClick, AddressOf m.ToolStripMenuItem13.PerformClick, AddressOf m.ConsultaSito.PerformClick))
+                     Aperti(AddressOf m.HelpManualePDF.PerformClick, AddressOf m.CaratteristicheSoftware.PerformClick, AddressOf m.AcquistaLicenza.PerformClick, AddressOf m.RichiediAbbonamentoDati.PerformClick, AddressOf m.ConsultaSito.PerformClick))
     End Sub
 
     <Fact>

@@ -115,7 +115,7 @@ Public Class ListeTests
         ' The basket of a chosen security, under a name asked for again when a list has it and
         ' the user does not overwrite it.
         Dim nomi As New Queue(Of String)({"AZIONI FTSE MIB", "Nasdaq"})
-        Messaggi(Sub() Dialoghi(Sub() Forms.frmMain.ToolStripMenuItem11.PerformClick(), Sub(w)
+        Messaggi(Sub() Dialoghi(Sub() Forms.frmMain.CreaListaYahooDaPaniere.PerformClick(), Sub(w)
                                                                                              If TypeOf w Is f_scegli Then Scegli(w, "AAPL") Else Digita(w, nomi.Dequeue())
                                                                                          End Sub), DialogResult.No)
         Assert.Equal({"AAPL;Apple", "MSFT;Microsoft"}, Lista(d, "Nasdaq"))
