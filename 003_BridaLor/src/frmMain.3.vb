@@ -205,8 +205,8 @@ Partial Public Class frmMain
             EffettuaIlTestSuiTSVolumiToolStripMenuItem.Checked = False
         End If
 
-        ToolStripButton1.Checked = PreferenzeGenerali.ExcelRipetiCiclicamente
-        If ToolStripButton1.Checked = True Then
+        AggiornaDaExcelButton.Checked = PreferenzeGenerali.ExcelRipetiCiclicamente
+        If AggiornaDaExcelButton.Checked = True Then
             AggiornaDaExcel.Checked = True
             ' Seconds to milliseconds, as for the ticker timer.
             TimerExcel.Interval = CInt(Val(PreferenzeGenerali.ExcelRipetiCiclicamenteSecondi) * 1000)

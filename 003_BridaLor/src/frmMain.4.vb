@@ -91,10 +91,10 @@ Partial Public Class frmMain
         fscegli = 0
 
         ' timer1 is always re-enabled. The other two timers are not restored to their earlier
-        ' state. They are set again from ToolStripButton1 and the ticker menu item's check state.
+        ' state. They are set again from AggiornaDaExcelButton and the ticker menu item's check state.
         timer1.Enabled = True
 
-        If ToolStripButton1.Checked = True Then TimerExcel.Enabled = True Else TimerExcel.Enabled = False
+        If AggiornaDaExcelButton.Checked = True Then TimerExcel.Enabled = True Else TimerExcel.Enabled = False
 
         If TickerToolStripMenuItem.CheckState = CheckState.Unchecked Then
             TimerTicker.Enabled = False

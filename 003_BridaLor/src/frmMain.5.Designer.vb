@@ -33,8 +33,8 @@ Partial Class frmMain
     Friend WithEvents ToolStripSeparator23 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents CreaListaYahooDaPaniere As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CercaTitoloYahoo As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents AggiornaDaExcelButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ForzaRelativaButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSplitButton1 As System.Windows.Forms.ToolStripSplitButton
     Friend WithEvents ArchivioTitToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents GrigliaTitToolStripMenuItem9 As System.Windows.Forms.ToolStripMenuItem
@@ -49,10 +49,10 @@ Partial Class frmMain
     Friend WithEvents ModificaListeYahoo2 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ModificaListeYahoo As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ListeYahToolStripMenuItem10 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripButton3 As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ToolStripButton4 As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ToolStripButton5 As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ToolStripButton6 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents AnalisiDEMAButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents CercaYahooButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents AiutoButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ObbligButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents AnalisiObbligazioni As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents EODTestTSVol As System.Windows.Forms.ToolStripButton
     Friend WithEvents TestTSVolumi As System.Windows.Forms.ToolStripMenuItem

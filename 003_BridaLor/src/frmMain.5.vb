@@ -77,7 +77,7 @@ Partial Public Class frmMain
         Cursor = Cursors.Default
 
         timer1.Enabled = True
-        If ToolStripButton1.Checked Then
+        If AggiornaDaExcelButton.Checked Then
             TimerExcel.Enabled = True
         Else
             TimerExcel.Enabled = False
@@ -168,7 +168,7 @@ Partial Public Class frmMain
 
         ' This runs on Cancel too, so the timers are restarted whether or not a copy was made.
         timer1.Enabled = True
-        If ToolStripButton1.Checked Then
+        If AggiornaDaExcelButton.Checked Then
             TimerExcel.Enabled = True
         Else
             TimerExcel.Enabled = False
@@ -232,7 +232,7 @@ Partial Public Class frmMain
         End If
 
         timer1.Enabled = True
-        If ToolStripButton1.Checked Then
+        If AggiornaDaExcelButton.Checked Then
             TimerExcel.Enabled = True
         Else
             TimerExcel.Enabled = False
@@ -251,10 +251,10 @@ Partial Public Class frmMain
         Dim form As New f_opzioni
         On Error Resume Next
 
-        ' ToolStripButton1 and AggiornaDaExcel mirror each other. Setting Checked from code does
+        ' AggiornaDaExcelButton and AggiornaDaExcel mirror each other. Setting Checked from code does
         ' not raise Click, so the two handlers do not call each other.
-        PreferenzeGenerali.ExcelRipetiCiclicamente = ToolStripButton1.Checked
-        If ToolStripButton1.Checked Then
+        PreferenzeGenerali.ExcelRipetiCiclicamente = AggiornaDaExcelButton.Checked
+        If AggiornaDaExcelButton.Checked Then
             If PreferenzeGenerali.ExcelVisualizzaOpzioni Then
                 ' ftipoprefer is set before the options dialog opens.
                 ftipoprefer = 3
@@ -282,11 +282,11 @@ Partial Public Class frmMain
                 ftipoprefer = 3
                 form.ShowDialog()
             End If
-            ToolStripButton1.Checked = True
+            AggiornaDaExcelButton.Checked = True
             TimerExcel.Interval = Val(PreferenzeGenerali.ExcelRipetiCiclicamenteSecondi) * 1000
             TimerExcel.Enabled = True
         Else
-            ToolStripButton1.Checked = False
+            AggiornaDaExcelButton.Checked = False
             TimerExcel.Enabled = False
         End If
 

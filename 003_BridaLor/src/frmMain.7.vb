@@ -468,13 +468,13 @@ Partial Public Class frmMain
 #Region "Toolstrip2"
 
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
+    Private Sub AggiornaDaExcelButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AggiornaDaExcelButton.Click
         Dim optTimer As New f_opzioni
 
         On Error Resume Next
-        PreferenzeGenerali.ExcelRipetiCiclicamente = ToolStripButton1.Checked
+        PreferenzeGenerali.ExcelRipetiCiclicamente = AggiornaDaExcelButton.Checked
 
-        If ToolStripButton1.Checked Then
+        If AggiornaDaExcelButton.Checked Then
 
             If PreferenzeGenerali.ExcelVisualizzaOpzioni Then
                 ftipoprefer = 3
@@ -494,7 +494,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
+    Private Sub ForzaRelativaButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ForzaRelativaButton.Click
         On Error Resume Next
         CalcolaForzaRelativa()
 
@@ -690,20 +690,20 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
+    Private Sub AnalisiDEMAButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AnalisiDEMAButton.Click
         Dim fdema As New f_DEMA
         fdema.Show()
 
     End Sub
 
-    Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton4.Click
+    Private Sub CercaYahooButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CercaYahooButton.Click
         Dim cerca As String = ""
         cerca = InputBox("Digita il Nome o il Ticker del Titolo da cercare su Yahoo Finance: ")
         Dim res = ShellExecute(Me.Handle.ToInt32, Nothing, PreferenzeGenerali.YahooAvanzateWebPAginaRicerca & cerca, _
                                Nothing, Microsoft.VisualBasic.Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
-    Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton5.Click
+    Private Sub AiutoButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AiutoButton.Click
         On Error Resume Next
         Dim res = ShellExecute(Me.Handle.ToInt32, Nothing, _
                                 "https://www.softwarehouse.example/guida-online/index", _
@@ -712,7 +712,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub ToolStripButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton6.Click, AnalisiObbligazioni.Click
+    Private Sub ObbligButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ObbligButton.Click, AnalisiObbligazioni.Click
         On Error Resume Next
 
         Dim frmOBBLIG As New f_obblig

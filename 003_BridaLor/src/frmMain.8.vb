@@ -41,7 +41,7 @@ Partial Public Class frmMain
         End If
         PreferenzeGenerali.YahooAzioniTestTSVol = EODTestTSVol.Checked
     End Sub
-    Private Sub AggiornaWinborsa_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AggiornaWinborsa.Click, ToolStripButton7.Click
+    Private Sub AggiornaWinborsa_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AggiornaWinborsa.Click, AggiornaWinborsaButton.Click
 
         Dim f_opzioni As New f_opzioni
         Dim nd As Integer, numdir As Integer

@@ -178,14 +178,14 @@ Partial Class frmMain
         Me.Tabelle = New System.Windows.Forms.ToolStripButton()
         Me.Scan = New System.Windows.Forms.ToolStripButton()
         Me.Statistiche = New System.Windows.Forms.ToolStripButton()
-        Me.ToolStripButton6 = New System.Windows.Forms.ToolStripButton()
+        Me.ObbligButton = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
         Me.ToolStripLabel8 = New System.Windows.Forms.ToolStripLabel()
         Me.Allarmi = New System.Windows.Forms.ToolStripButton()
         Me.RiattivaSLTP = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator5 = New System.Windows.Forms.ToolStripSeparator()
         Me.Preferenze = New System.Windows.Forms.ToolStripButton()
-        Me.ToolStripButton5 = New System.Windows.Forms.ToolStripButton()
+        Me.AiutoButton = New System.Windows.Forms.ToolStripButton()
         Me.StatusStrip = New System.Windows.Forms.StatusStrip()
         Me.ToolStripStatusLabel = New System.Windows.Forms.ToolStripStatusLabel()
         Me.StatusNameDBLabel = New System.Windows.Forms.ToolStripStatusLabel()
@@ -213,13 +213,13 @@ Partial Class frmMain
         Me.ToolStripSeparator30 = New System.Windows.Forms.ToolStripSeparator()
         Me.EditAll = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator21 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripButton1 = New System.Windows.Forms.ToolStripButton()
+        Me.AggiornaDaExcelButton = New System.Windows.Forms.ToolStripButton()
         Me.DownloadToolStrip = New System.Windows.Forms.ToolStrip()
         Me.LabelToolStrip = New System.Windows.Forms.ToolStripLabel()
         Me.ToolStripSeparator14 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripButton7 = New System.Windows.Forms.ToolStripButton()
+        Me.AggiornaWinborsaButton = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator13 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripButton4 = New System.Windows.Forms.ToolStripButton()
+        Me.CercaYahooButton = New System.Windows.Forms.ToolStripButton()
         Me.EODOption = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripLabel2 = New System.Windows.Forms.ToolStripLabel()
         Me.c_EODlista = New System.Windows.Forms.ToolStripComboBox()
@@ -234,8 +234,8 @@ Partial Class frmMain
         Me.EODTestTSL = New System.Windows.Forms.ToolStripButton()
         Me.EODTestTSVol = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator10 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripButton2 = New System.Windows.Forms.ToolStripButton()
-        Me.ToolStripButton3 = New System.Windows.Forms.ToolStripButton()
+        Me.ForzaRelativaButton = New System.Windows.Forms.ToolStripButton()
+        Me.AnalisiDEMAButton = New System.Windows.Forms.ToolStripButton()
         Me.TickerToolStrip = New System.Windows.Forms.ToolStrip()
         Me.l_barraticker = New System.Windows.Forms.ToolStripLabel()
         Me.ToolStripSeparator17 = New System.Windows.Forms.ToolStripSeparator()
@@ -1280,7 +1280,7 @@ Partial Class frmMain
         'ToolStrip
         '
         Me.ToolStrip.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
-        Me.ToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.UscitaStripButton, Me.ToolStripSeparator9, Me.ToolStripLabel3, Me.spldatabase, Me.ToolStripSeparator49, Me.ToolStripLabel1, Me.ToolStripSplitButton1, Me.ToolStripSplitButton2, Me.AggiornaDaMetastock, Me.ToolStripSeparator1, Me.ToolStripLabel5, Me.OpenPortafoglio, Me.ArchivioPortafoglio, Me.PortBuySell, Me.ToolStripSeparator26, Me.ToolStripLabel6, Me.ApriGraficoAvanzato, Me.ApriGraficoMS, Me.ApriGraficoLineare, Me.ToolStripSeparator27, Me.ToolStripLabel7, Me.Tabelle, Me.Scan, Me.Statistiche, Me.ToolStripButton6, Me.ToolStripSeparator2, Me.ToolStripLabel8, Me.Allarmi, Me.RiattivaSLTP, Me.ToolStripSeparator5, Me.Preferenze, Me.ToolStripButton5})
+        Me.ToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.UscitaStripButton, Me.ToolStripSeparator9, Me.ToolStripLabel3, Me.spldatabase, Me.ToolStripSeparator49, Me.ToolStripLabel1, Me.ToolStripSplitButton1, Me.ToolStripSplitButton2, Me.AggiornaDaMetastock, Me.ToolStripSeparator1, Me.ToolStripLabel5, Me.OpenPortafoglio, Me.ArchivioPortafoglio, Me.PortBuySell, Me.ToolStripSeparator26, Me.ToolStripLabel6, Me.ApriGraficoAvanzato, Me.ApriGraficoMS, Me.ApriGraficoLineare, Me.ToolStripSeparator27, Me.ToolStripLabel7, Me.Tabelle, Me.Scan, Me.Statistiche, Me.ObbligButton, Me.ToolStripSeparator2, Me.ToolStripLabel8, Me.Allarmi, Me.RiattivaSLTP, Me.ToolStripSeparator5, Me.Preferenze, Me.AiutoButton})
         Me.ToolStrip.Location = New System.Drawing.Point(0, 28)
         Me.ToolStrip.Name = "ToolStrip"
         Me.ToolStrip.Size = New System.Drawing.Size(1550, 43)
@@ -1567,15 +1567,15 @@ Partial Class frmMain
         Me.Statistiche.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         Me.Statistiche.ToolTipText = "Visualizza l'Analisi dei Rendimenti del Portafoglio"
         '
-        'ToolStripButton6
+        'ObbligButton
         '
-        Me.ToolStripButton6.Image = Global.BridaLor.My.Resources.Resources.compareversionsHS
-        Me.ToolStripButton6.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.ToolStripButton6.Name = "ToolStripButton6"
-        Me.ToolStripButton6.Size = New System.Drawing.Size(62, 40)
-        Me.ToolStripButton6.Text = "Obblig."
-        Me.ToolStripButton6.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
-        Me.ToolStripButton6.ToolTipText = "Visualizza l'Analisi Automatica dei Titoli Obbligazionari"
+        Me.ObbligButton.Image = Global.BridaLor.My.Resources.Resources.compareversionsHS
+        Me.ObbligButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ObbligButton.Name = "ObbligButton"
+        Me.ObbligButton.Size = New System.Drawing.Size(62, 40)
+        Me.ObbligButton.Text = "Obblig."
+        Me.ObbligButton.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.ObbligButton.ToolTipText = "Visualizza l'Analisi Automatica dei Titoli Obbligazionari"
         '
         'ToolStripSeparator2
         '
@@ -1625,16 +1625,16 @@ Partial Class frmMain
         Me.Preferenze.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         Me.Preferenze.ToolTipText = "Visualizza le Preferenze dell'Utente"
         '
-        'ToolStripButton5
+        'AiutoButton
         '
-        Me.ToolStripButton5.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ToolStripButton5.Image = Global.BridaLor.My.Resources.Resources.Help
-        Me.ToolStripButton5.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.ToolStripButton5.Name = "ToolStripButton5"
-        Me.ToolStripButton5.Size = New System.Drawing.Size(52, 40)
-        Me.ToolStripButton5.Text = "Aiuto"
-        Me.ToolStripButton5.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
-        Me.ToolStripButton5.ToolTipText = "Apri la Guida in Linea di Miroto Trader"
+        Me.AiutoButton.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.AiutoButton.Image = Global.BridaLor.My.Resources.Resources.Help
+        Me.AiutoButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.AiutoButton.Name = "AiutoButton"
+        Me.AiutoButton.Size = New System.Drawing.Size(52, 40)
+        Me.AiutoButton.Text = "Aiuto"
+        Me.AiutoButton.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.AiutoButton.ToolTipText = "Apri la Guida in Linea di Miroto Trader"
         '
         'StatusStrip
         '
@@ -1746,7 +1746,7 @@ Partial Class frmMain
         'DownloadSTToolStrip
         '
         Me.DownloadSTToolStrip.AutoSize = False
-        Me.DownloadSTToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripLabel9, Me.ToolStripSeparator28, Me.StoricalOption, Me.ToolStripSeparator29, Me.StoricalDownload, Me.ToolStripSeparator31, Me.Metastock, Me.ToolStripSeparator32, Me.Wizard, Me.ToolStripSeparator30, Me.EditAll, Me.ToolStripSeparator21, Me.ToolStripButton1})
+        Me.DownloadSTToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripLabel9, Me.ToolStripSeparator28, Me.StoricalOption, Me.ToolStripSeparator29, Me.StoricalDownload, Me.ToolStripSeparator31, Me.Metastock, Me.ToolStripSeparator32, Me.Wizard, Me.ToolStripSeparator30, Me.EditAll, Me.ToolStripSeparator21, Me.AggiornaDaExcelButton})
         Me.DownloadSTToolStrip.LayoutStyle = System.Windows.Forms.ToolStripLayoutStyle.HorizontalStackWithOverflow
         Me.DownloadSTToolStrip.Location = New System.Drawing.Point(0, 71)
         Me.DownloadSTToolStrip.Name = "DownloadSTToolStrip"
@@ -1840,20 +1840,20 @@ Partial Class frmMain
         Me.ToolStripSeparator21.Name = "ToolStripSeparator21"
         Me.ToolStripSeparator21.Size = New System.Drawing.Size(6, 32)
         '
-        'ToolStripButton1
+        'AggiornaDaExcelButton
         '
-        Me.ToolStripButton1.CheckOnClick = True
-        Me.ToolStripButton1.Image = Global.BridaLor.My.Resources.Resources.RepeatHS
-        Me.ToolStripButton1.ImageTransparentColor = System.Drawing.Color.Black
-        Me.ToolStripButton1.Name = "ToolStripButton1"
-        Me.ToolStripButton1.Size = New System.Drawing.Size(119, 29)
-        Me.ToolStripButton1.Text = "Agg. da Excel"
-        Me.ToolStripButton1.ToolTipText = "Aggiornamento Dati da File Excel"
+        Me.AggiornaDaExcelButton.CheckOnClick = True
+        Me.AggiornaDaExcelButton.Image = Global.BridaLor.My.Resources.Resources.RepeatHS
+        Me.AggiornaDaExcelButton.ImageTransparentColor = System.Drawing.Color.Black
+        Me.AggiornaDaExcelButton.Name = "AggiornaDaExcelButton"
+        Me.AggiornaDaExcelButton.Size = New System.Drawing.Size(119, 29)
+        Me.AggiornaDaExcelButton.Text = "Agg. da Excel"
+        Me.AggiornaDaExcelButton.ToolTipText = "Aggiornamento Dati da File Excel"
         '
         'DownloadToolStrip
         '
         Me.DownloadToolStrip.AutoSize = False
-        Me.DownloadToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.LabelToolStrip, Me.ToolStripSeparator14, Me.ToolStripButton7, Me.ToolStripSeparator13, Me.ToolStripButton4, Me.EODOption, Me.ToolStripLabel2, Me.c_EODlista, Me.EODDownload, Me.EODCicla, Me.t_EODminuti, Me.l_minuti, Me.ToolStripSeparator12, Me.EODTestSLTP, Me.EODTestPTL, Me.EODTestTS, Me.EODTestTSL, Me.EODTestTSVol, Me.ToolStripSeparator10, Me.ToolStripButton2, Me.ToolStripButton3})
+        Me.DownloadToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.LabelToolStrip, Me.ToolStripSeparator14, Me.AggiornaWinborsaButton, Me.ToolStripSeparator13, Me.CercaYahooButton, Me.EODOption, Me.ToolStripLabel2, Me.c_EODlista, Me.EODDownload, Me.EODCicla, Me.t_EODminuti, Me.l_minuti, Me.ToolStripSeparator12, Me.EODTestSLTP, Me.EODTestPTL, Me.EODTestTS, Me.EODTestTSL, Me.EODTestTSVol, Me.ToolStripSeparator10, Me.ForzaRelativaButton, Me.AnalisiDEMAButton})
         Me.DownloadToolStrip.LayoutStyle = System.Windows.Forms.ToolStripLayoutStyle.HorizontalStackWithOverflow
         Me.DownloadToolStrip.Location = New System.Drawing.Point(0, 103)
         Me.DownloadToolStrip.Name = "DownloadToolStrip"
@@ -1878,28 +1878,28 @@ Partial Class frmMain
         Me.ToolStripSeparator14.Name = "ToolStripSeparator14"
         Me.ToolStripSeparator14.Size = New System.Drawing.Size(6, 32)
         '
-        'ToolStripButton7
+        'AggiornaWinborsaButton
         '
-        Me.ToolStripButton7.Image = Global.BridaLor.My.Resources.Resources.Metastock1
-        Me.ToolStripButton7.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.ToolStripButton7.Name = "ToolStripButton7"
-        Me.ToolStripButton7.Size = New System.Drawing.Size(195, 29)
-        Me.ToolStripButton7.Text = "Aggiorna Ralvavik MDC"
-        Me.ToolStripButton7.ToolTipText = "Aggiorna Ralvavik Miroto Data Client"
+        Me.AggiornaWinborsaButton.Image = Global.BridaLor.My.Resources.Resources.Metastock1
+        Me.AggiornaWinborsaButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.AggiornaWinborsaButton.Name = "AggiornaWinborsaButton"
+        Me.AggiornaWinborsaButton.Size = New System.Drawing.Size(195, 29)
+        Me.AggiornaWinborsaButton.Text = "Aggiorna Ralvavik MDC"
+        Me.AggiornaWinborsaButton.ToolTipText = "Aggiorna Ralvavik Miroto Data Client"
         '
         'ToolStripSeparator13
         '
         Me.ToolStripSeparator13.Name = "ToolStripSeparator13"
         Me.ToolStripSeparator13.Size = New System.Drawing.Size(6, 32)
         '
-        'ToolStripButton4
+        'CercaYahooButton
         '
-        Me.ToolStripButton4.Image = Global.BridaLor.My.Resources.Resources.Yahoo
-        Me.ToolStripButton4.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.ToolStripButton4.Name = "ToolStripButton4"
-        Me.ToolStripButton4.Size = New System.Drawing.Size(66, 29)
-        Me.ToolStripButton4.Text = "Cerca"
-        Me.ToolStripButton4.ToolTipText = "Cerca titolo su Yahoo"
+        Me.CercaYahooButton.Image = Global.BridaLor.My.Resources.Resources.Yahoo
+        Me.CercaYahooButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.CercaYahooButton.Name = "CercaYahooButton"
+        Me.CercaYahooButton.Size = New System.Drawing.Size(66, 29)
+        Me.CercaYahooButton.Text = "Cerca"
+        Me.CercaYahooButton.ToolTipText = "Cerca titolo su Yahoo"
         '
         'EODOption
         '
@@ -2019,23 +2019,23 @@ Partial Class frmMain
         Me.ToolStripSeparator10.Name = "ToolStripSeparator10"
         Me.ToolStripSeparator10.Size = New System.Drawing.Size(6, 32)
         '
-        'ToolStripButton2
+        'ForzaRelativaButton
         '
-        Me.ToolStripButton2.Image = Global.BridaLor.My.Resources.Resources.FunctionHS
-        Me.ToolStripButton2.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.ToolStripButton2.Name = "ToolStripButton2"
-        Me.ToolStripButton2.Size = New System.Drawing.Size(122, 24)
-        Me.ToolStripButton2.Text = "Forza Relativa"
-        Me.ToolStripButton2.ToolTipText = "Calcola Forza Relativa di tutti i Titoli selezionati"
+        Me.ForzaRelativaButton.Image = Global.BridaLor.My.Resources.Resources.FunctionHS
+        Me.ForzaRelativaButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ForzaRelativaButton.Name = "ForzaRelativaButton"
+        Me.ForzaRelativaButton.Size = New System.Drawing.Size(122, 24)
+        Me.ForzaRelativaButton.Text = "Forza Relativa"
+        Me.ForzaRelativaButton.ToolTipText = "Calcola Forza Relativa di tutti i Titoli selezionati"
         '
-        'ToolStripButton3
+        'AnalisiDEMAButton
         '
-        Me.ToolStripButton3.Image = Global.BridaLor.My.Resources.Resources.FormulaEvaluatorHS
-        Me.ToolStripButton3.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.ToolStripButton3.Name = "ToolStripButton3"
-        Me.ToolStripButton3.Size = New System.Drawing.Size(119, 24)
-        Me.ToolStripButton3.Text = "Analisi DEMA"
-        Me.ToolStripButton3.ToolTipText = "Lancia l'Analisi e Backtest DEMA di un Titolo"
+        Me.AnalisiDEMAButton.Image = Global.BridaLor.My.Resources.Resources.FormulaEvaluatorHS
+        Me.AnalisiDEMAButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.AnalisiDEMAButton.Name = "AnalisiDEMAButton"
+        Me.AnalisiDEMAButton.Size = New System.Drawing.Size(119, 24)
+        Me.AnalisiDEMAButton.Text = "Analisi DEMA"
+        Me.AnalisiDEMAButton.ToolTipText = "Lancia l'Analisi e Backtest DEMA di un Titolo"
         '
         'TickerToolStrip
         '

@@ -6,7 +6,7 @@ Partial Class frmMain
     Private components As System.ComponentModel.IContainer
 
     Friend WithEvents EffettuaIlTestSuiTSVolumiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripButton7 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents AggiornaWinborsaButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents AggiornaWinborsa As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator24 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents RichiediAbbonamentoDati As System.Windows.Forms.ToolStripMenuItem

@@ -203,7 +203,7 @@ Public Class AnalisiTests
         Obbligazione("CCT senza prezzi", 2, New Date(2025, 1, 1), 0)
         Obbligazione("Azione", 0, New Date(2100, 1, 1), 10, "Azioni")
         Obbligazione("Azione importata", 0, "01/01/2100", 10, "Azioni")
-        Principale().ToolStripButton6.PerformClick()
+        Principale().ObbligButton.PerformClick()
         Dim o As f_obblig = CType(handlerObblig, f_obblig)
         o.aggiorna.PerformClick()
         Dim g As DataGridView = o.DataGridView1
@@ -255,7 +255,7 @@ Public Class AnalisiTests
         Assert.Equal({135.714, 1090}, fr().Last().ItemArray.Skip(3).Select(Function(v) Math.Round(CDbl(v), 3)))
         ' Run again on a new close: the same series is updated.
         Esegui("UPDATE Valori SET Chiusura=20 WHERE RNTitolo=? AND Data=?", alfa, Today)
-        f.ToolStripButton2.PerformClick()
+        f.ForzaRelativaButton.PerformClick()
         Assert.Equal(2, Leggi("SELECT COUNT(*) FROM Titoli WHERE Ticker1 LIKE 'FR_%'").Rows(0)(0))
         Assert.Equal(6, fr().Count())
         Assert.Equal(142.857, Math.Round(CDbl(fr().Last()(1)), 3))
@@ -275,7 +275,7 @@ Public Class AnalisiTests
         ' 30 days at 10, 10 at 12, 3 at 10.5: DEMA (2 EMA - EMA of EMA) 10.661 crosses SMA 10.4 on the
         ' first 12; 10.5 is 12.5% down, past the 8% stop loss.
         rntitolo = Titolo("Alfa", "Azioni", Serie(43, Function(i) If(i < 30, 10, If(i < 40, 12, 10.5))), ParametriDEMA, ", 10, 5, 8, 10, 3, 1, 2, 0, 0, 0, 0, 0")
-        Principale().ToolStripButton3.PerformClick()
+        Principale().AnalisiDEMAButton.PerformClick()
         Dim f As f_DEMA = DEMA()
         Assert.Equal({"Alfa", "10", "5", "8"}, {f.l_nomet.Text, f.t_dema.Text, f.t_sma.Text, f.t_stoploss.Text})
         f.t_data1.Value = Today.AddDays(-42)
@@ -313,7 +313,7 @@ Public Class AnalisiTests
         ' Five years and 7 months of days: windows starting at months 0, 3 and 6 end in time.
         Dim n As Integer = (Today - Today.AddMonths(-67)).Days + 1
         rntitolo = Titolo("Beta", "Azioni", Serie(n, Function(i) 20 + 5 * Math.Sin(i / 30)), ParametriDEMA, ", 10, 5, 8, 10, 3, 1, 2, 0, 0, 0, 0, 0")
-        Principale().ToolStripButton3.PerformClick()
+        Principale().AnalisiDEMAButton.PerformClick()
         Dim f As f_DEMA = DEMA()
         f.t_data1.Value = Today.AddMonths(-67)
         f.ricors.PerformClick()

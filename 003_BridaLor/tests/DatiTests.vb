@@ -266,7 +266,7 @@ Public Class DatiTests
         PreferenzeGenerali.ExcelNomeFoglioPerAggiornamento = "Quote"
         PreferenzeGenerali.ExcelVisualizzaOpzioni = 0
         m.AggiornaDaExcel.PerformClick()
-        Assert.True(m.ToolStripButton1.Checked)
+        Assert.True(m.AggiornaDaExcelButton.Checked)
         ' The Excel clock reads the sheet at each tick.
         Dim fatto As Boolean = False
         AddHandler m.TimerExcel.Tick, Sub() fatto = True

@@ -141,12 +141,12 @@ Public Class MetaStockTests
         frmMain.Show()
         ' Without the client beside the folder, the subscription is offered; No ends it.
         Assert.Equal({"Base Dati e sistema di aggiornamento Winborsa MDC non presente sul computer, vuoi richiedere un Abbonamento o un periodo di Prova Gratuita del servizio ?"},
-                     Messaggi(Sub() frmMain.ToolStripButton7.PerformClick(), DialogResult.No))
+                     Messaggi(Sub() frmMain.AggiornaWinborsaButton.PerformClick(), DialogResult.No))
         Assert.Empty(Righe("SELECT RN FROM Titoli"))
         ' The folder's name less its last 3 characters is where WINBORSA.EXE is looked for.
         File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "WINBORSA.EXE"), d & "/MS/WINBORSA.EXE")
         Assert.Equal({"Appena l'aggiornamento di Winborsa Miroto Data Client sarà completato, si potrà procedere con l'importazione dei Dati in Miroto, procedere ?"},
-                     Messaggi(Sub() frmMain.ToolStripButton7.PerformClick(), DialogResult.Yes))
+                     Messaggi(Sub() frmMain.AggiornaWinborsaButton.PerformClick(), DialogResult.Yes))
         Assert.Equal({"WDG|2", "ACM|2"}, Righe("SELECT Ticker1, COUNT(*) FROM Titoli, Valori WHERE Titoli.RN=RNTitolo GROUP BY Ticker1 ORDER BY Titoli.RN"))
     End Sub
 
