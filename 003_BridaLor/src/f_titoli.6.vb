@@ -494,27 +494,27 @@ Partial Public Class f_titoli
         ShellExecute(Me.Handle.ToInt32, Nothing, "https://www.guida-programma.example/guida-online/gestione-e-modifica-dei-titoli", Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub AiutoForzaRelativa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AiutoForzaRelativa.Click
         On Error Resume Next
         ShellExecute(Me.Handle.ToInt32, Nothing, "https://www.guida-programma.example/guida-online/calcolo-della-forza-relativa", Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Private Sub AiutoTSPrincipale_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AiutoTSPrincipale.Click
         On Error Resume Next
         ShellExecute(Me.Handle.ToInt32, Nothing, "https://www.guida-programma.example/guida-online/trading-system-principale", Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+    Private Sub AiutoTSSecondari_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AiutoTSSecondari.Click
         On Error Resume Next
         ShellExecute(Me.Handle.ToInt32, Nothing, "https://www.guida-programma.example/guida-online/trading-systems-secondari-sugli-indicatori", Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+    Private Sub AiutoObbligazioni_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AiutoObbligazioni.Click
         On Error Resume Next
         ShellExecute(Me.Handle.ToInt32, Nothing, "https://www.guida-programma.example/guida-online/analisi-automatica-dei-titoli-obbligazionari", Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub
 
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+    Private Sub AiutoAllarmi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AiutoAllarmi.Click
         On Error Resume Next
         ShellExecute(Me.Handle.ToInt32, Nothing, "https://www.guida-programma.example/guida-online/gestione-di-tutti-gli-allarmi", Nothing, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)
     End Sub

@@ -12,7 +12,7 @@ Partial Class f_titoli
         Me.TabControl1 = New System.Windows.Forms.TabControl()
         Me.TabPage1 = New System.Windows.Forms.TabPage()
         Me.GroupBox14 = New System.Windows.Forms.GroupBox()
-        Me.Button4 = New System.Windows.Forms.Button()
+        Me.AiutoObbligazioni = New System.Windows.Forms.Button()
         Me.t_dtscad = New System.Windows.Forms.DateTimePicker()
         Me.Label64 = New System.Windows.Forms.Label()
         Me.t_emittente = New System.Windows.Forms.TextBox()
@@ -129,7 +129,7 @@ Partial Class f_titoli
         Me.TabPage4 = New System.Windows.Forms.TabPage()
         Me.GroupBox11 = New System.Windows.Forms.GroupBox()
         Me.ch_AttivaTSVol = New System.Windows.Forms.CheckBox()
-        Me.Button3 = New System.Windows.Forms.Button()
+        Me.AiutoTSSecondari = New System.Windows.Forms.Button()
         Me.Label53 = New System.Windows.Forms.Label()
         Me.PictureBox4 = New System.Windows.Forms.PictureBox()
         Me.t_sogliaadx = New System.Windows.Forms.TextBox()
@@ -151,7 +151,7 @@ Partial Class f_titoli
         Me.Label43 = New System.Windows.Forms.Label()
         Me.ch_AttivaTSSEC = New System.Windows.Forms.CheckBox()
         Me.GroupBox7 = New System.Windows.Forms.GroupBox()
-        Me.Button2 = New System.Windows.Forms.Button()
+        Me.AiutoTSPrincipale = New System.Windows.Forms.Button()
         Me.GroupBox12 = New System.Windows.Forms.GroupBox()
         Me.l_dtalelab = New System.Windows.Forms.Label()
         Me.Label57 = New System.Windows.Forms.Label()
@@ -185,7 +185,7 @@ Partial Class f_titoli
         Me.t_note1 = New System.Windows.Forms.TextBox()
         Me.TabPage6 = New System.Windows.Forms.TabPage()
         Me.GroupBox4 = New System.Windows.Forms.GroupBox()
-        Me.Button5 = New System.Windows.Forms.Button()
+        Me.AiutoAllarmi = New System.Windows.Forms.Button()
         Me.t_tslsoglia = New System.Windows.Forms.TextBox()
         Me.t_tslnumgg = New System.Windows.Forms.TextBox()
         Me.Label56 = New System.Windows.Forms.Label()
@@ -199,7 +199,7 @@ Partial Class f_titoli
         Me.ck_stoploss = New System.Windows.Forms.CheckBox()
         Me.Label58 = New System.Windows.Forms.Label()
         Me.GroupBox13 = New System.Windows.Forms.GroupBox()
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.AiutoForzaRelativa = New System.Windows.Forms.Button()
         Me.t_rnbenchmark = New System.Windows.Forms.TextBox()
         Me.Label62 = New System.Windows.Forms.Label()
         Me.t_rnvaluta = New System.Windows.Forms.TextBox()
@@ -316,7 +316,7 @@ Partial Class f_titoli
         'GroupBox14
         '
         Me.GroupBox14.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
-        Me.GroupBox14.Controls.Add(Me.Button4)
+        Me.GroupBox14.Controls.Add(Me.AiutoObbligazioni)
         Me.GroupBox14.Controls.Add(Me.t_dtscad)
         Me.GroupBox14.Controls.Add(Me.Label64)
         Me.GroupBox14.Controls.Add(Me.t_emittente)
@@ -347,19 +347,19 @@ Partial Class f_titoli
         Me.GroupBox14.TabStop = False
         Me.GroupBox14.Text = "Dati di Mercato e Dati per le Obbligazioni"
         '
-        'Button4
+        'AiutoObbligazioni
         '
-        Me.Button4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button4.Image = My.Resources.Resources.Help
-        Me.Button4.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.Button4.Location = New System.Drawing.Point(277, 149)
-        Me.Button4.Margin = New System.Windows.Forms.Padding(4)
-        Me.Button4.Name = "Button4"
-        Me.Button4.Size = New System.Drawing.Size(68, 32)
-        Me.Button4.TabIndex = 74
-        Me.Button4.Text = "Aiuto"
-        Me.Button4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.Button4.UseVisualStyleBackColor = True
+        Me.AiutoObbligazioni.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.AiutoObbligazioni.Image = My.Resources.Resources.Help
+        Me.AiutoObbligazioni.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.AiutoObbligazioni.Location = New System.Drawing.Point(277, 149)
+        Me.AiutoObbligazioni.Margin = New System.Windows.Forms.Padding(4)
+        Me.AiutoObbligazioni.Name = "AiutoObbligazioni"
+        Me.AiutoObbligazioni.Size = New System.Drawing.Size(68, 32)
+        Me.AiutoObbligazioni.TabIndex = 74
+        Me.AiutoObbligazioni.Text = "Aiuto"
+        Me.AiutoObbligazioni.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.AiutoObbligazioni.UseVisualStyleBackColor = True
         '
         't_dtscad
         '
@@ -1700,7 +1700,7 @@ Partial Class f_titoli
         '
         Me.GroupBox11.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
         Me.GroupBox11.Controls.Add(Me.ch_AttivaTSVol)
-        Me.GroupBox11.Controls.Add(Me.Button3)
+        Me.GroupBox11.Controls.Add(Me.AiutoTSSecondari)
         Me.GroupBox11.Controls.Add(Me.Label53)
         Me.GroupBox11.Controls.Add(Me.PictureBox4)
         Me.GroupBox11.Controls.Add(Me.t_sogliaadx)
@@ -1742,19 +1742,19 @@ Partial Class f_titoli
         Me.ch_AttivaTSVol.Text = "Attiva il Trading System sui Volumi"
         Me.ch_AttivaTSVol.UseVisualStyleBackColor = True
         '
-        'Button3
+        'AiutoTSSecondari
         '
-        Me.Button3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button3.Image = My.Resources.Resources.Help
-        Me.Button3.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.Button3.Location = New System.Drawing.Point(629, 20)
-        Me.Button3.Margin = New System.Windows.Forms.Padding(4)
-        Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(68, 32)
-        Me.Button3.TabIndex = 2
-        Me.Button3.Text = "Aiuto"
-        Me.Button3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.Button3.UseVisualStyleBackColor = True
+        Me.AiutoTSSecondari.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.AiutoTSSecondari.Image = My.Resources.Resources.Help
+        Me.AiutoTSSecondari.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.AiutoTSSecondari.Location = New System.Drawing.Point(629, 20)
+        Me.AiutoTSSecondari.Margin = New System.Windows.Forms.Padding(4)
+        Me.AiutoTSSecondari.Name = "AiutoTSSecondari"
+        Me.AiutoTSSecondari.Size = New System.Drawing.Size(68, 32)
+        Me.AiutoTSSecondari.TabIndex = 2
+        Me.AiutoTSSecondari.Text = "Aiuto"
+        Me.AiutoTSSecondari.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.AiutoTSSecondari.UseVisualStyleBackColor = True
         '
         'Label53
         '
@@ -1972,7 +1972,7 @@ Partial Class f_titoli
         'GroupBox7
         '
         Me.GroupBox7.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
-        Me.GroupBox7.Controls.Add(Me.Button2)
+        Me.GroupBox7.Controls.Add(Me.AiutoTSPrincipale)
         Me.GroupBox7.Controls.Add(Me.GroupBox12)
         Me.GroupBox7.Controls.Add(Me.Label52)
         Me.GroupBox7.Controls.Add(Me.PictureBox3)
@@ -1991,19 +1991,19 @@ Partial Class f_titoli
         Me.GroupBox7.TabStop = False
         Me.GroupBox7.Text = "Trading System Primario"
         '
-        'Button2
+        'AiutoTSPrincipale
         '
-        Me.Button2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button2.Image = My.Resources.Resources.Help
-        Me.Button2.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.Button2.Location = New System.Drawing.Point(328, 18)
-        Me.Button2.Margin = New System.Windows.Forms.Padding(4)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(68, 32)
-        Me.Button2.TabIndex = 128
-        Me.Button2.Text = "Aiuto"
-        Me.Button2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.Button2.UseVisualStyleBackColor = True
+        Me.AiutoTSPrincipale.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.AiutoTSPrincipale.Image = My.Resources.Resources.Help
+        Me.AiutoTSPrincipale.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.AiutoTSPrincipale.Location = New System.Drawing.Point(328, 18)
+        Me.AiutoTSPrincipale.Margin = New System.Windows.Forms.Padding(4)
+        Me.AiutoTSPrincipale.Name = "AiutoTSPrincipale"
+        Me.AiutoTSPrincipale.Size = New System.Drawing.Size(68, 32)
+        Me.AiutoTSPrincipale.TabIndex = 128
+        Me.AiutoTSPrincipale.Text = "Aiuto"
+        Me.AiutoTSPrincipale.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.AiutoTSPrincipale.UseVisualStyleBackColor = True
         '
         'GroupBox12
         '
@@ -2403,7 +2403,7 @@ Partial Class f_titoli
         '
         'GroupBox4
         '
-        Me.GroupBox4.Controls.Add(Me.Button5)
+        Me.GroupBox4.Controls.Add(Me.AiutoAllarmi)
         Me.GroupBox4.Controls.Add(Me.t_tslsoglia)
         Me.GroupBox4.Controls.Add(Me.t_tslnumgg)
         Me.GroupBox4.Controls.Add(Me.Label56)
@@ -2426,19 +2426,19 @@ Partial Class f_titoli
         Me.GroupBox4.TabStop = False
         Me.GroupBox4.Text = "Gestione Allarmi"
         '
-        'Button5
+        'AiutoAllarmi
         '
-        Me.Button5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button5.Image = My.Resources.Resources.Help
-        Me.Button5.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.Button5.Location = New System.Drawing.Point(376, 54)
-        Me.Button5.Margin = New System.Windows.Forms.Padding(4)
-        Me.Button5.Name = "Button5"
-        Me.Button5.Size = New System.Drawing.Size(68, 32)
-        Me.Button5.TabIndex = 129
-        Me.Button5.Text = "Aiuto"
-        Me.Button5.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.Button5.UseVisualStyleBackColor = True
+        Me.AiutoAllarmi.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.AiutoAllarmi.Image = My.Resources.Resources.Help
+        Me.AiutoAllarmi.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.AiutoAllarmi.Location = New System.Drawing.Point(376, 54)
+        Me.AiutoAllarmi.Margin = New System.Windows.Forms.Padding(4)
+        Me.AiutoAllarmi.Name = "AiutoAllarmi"
+        Me.AiutoAllarmi.Size = New System.Drawing.Size(68, 32)
+        Me.AiutoAllarmi.TabIndex = 129
+        Me.AiutoAllarmi.Text = "Aiuto"
+        Me.AiutoAllarmi.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.AiutoAllarmi.UseVisualStyleBackColor = True
         '
         't_tslsoglia
         '
@@ -2576,7 +2576,7 @@ Partial Class f_titoli
         'GroupBox13
         '
         Me.GroupBox13.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
-        Me.GroupBox13.Controls.Add(Me.Button1)
+        Me.GroupBox13.Controls.Add(Me.AiutoForzaRelativa)
         Me.GroupBox13.Controls.Add(Me.t_rnbenchmark)
         Me.GroupBox13.Controls.Add(Me.Label62)
         Me.GroupBox13.Controls.Add(Me.t_rnvaluta)
@@ -2598,19 +2598,19 @@ Partial Class f_titoli
         Me.GroupBox13.TabStop = False
         Me.GroupBox13.Text = "Parametri per il calcolo della Forza Relativa"
         '
-        'Button1
+        'AiutoForzaRelativa
         '
-        Me.Button1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button1.Image = My.Resources.Resources.Help
-        Me.Button1.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.Button1.Location = New System.Drawing.Point(377, 18)
-        Me.Button1.Margin = New System.Windows.Forms.Padding(4)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(68, 32)
-        Me.Button1.TabIndex = 128
-        Me.Button1.Text = "Aiuto"
-        Me.Button1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.AiutoForzaRelativa.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.AiutoForzaRelativa.Image = My.Resources.Resources.Help
+        Me.AiutoForzaRelativa.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.AiutoForzaRelativa.Location = New System.Drawing.Point(377, 18)
+        Me.AiutoForzaRelativa.Margin = New System.Windows.Forms.Padding(4)
+        Me.AiutoForzaRelativa.Name = "AiutoForzaRelativa"
+        Me.AiutoForzaRelativa.Size = New System.Drawing.Size(68, 32)
+        Me.AiutoForzaRelativa.TabIndex = 128
+        Me.AiutoForzaRelativa.Text = "Aiuto"
+        Me.AiutoForzaRelativa.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.AiutoForzaRelativa.UseVisualStyleBackColor = True
         '
         't_rnbenchmark
         '

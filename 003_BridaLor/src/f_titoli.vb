@@ -130,11 +130,11 @@ Partial Public Class f_titoli
     Friend WithEvents Label66 As System.Windows.Forms.Label
     Friend WithEvents EditListeYahoo As System.Windows.Forms.Button
     Friend WithEvents aiuto As System.Windows.Forms.Button
-    Friend WithEvents Button1 As System.Windows.Forms.Button
-    Friend WithEvents Button3 As System.Windows.Forms.Button
-    Friend WithEvents Button2 As System.Windows.Forms.Button
-    Friend WithEvents Button4 As System.Windows.Forms.Button
-    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents AiutoForzaRelativa As System.Windows.Forms.Button
+    Friend WithEvents AiutoTSSecondari As System.Windows.Forms.Button
+    Friend WithEvents AiutoTSPrincipale As System.Windows.Forms.Button
+    Friend WithEvents AiutoObbligazioni As System.Windows.Forms.Button
+    Friend WithEvents AiutoAllarmi As System.Windows.Forms.Button
     Friend WithEvents ch_AttivaTSVol As System.Windows.Forms.CheckBox
     Friend WithEvents l_text As System.Windows.Forms.Label
     Friend WithEvents Picture1 As System.Windows.Forms.PictureBox
