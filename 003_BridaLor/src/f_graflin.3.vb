@@ -44,7 +44,7 @@ Partial Public Class f_graflin
         End If
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
+    Private Sub Aiuto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Aiuto.Click
 
         On Error Resume Next
         ' The working directory is the root of the program's drive, e.g. "C:\" from

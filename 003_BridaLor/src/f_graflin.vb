@@ -62,7 +62,7 @@ Partial Public Class f_graflin
         Me.UnDockWindow = New System.Windows.Forms.ToolStripButton()
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         Me.ToolStripSeparator5 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripButton1 = New System.Windows.Forms.ToolStripButton()
+        Me.Aiuto = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripContainer1.ContentPanel.SuspendLayout()
         Me.ToolStripContainer1.SuspendLayout()
         CType(Me.gra1, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -120,7 +120,7 @@ Partial Public Class f_graflin
         'ToolStrip1
         '
         Me.ToolStrip1.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Apri, Me.ToolStripSeparator1, Me.ToolStripLabel1, Me.ToolStripSeparator9, Me.ToolStripSeparator10, Me.combo2, Me.ToolStripSeparator11, Me.combo3, Me.ToolStripSeparator2, Me.combo4, Me.ToolStripSeparator3, Me.SaveImage, Me.ToolStripSeparator4, Me.DockWindow, Me.UnDockWindow, Me.ToolStripSeparator5, Me.ToolStripButton1})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Apri, Me.ToolStripSeparator1, Me.ToolStripLabel1, Me.ToolStripSeparator9, Me.ToolStripSeparator10, Me.combo2, Me.ToolStripSeparator11, Me.combo3, Me.ToolStripSeparator2, Me.combo4, Me.ToolStripSeparator3, Me.SaveImage, Me.ToolStripSeparator4, Me.DockWindow, Me.UnDockWindow, Me.ToolStripSeparator5, Me.Aiuto})
         Me.ToolStrip1.Location = New System.Drawing.Point(0, 0)
         Me.ToolStrip1.Name = "ToolStrip1"
         Me.ToolStrip1.Size = New System.Drawing.Size(1275, 28)
@@ -247,15 +247,15 @@ Partial Public Class f_graflin
         Me.ToolStripSeparator5.Name = "ToolStripSeparator5"
         Me.ToolStripSeparator5.Size = New System.Drawing.Size(6, 28)
         '
-        'ToolStripButton1
+        'Aiuto
         '
-        Me.ToolStripButton1.CheckOnClick = True
-        Me.ToolStripButton1.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.ToolStripButton1.Image = My.Resources.Resources.Help
-        Me.ToolStripButton1.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.ToolStripButton1.Name = "ToolStripButton1"
-        Me.ToolStripButton1.Size = New System.Drawing.Size(23, 25)
-        Me.ToolStripButton1.ToolTipText = "Apri la Guida in Linea di Miroto Trader"
+        Me.Aiuto.CheckOnClick = True
+        Me.Aiuto.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.Aiuto.Image = My.Resources.Resources.Help
+        Me.Aiuto.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.Aiuto.Name = "Aiuto"
+        Me.Aiuto.Size = New System.Drawing.Size(23, 25)
+        Me.Aiuto.ToolTipText = "Apri la Guida in Linea di Miroto Trader"
         '
         'f_graflin
         '
@@ -318,7 +318,7 @@ End Sub
     Friend WithEvents UnDockWindow As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Aiuto As System.Windows.Forms.ToolStripButton
 
     Private ParametriATT As MMain.StructParamAT
 

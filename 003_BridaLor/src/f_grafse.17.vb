@@ -280,7 +280,7 @@ Partial Public Class f_grafse
         Annot.ShowDialog()
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
+    Private Sub Aiuto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Aiuto.Click
         On Error Resume Next
         Dim esito As Int32
         ' The working folder is the root of the drive the program runs from.

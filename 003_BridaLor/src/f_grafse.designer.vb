@@ -146,7 +146,7 @@ Partial Class f_grafse
         Me.EditDatiDEMA = New System.Windows.Forms.ToolStripButton()
         Me.ApriPortDEMA = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator18 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripButton1 = New System.Windows.Forms.ToolStripButton()
+        Me.Aiuto = New System.Windows.Forms.ToolStripButton()
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         Me.ToolStripContainer1.ContentPanel.SuspendLayout()
         Me.ToolStripContainer1.SuspendLayout()
@@ -1082,7 +1082,7 @@ Partial Class f_grafse
         'ToolStrip1
         '
         Me.ToolStrip1.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Precedente, Me.Successivo, Me.ToolStripSeparator3, Me.ToolStripLabel1, Me.ToolStripSeparator9, Me.ToolStripSeparator10, Me.combo2, Me.ToolStripSeparator11, Me.ZIndietro, Me.ZAvanti, Me.ZFinestra, Me.ZTutto, Me.ToolStripSeparator1, Me.combo3, Me.ToolStripSeparator2, Me.combo1, Me.PropIndicatore, Me.ToolStripSeparator15, Me.redimw, Me.Separat_DEMA, Me.VisualDEMA, Me.EditDatiDEMA, Me.ApriPortDEMA, Me.ToolStripSeparator18, Me.ToolStripButton1})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Precedente, Me.Successivo, Me.ToolStripSeparator3, Me.ToolStripLabel1, Me.ToolStripSeparator9, Me.ToolStripSeparator10, Me.combo2, Me.ToolStripSeparator11, Me.ZIndietro, Me.ZAvanti, Me.ZFinestra, Me.ZTutto, Me.ToolStripSeparator1, Me.combo3, Me.ToolStripSeparator2, Me.combo1, Me.PropIndicatore, Me.ToolStripSeparator15, Me.redimw, Me.Separat_DEMA, Me.VisualDEMA, Me.EditDatiDEMA, Me.ApriPortDEMA, Me.ToolStripSeparator18, Me.Aiuto})
         Me.ToolStrip1.Location = New System.Drawing.Point(0, 0)
         Me.ToolStrip1.Name = "ToolStrip1"
         Me.ToolStrip1.Size = New System.Drawing.Size(1235, 28)
@@ -1277,14 +1277,14 @@ Partial Class f_grafse
         Me.ToolStripSeparator18.Name = "ToolStripSeparator18"
         Me.ToolStripSeparator18.Size = New System.Drawing.Size(6, 28)
         '
-        'ToolStripButton1
+        'Aiuto
         '
-        Me.ToolStripButton1.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.ToolStripButton1.Image = My.Resources.Resources.Help
-        Me.ToolStripButton1.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.ToolStripButton1.Name = "ToolStripButton1"
-        Me.ToolStripButton1.Size = New System.Drawing.Size(23, 25)
-        Me.ToolStripButton1.Text = "Apri Guida in Linea di Miroto Trader"
+        Me.Aiuto.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.Aiuto.Image = My.Resources.Resources.Help
+        Me.Aiuto.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.Aiuto.Name = "Aiuto"
+        Me.Aiuto.Size = New System.Drawing.Size(23, 25)
+        Me.Aiuto.Text = "Apri Guida in Linea di Miroto Trader"
         '
         'Timer1
         '

@@ -34,7 +34,7 @@ Partial Public Class f_grafse
     Friend WithEvents ApriPortDEMA As System.Windows.Forms.ToolStripButton
     Friend WithEvents AnnotTrading As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Aiuto As System.Windows.Forms.ToolStripButton
     Friend WithEvents vistsvol As System.Windows.Forms.ToolStripMenuItem
 
     ''' <summary>

@@ -41,7 +41,7 @@ Partial Class f_gridalarm
         Me.DataGridView1 = New System.Windows.Forms.DataGridView()
         Me.Grafico = New System.Windows.Forms.DataGridViewImageColumn()
         Me.ToolStripSeparator6 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripButton1 = New System.Windows.Forms.ToolStripButton()
+        Me.aiuto = New System.Windows.Forms.ToolStripButton()
         Me.ToolStrip1.SuspendLayout()
         Me.ToolStripContainer1.ContentPanel.SuspendLayout()
         Me.ToolStripContainer1.TopToolStripPanel.SuspendLayout()
@@ -54,7 +54,7 @@ Partial Class f_gridalarm
         Me.ToolStrip1.AutoSize = False
         Me.ToolStrip1.Dock = System.Windows.Forms.DockStyle.None
         Me.ToolStrip1.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.chiudi, Me.ToolStripSeparator1, Me.rileggi, Me.ToolStripSeparator2, Me.elimina, Me.ToolStripSeparator3, Me.ToolStripLabel2, Me.ComboFiltro, Me.ToolStripSeparator4, Me.ToolStripLabel1, Me.ToolStripSeparator5, Me.DockWindow, Me.UnDockWindow, Me.ToolStripSeparator6, Me.ToolStripButton1})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.chiudi, Me.ToolStripSeparator1, Me.rileggi, Me.ToolStripSeparator2, Me.elimina, Me.ToolStripSeparator3, Me.ToolStripLabel2, Me.ComboFiltro, Me.ToolStripSeparator4, Me.ToolStripLabel1, Me.ToolStripSeparator5, Me.DockWindow, Me.UnDockWindow, Me.ToolStripSeparator6, Me.aiuto})
         Me.ToolStrip1.Location = New System.Drawing.Point(0, 0)
         Me.ToolStrip1.Name = "ToolStrip1"
         Me.ToolStrip1.Size = New System.Drawing.Size(1247, 28)
@@ -204,15 +204,15 @@ Partial Class f_gridalarm
         Me.ToolStripSeparator6.Name = "ToolStripSeparator6"
         Me.ToolStripSeparator6.Size = New System.Drawing.Size(6, 28)
         '
-        'ToolStripButton1
+        'aiuto
         '
-        Me.ToolStripButton1.CheckOnClick = True
-        Me.ToolStripButton1.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.ToolStripButton1.Image = My.Resources.Resources.Help
-        Me.ToolStripButton1.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.ToolStripButton1.Name = "ToolStripButton1"
-        Me.ToolStripButton1.Size = New System.Drawing.Size(23, 25)
-        Me.ToolStripButton1.ToolTipText = "Apri la Guida in Linea di Miroto"
+        Me.aiuto.CheckOnClick = True
+        Me.aiuto.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.aiuto.Image = My.Resources.Resources.Help
+        Me.aiuto.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.aiuto.Name = "aiuto"
+        Me.aiuto.Size = New System.Drawing.Size(23, 25)
+        Me.aiuto.ToolTipText = "Apri la Guida in Linea di Miroto"
         '
         'f_gridalarm
         '
@@ -253,5 +253,5 @@ Partial Class f_gridalarm
     Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripLabel2 As System.Windows.Forms.ToolStripLabel
     Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents aiuto As System.Windows.Forms.ToolStripButton
 End Class

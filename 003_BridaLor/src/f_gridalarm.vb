@@ -238,7 +238,7 @@ Public Class f_gridalarm
         LoadGrAllarmi()
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
+    Private Sub aiuto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles aiuto.Click
         On Error Resume Next
 
         ' The working directory is the root of the application's drive. For example, "D:\App\Bin"

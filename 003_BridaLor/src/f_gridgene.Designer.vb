@@ -36,7 +36,7 @@ Partial Class f_gridgene
         Me.DataGridView1 = New System.Windows.Forms.DataGridView()
         Me.Grafico = New System.Windows.Forms.DataGridViewImageColumn()
         Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripButton1 = New System.Windows.Forms.ToolStripButton()
+        Me.aiuto = New System.Windows.Forms.ToolStripButton()
         Me.ToolStrip1.SuspendLayout()
         Me.ToolStripContainer1.ContentPanel.SuspendLayout()
         Me.ToolStripContainer1.TopToolStripPanel.SuspendLayout()
@@ -49,7 +49,7 @@ Partial Class f_gridgene
         Me.ToolStrip1.AutoSize = False
         Me.ToolStrip1.Dock = System.Windows.Forms.DockStyle.None
         Me.ToolStrip1.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.chiudi, Me.ToolStripSeparator1, Me.rileggi, Me.ToolStripSeparator2, Me.eliminapeggiori, Me.elimina, Me.ToolStripSeparator4, Me.ToolStripLabel1, Me.ToolStripSeparator3, Me.ToolStripButton1})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.chiudi, Me.ToolStripSeparator1, Me.rileggi, Me.ToolStripSeparator2, Me.eliminapeggiori, Me.elimina, Me.ToolStripSeparator4, Me.ToolStripLabel1, Me.ToolStripSeparator3, Me.aiuto})
         Me.ToolStrip1.Location = New System.Drawing.Point(0, 0)
         Me.ToolStrip1.Name = "ToolStrip1"
         Me.ToolStrip1.Size = New System.Drawing.Size(1247, 27)
@@ -162,15 +162,15 @@ Partial Class f_gridgene
         Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
         Me.ToolStripSeparator3.Size = New System.Drawing.Size(6, 27)
         '
-        'ToolStripButton1
+        'aiuto
         '
-        Me.ToolStripButton1.CheckOnClick = True
-        Me.ToolStripButton1.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.ToolStripButton1.Image = Global.BridaLor.My.Resources.Resources.Help
-        Me.ToolStripButton1.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.ToolStripButton1.Name = "ToolStripButton1"
-        Me.ToolStripButton1.Size = New System.Drawing.Size(23, 24)
-        Me.ToolStripButton1.ToolTipText = "Apri la Guida in Linea di Miroto"
+        Me.aiuto.CheckOnClick = True
+        Me.aiuto.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.aiuto.Image = Global.BridaLor.My.Resources.Resources.Help
+        Me.aiuto.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.aiuto.Name = "aiuto"
+        Me.aiuto.Size = New System.Drawing.Size(23, 24)
+        Me.aiuto.ToolTipText = "Apri la Guida in Linea di Miroto"
         '
         'f_gridgene
         '
@@ -206,5 +206,5 @@ Partial Class f_gridgene
     Friend WithEvents Grafico As System.Windows.Forms.DataGridViewImageColumn
     Friend WithEvents eliminapeggiori As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents aiuto As System.Windows.Forms.ToolStripButton
 End Class

@@ -150,7 +150,7 @@ Public Class f_gridgene
         rileggi_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
+    Private Sub aiuto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles aiuto.Click
         ' If the help page cannot be opened, the error is silently ignored.
         On Error Resume Next
         ShellExecute(Me.Handle.ToInt32, vbNullString, "https://www.guida-software.example/guida-online/algoritmi-genetici-per-lottimizzazione-dei-parametri-del-ts", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\", SW_SHOWNORMAL)

@@ -271,7 +271,7 @@ errore1:
         PrintMsg("Errore nella digitazione dei dati, salvataggio dei record non eseguito !!!")
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
+    Private Sub aiuto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles aiuto.Click
         On Error Resume Next
         ' The working directory is the root of the application's drive, e.g. "C:\" when running
         ' from C:. The last argument SW_SHOWNORMAL shows the window normally.

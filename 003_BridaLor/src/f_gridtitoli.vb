@@ -242,7 +242,7 @@ fine:
         PrintMsg("Errore nel salvataggio dei record !!!")
     End Sub
 
-    Private Sub ToolStripButton1_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton1.Click
+    Private Sub aiuto_Click(sender As System.Object, e As System.EventArgs) Handles aiuto.Click
         ' Any failure while opening the help is ignored.
         On Error Resume Next
         Dim winHandle As System.IntPtr = Me.Handle
