@@ -24,14 +24,14 @@ Partial Module MMain
         End If
     End Function
 
-    Function CheckSlash(ByVal sss1 As String) As String
+    Function CheckSlash(ByVal testo As String) As String
         'sostituisce caratteri "pericolosi" per themestr o htmlstr
         On Error Resume Next
 
         Dim sss As String, i As Integer
         CheckSlash = ""
-        For i = 1 To Len(sss1)
-            sss = Mid(sss1, i, 1)
+        For i = 1 To Len(testo)
+            sss = Mid(testo, i, 1)
             ' Slashes become dashes, "*" becomes "+" and "?" becomes "_"; every other character is
             ' kept, so the length never changes.
             If sss = "/" Then sss = "-"

@@ -99,18 +99,18 @@ Partial Public Class f_grafse
     ''' <summary>
     ''' No return type is declared, so the result comes back as an Object holding a Single.
     ''' </summary>
-    Public Function CheckMin(ByVal valxx As Single, ByVal valyy As Single, ByVal valzz As Single)
+    Public Function CheckMin(ByVal a As Single, ByVal b As Single, ByVal c As Single)
         On Error Resume Next
         Dim ris
-        If valxx < valyy Then ris = valxx Else ris = valyy
-        If valzz < ris Then ris = valzz
+        If a < b Then ris = a Else ris = b
+        If c < ris Then ris = c
         Return ris
     End Function
-    Public Function CheckMax(ByVal valxx As Single, ByVal valyy As Single, ByVal valzz As Single)
+    Public Function CheckMax(ByVal a As Single, ByVal b As Single, ByVal c As Single)
         On Error Resume Next
         Dim ris
-        If valxx > valyy Then ris = valxx Else ris = valyy
-        If valzz > ris Then ris = valzz
+        If a > b Then ris = a Else ris = b
+        If c > ris Then ris = c
         Return ris
     End Function
 

@@ -21,7 +21,7 @@ Partial Public Class f_wizardio
         Dim appoDec As String
         Dim appoDat As String
         Dim linaggiunta As String
-        Dim suffo As String = ""
+        Dim testoCsv As String = ""
 
         Dim nomeTitolo As String
         Dim appoTitolo As String
@@ -106,7 +106,7 @@ Partial Public Class f_wizardio
                                     ' The offset is always +01:00, whatever the source row holds.
                                     linaggiunta = appoDat & "T" & appoDec & ":00.0000000+01:00;" & appodg
 
-                                    suffo = suffo & linaggiunta & vbCrLf
+                                    testoCsv = testoCsv & linaggiunta & vbCrLf
 
                                 End If
 
@@ -130,14 +130,14 @@ Partial Public Class f_wizardio
         Application.DoEvents()
 
         ' Runs once after all files are read; when the dialog is cancelled or nothing is parsed,
-        ' suffo is empty and the previous export is kept.
-        If suffo <> "" Then
+        ' testoCsv is empty and the previous export is kept.
+        If testoCsv <> "" Then
             If My.Computer.FileSystem.FileExists(daFileCSV) Then
                 ' Deleting the previous export first matters because the write below appends, so the
                 ' file ends up holding only this run's rows.
                 Kill(daFileCSV)
             End If
-            My.Computer.FileSystem.WriteAllText(daFileCSV, suffo, True)
+            My.Computer.FileSystem.WriteAllText(daFileCSV, testoCsv, True)
         End If
 
         Application.DoEvents()

@@ -489,20 +489,20 @@ Partial Public Class frmMain
     <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining Or System.Runtime.CompilerServices.MethodImplOptions.NoOptimization)> _
     Private Sub HelpManualePDF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpManualePDF.Click
         Dim handle As IntPtr
-        Dim handleStr As Integer
+        Dim hwnd As Integer
         Dim pagina As String
         Dim unita As String
 
         On Error Resume Next
         handle = Me.Handle
-        handleStr = handle.ToInt32
+        hwnd = handle.ToInt32
         pagina = "https://www.tradingsoftware.example/guida-online-di-miroto-trader/index"
         ' The working directory passed to ShellExecute is the root of the drive the program runs
         ' from. A program in "D:\Prog\App" gives "D:\".
         unita = Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\"
         ' ShellExecute with no verb opens the page with the program registered for it, normally
         ' the default browser.
-        ShellExecute(handleStr, Nothing, pagina, Nothing, unita, SW_SHOWNORMAL)
+        ShellExecute(hwnd, Nothing, pagina, Nothing, unita, SW_SHOWNORMAL)
     End Sub
     '*** FINE APERTURA DELLA GUIDA AL PROGRAMMA ***
 
@@ -510,15 +510,15 @@ Partial Public Class frmMain
     <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining Or System.Runtime.CompilerServices.MethodImplOptions.NoOptimization)> _
     Private Sub HelpGuidaCandlestick_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpGuidaCandlestick.Click
         Dim handle As IntPtr
-        Dim handleStr As Integer
+        Dim hwnd As Integer
         Dim pagina As String
         Dim unita As String
         On Error Resume Next
         handle = Me.Handle
-        handleStr = handle.ToInt32
+        hwnd = handle.ToInt32
         pagina = "http://files.spazioweb.it/77/96/77965712-06b1-49b9-b3fc-5bb55c9f4940.pdf"
         unita = Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\"
-        ShellExecute(handleStr, Nothing, pagina, Nothing, unita, SW_SHOWNORMAL)
+        ShellExecute(hwnd, Nothing, pagina, Nothing, unita, SW_SHOWNORMAL)
     End Sub
     '*** FINE APERTURA DELLA GUIDA ALLA TECNICA DELLE CANDELE GIAPPONESI ***
 
@@ -526,15 +526,15 @@ Partial Public Class frmMain
     <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining Or System.Runtime.CompilerServices.MethodImplOptions.NoOptimization)> _
     Private Sub ConsultaSito_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConsultaSito.Click
         Dim handle As IntPtr
-        Dim handleStr As Integer
+        Dim hwnd As Integer
         Dim pagina As String
         Dim unita As String
         On Error Resume Next
         handle = Me.Handle
-        handleStr = handle.ToInt32
+        hwnd = handle.ToInt32
         pagina = "https://www.tradingsoftware.example/"
         unita = Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\"
-        ShellExecute(handleStr, Nothing, pagina, Nothing, unita, SW_SHOWNORMAL)
+        ShellExecute(hwnd, Nothing, pagina, Nothing, unita, SW_SHOWNORMAL)
     End Sub
     '*** FINE VISITA AL SITO WEB DEL PRODUTTORE ***
 
@@ -548,15 +548,15 @@ Partial Public Class frmMain
     <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining Or System.Runtime.CompilerServices.MethodImplOptions.NoOptimization)> _
     Private Sub AcquistaLicenza_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AcquistaLicenza.Click
         Dim handle As IntPtr
-        Dim handleStr As Integer
+        Dim hwnd As Integer
         Dim pagina As String
         Dim unita As String
         On Error Resume Next
         handle = Me.Handle
-        handleStr = handle.ToInt32
+        hwnd = handle.ToInt32
         pagina = "https://www.tradingsoftware.example/licenza"
         unita = Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\"
-        ShellExecute(handleStr, Nothing, pagina, Nothing, unita, SW_SHOWNORMAL)
+        ShellExecute(hwnd, Nothing, pagina, Nothing, unita, SW_SHOWNORMAL)
     End Sub
     '*** FINE APRI LA PAGINA WEB PER L'ACQUISTO DEL CODICE DI LICENZA ***
 
@@ -580,15 +580,15 @@ Partial Public Class frmMain
     <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining Or System.Runtime.CompilerServices.MethodImplOptions.NoOptimization)> _
     Private Sub CaratteristicheSoftware_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CaratteristicheSoftware.Click
         Dim handle As IntPtr
-        Dim handleStr As Integer
+        Dim hwnd As Integer
         Dim pagina As String
         Dim unita As String
         On Error Resume Next
         handle = Me.Handle
-        handleStr = handle.ToInt32
+        hwnd = handle.ToInt32
         pagina = "https://www.tradingsoftware.example/software"
         unita = Mid(My.Application.Info.DirectoryPath, 1, 1) & ":\"
-        ShellExecute(handleStr, Nothing, pagina, Nothing, unita, SW_SHOWNORMAL)
+        ShellExecute(hwnd, Nothing, pagina, Nothing, unita, SW_SHOWNORMAL)
     End Sub
     '*** FINE APRI HOME PAGE NEL PANNELLO DI INTERNET  ***
 

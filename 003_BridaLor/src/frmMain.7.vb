@@ -359,7 +359,7 @@ Partial Public Class frmMain
 
     Private Sub EsportaListeTitoliYahooPanieri_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EsportaListeTitoliYahooPanieri.Click
 
-        Dim adlY As OleDbDataAdapter, cmdlY As OleDbCommand, dslY As DataSet, drw As DataRow
+        Dim adListe As OleDbDataAdapter, cmdListe As OleDbCommand, dsListe As DataSet, drw As DataRow
         Dim wriga, panieri, filelistaC, NomeFilelistaC As String
         On Error Resume Next
 
@@ -372,18 +372,18 @@ Partial Public Class frmMain
         ' Sorting by Paniere keeps each basket's rows together. The loop relies on this to write
         ' one file per basket.
         cmdsql = "SELECT Paniere, Nome, Ticker3, Tipo FROM Titoli WHERE Ticker3 <> '' AND Ticker3 <> ' ' AND Ticker3 IS NOT NULL ORDER BY Paniere, Nome"
-        cmdlY = New OleDbCommand
-        cmdlY.Connection = DBConnessione2
-        cmdlY.CommandType = CommandType.Text
-        cmdlY.CommandText = cmdsql
-        adlY = New OleDbDataAdapter
-        adlY.SelectCommand = cmdlY
-        dslY = New DataSet
-        adlY.Fill(dslY)
+        cmdListe = New OleDbCommand
+        cmdListe.Connection = DBConnessione2
+        cmdListe.CommandType = CommandType.Text
+        cmdListe.CommandText = cmdsql
+        adListe = New OleDbDataAdapter
+        adListe.SelectCommand = cmdListe
+        dsListe = New DataSet
+        adListe.Fill(dsListe)
 
-        If dslY.Tables(0).Rows.Count > 0 Then
+        If dsListe.Tables(0).Rows.Count > 0 Then
 
-            For Each drw In dslY.Tables(0).Rows
+            For Each drw In dsListe.Tables(0).Rows
                 ' panieri starts empty, so leading rows whose trimmed Paniere is empty never open
                 ' a file. Their lines are discarded when the first named basket resets wriga.
                 If panieri <> Trim(drw.Item("Paniere")) Then
@@ -430,9 +430,9 @@ Partial Public Class frmMain
 
         End If
 
-        dslY = Nothing
-        adlY = Nothing
-        cmdlY = Nothing
+        dsListe = Nothing
+        adListe = Nothing
+        cmdListe = Nothing
 
         CursorOn()
         Cursor.Current = Cursors.Default
