@@ -2,7 +2,7 @@
 -- data tables, empty. Jet types as SQLite declarations that read back as Jet's: Long INT, Single REAL,
 -- Double DOUBLE, Date DATETIME (text yyyy-MM-dd HH:mm:ss), Yes/No BIT (-1/0), Text/Memo TEXT, compared
 -- without regard to case. Titoli holds the original columns that the code names (68; two more of Jet's 70 are
--- named nowhere) and, at the end, the 38 that TestDBDATIFields (MMain.12.vb) adds: 106, so its ALTERs all fail.
+-- named nowhere) and, at the end, the 38 that TestDBDATIFields (MMain.AggiornaDaExcel.vb) adds: 106, so its ALTERs all fail.
 CREATE TABLE Titoli (
   RN INTEGER PRIMARY KEY AUTOINCREMENT,
   Nome TEXT(60) COLLATE NOCASE,

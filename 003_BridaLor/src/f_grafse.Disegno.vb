@@ -372,7 +372,7 @@ Partial Public Class f_grafse
     ''' <summary>
     ''' Series of the chart over VettDatiGiorno(1..numval): moving averages MediaM1..3 (EMA seeded
     ''' with the plain mean, as everywhere in the program), Bollinger bands, parabolic SAR, volume
-    ''' average and volume TS signals (as the alarm on volumes, MMain.16), DEMA and SMA (as f_DEMA),
+    ''' average and volume TS signals (as the alarm on volumes, MMain.TestTradingSystem), DEMA and SMA (as f_DEMA),
     ''' and the equity line of the main TS (-1000000 before its first signal).
     ''' </summary>
     Private Sub CalcolaSerie()

@@ -1,4 +1,0 @@
-Partial Class f_proptitoli
-    Inherits System.Windows.Forms.Form
-
-End Class
