@@ -842,8 +842,8 @@ Partial Public Class f_grafse
                 ' give a = 75 and b = -25, so IndicatoreMM = 75 - 25 = 50.
                 c = VettDatiGiorno(i - 1).PSAR - VettDatiGiorno(i - 1).PSAR / 5 + Math.Abs(VettDatiGiorno(i).Indicatore)
                 If c <> 0 Then
-                    a = (VettDatiGiorno(i - 1).BollingerB1 - VettDatiGiorno(i - 1).BollingerB1 / 5 + VettDatiGiorno(i).SMA) / (VettDatiGiorno(i - 1).PSAR - VettDatiGiorno(i - 1).PSAR / 5 + Math.Abs(VettDatiGiorno(i).Indicatore)) * 100
-                    b = (VettDatiGiorno(i - 1).BollingerB2 - VettDatiGiorno(i - 1).BollingerB2 / 5 + VettDatiGiorno(i).DEMA) / (VettDatiGiorno(i - 1).PSAR - VettDatiGiorno(i - 1).PSAR / 5 + Math.Abs(VettDatiGiorno(i).Indicatore)) * 100
+                    a = (VettDatiGiorno(i - 1).BollingerB1 - VettDatiGiorno(i - 1).BollingerB1 / 5 + VettDatiGiorno(i).SMA) / c * 100
+                    b = (VettDatiGiorno(i - 1).BollingerB2 - VettDatiGiorno(i - 1).BollingerB2 / 5 + VettDatiGiorno(i).DEMA) / c * 100
                 Else
                     a = 0 : b = 0
                 End If
