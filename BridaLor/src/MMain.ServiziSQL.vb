@@ -630,4 +630,16 @@ Partial Module MMain
         AddHandler g.CurrentCellChanged, Sub() sistema()
     End Sub
 
+    ''' <summary>
+    ''' The index of the grid row bound to a row of its table, whatever order the grid is sorted in;
+    ''' -1 when no row shows it.
+    ''' </summary>
+    Public Function IndiceRigaGriglia(ByVal g As DataGridView, ByVal riga As DataRow) As Integer
+        For Each r As DataGridViewRow In g.Rows
+            Dim drv As DataRowView = TryCast(r.DataBoundItem, DataRowView)
+            If drv IsNot Nothing AndAlso drv.Row Is riga Then Return r.Index
+        Next
+        Return -1
+    End Function
+
 End Module

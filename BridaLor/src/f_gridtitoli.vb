@@ -206,7 +206,7 @@ fine:
             drow = DataGridView1.DataSource.Select("RN = " & Trim(Str(MMain.rntitolo)))
             If drow.Length > 0 Then
                 DataGridView1.ClearSelection()
-                Dim rigaGriglia As Integer = IndiceRigaGriglia(drow(0))
+                Dim rigaGriglia As Integer = IndiceRigaGriglia(DataGridView1, drow(0))
                 DataGridView1.Rows(rigaGriglia).Selected = True
                 DataGridView1.CurrentCell = DataGridView1(0, rigaGriglia)
             Else
@@ -219,14 +219,6 @@ fine:
             End If
         End If
     End Sub
-
-    Private Function IndiceRigaGriglia(ByVal riga As DataRow) As Integer
-        For Each gr As DataGridViewRow In DataGridView1.Rows
-            Dim drv As DataRowView = TryCast(gr.DataBoundItem, DataRowView)
-            If drv IsNot Nothing AndAlso drv.Row Is riga Then Return gr.Index
-        Next
-        Return -1
-    End Function
 
     Private Sub proprieta_Click(sender As System.Object, e As System.EventArgs) Handles proprieta.Click
         On Error GoTo fine

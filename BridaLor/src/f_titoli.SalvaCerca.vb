@@ -357,7 +357,7 @@ Partial Public Class f_titoli
             DataGridView1.ClearSelection()
             ' The grid row bound to the found data row is looked up, so the grid's current sort
             ' order does not matter.
-            Dim indiceGriglia As Integer = IndiceRigaGriglia(xxw(0))
+            Dim indiceGriglia As Integer = IndiceRigaGriglia(DataGridView1, xxw(0))
             DataGridView1.Rows(indiceGriglia).Selected = True
             DataGridView1.CurrentCell = DataGridView1(0, indiceGriglia)
             ' The handler ignores its arguments, so it is called directly to save, clear and load
@@ -378,14 +378,6 @@ Partial Public Class f_titoli
         End If
 
     End Sub
-
-    Private Function IndiceRigaGriglia(ByVal riga As DataRow) As Integer
-        For Each r As DataGridViewRow In DataGridView1.Rows
-            Dim drv As DataRowView = TryCast(r.DataBoundItem, DataRowView)
-            If drv IsNot Nothing AndAlso drv.Row Is riga Then Return r.Index
-        Next
-        Return -1
-    End Function
 
 
 End Class
