@@ -25,7 +25,7 @@ Partial Public Class f_grafse
         End If
         ' Puts the chart in delete mode; the shape is chosen by the next click on the chart area.
         dragtip = 15
-        Static TPipEnt As New ToolTip()
+        Dim TPipEnt As ToolTip = GetAreaHintTip()
         TPipEnt.AutoPopDelay = 1000
         TPipEnt.ToolTipTitle = "Elimina una Entità:"
         TPipEnt.IsBalloon = True

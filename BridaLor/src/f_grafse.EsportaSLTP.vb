@@ -6,8 +6,6 @@ Imports System.Data.OleDb
 Partial Public Class f_grafse
     Inherits System.Windows.Forms.Form
 
-    Private tipAreaCorrente As ToolTip
-
 
     Private Sub ExportGrafico_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportGrafico.Click
         ' Any failing statement stops the export and the error is shown to the user.
@@ -267,11 +265,9 @@ ErroreExport:
         ' Each mode handler sets its own dragtip value: 20 new, 21 move, 22 on/off, 23 delete, 24
         ' zoom window, 1 simple trendline, 15 erase, 0 none.
         dragtip = 21
-        ' A new ToolTip is made on each call. The hint on area is only attached when the
-        ' GraficoToolTip preference is on, and it hides after 1000 ms.
-        If tipAreaCorrente IsNot Nothing Then tipAreaCorrente.Dispose()
-        Dim tip As New ToolTip
-        tipAreaCorrente = tip
+        ' The shared area ToolTip is reused on each call. The hint on area is only attached when
+        ' the GraficoToolTip preference is on, and it hides after 1000 ms.
+        Dim tip As ToolTip = GetAreaHintTip()
         tip.AutoPopDelay = 1000
         tip.ToolTipTitle = "Sposta un SL o TP:"
         tip.IsBalloon = True
@@ -299,9 +295,7 @@ ErroreExport:
             End If
         End If
         dragtip = 22
-        If tipAreaCorrente IsNot Nothing Then tipAreaCorrente.Dispose()
-        Dim tip As New ToolTip
-        tipAreaCorrente = tip
+        Dim tip As ToolTip = GetAreaHintTip()
         tip.AutoPopDelay = 1000
         tip.ToolTipTitle = "Attiva o disattiva un SL o TP:"
         tip.IsBalloon = True
@@ -329,9 +323,7 @@ ErroreExport:
             End If
         End If
         dragtip = 20
-        If tipAreaCorrente IsNot Nothing Then tipAreaCorrente.Dispose()
-        Dim tip As New ToolTip
-        tipAreaCorrente = tip
+        Dim tip As ToolTip = GetAreaHintTip()
         tip.AutoPopDelay = 1000
         tip.ToolTipTitle = "Inserimento di un nuovo SL o TP:"
         tip.IsBalloon = True
@@ -358,9 +350,7 @@ ErroreExport:
             End If
         End If
         dragtip = 23
-        If tipAreaCorrente IsNot Nothing Then tipAreaCorrente.Dispose()
-        Dim tip As New ToolTip
-        tipAreaCorrente = tip
+        Dim tip As ToolTip = GetAreaHintTip()
         tip.AutoPopDelay = 1000
         tip.ToolTipTitle = "Elimina un SL o TP:"
         tip.IsBalloon = True
@@ -371,9 +361,7 @@ ErroreExport:
         On Error Resume Next
         ' This mode is not stored in any split-button Tag, so ButtonClick never repeats it.
         dragtip = 24
-        If tipAreaCorrente IsNot Nothing Then tipAreaCorrente.Dispose()
-        Dim tip As New ToolTip
-        tipAreaCorrente = tip
+        Dim tip As ToolTip = GetAreaHintTip()
         tip.AutoPopDelay = 1000
         tip.ToolTipTitle = "Seleziona una finestra temporale da ingrandire:"
         tip.IsBalloon = True
@@ -392,9 +380,7 @@ ErroreExport:
             Exit Sub
         End If
         dragtip = 1
-        If tipAreaCorrente IsNot Nothing Then tipAreaCorrente.Dispose()
-        Dim tip As New ToolTip
-        tipAreaCorrente = tip
+        Dim tip As ToolTip = GetAreaHintTip()
         tip.AutoPopDelay = 1000
         tip.ToolTipTitle = "Inserimento di una Trendline Semplice:"
         tip.IsBalloon = True
@@ -464,9 +450,7 @@ ErroreExport:
             End If
         End If
         dragtip = 15
-        If tipAreaCorrente IsNot Nothing Then tipAreaCorrente.Dispose()
-        Dim tip As New ToolTip
-        tipAreaCorrente = tip
+        Dim tip As ToolTip = GetAreaHintTip()
         tip.AutoPopDelay = 1000
         tip.ToolTipTitle = "Elimina una Entità:"
         tip.IsBalloon = True

@@ -264,7 +264,7 @@ Partial Public Class f_grafse
         ' dragtip 27 is set here; the tooltip tells the user that the next click on the chart
         ' picks the date and value.
         dragtip = 27
-        Static tip As New ToolTip
+        Dim tip As ToolTip = GetAreaHintTip()
         ' The delay is in milliseconds, so the balloon stays visible for one second.
         tip.AutoPopDelay = 1000
         tip.ToolTipTitle = "Nuova Operazione di Acquisto/Vendita:"

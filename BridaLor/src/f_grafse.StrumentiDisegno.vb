@@ -12,7 +12,8 @@ Partial Public Class f_grafse
     '++ Dichiarazioni comuni ++
 #Region "COMMON"
 
-    ' The drawing hints share one ToolTip on the area; each call clears the previous hint.
+    ' The hints of the chart's tools (drawing, SL/TP, zoom, erase, buy/sell) share one ToolTip on
+    ' the area; each call clears the previous hint.
     Private areaHintTip As ToolTip
     Private Function GetAreaHintTip() As ToolTip
         If (areaHintTip Is Nothing) Then areaHintTip = New ToolTip
