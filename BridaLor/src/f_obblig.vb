@@ -10,7 +10,6 @@ Public Class f_obblig
     Dim DBComandoTmp As OleDbCommand
     Dim DBAdapterTmp As OleDbDataAdapter
     Dim DBResultTmp As DataSet
-    Dim rntitlocal As Long
     Dim noloadgr As Integer
 
     Private Sub aggiorna_Click(sender As Object, e As EventArgs) Handles aggiorna.Click
