@@ -329,12 +329,7 @@ Public Class AnalisiTests
     Private Shared Function Genetico(ByVal giorni As Integer) As f_genetico
         Dim t As f_titoli = Forms.f_titoli
         t.Show()
-        Dim c As Control = t.ElaboraGenetico
-        Do Until TypeOf c Is TabPage
-            c = c.Parent
-        Loop
-        CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
-        t.ElaboraGenetico.PerformClick()
+        Clicca(t.ElaboraGenetico)
         Dim g As f_genetico = Application.OpenForms.OfType(Of f_genetico).Single()
         g.t_ini.Text = Format(Today.AddDays(-giorni), "dd/MM/yyyy")
         g.t_fin.Text = Format(Today, "dd/MM/yyyy")

@@ -190,12 +190,7 @@ Public Class MetaStockTests
         Esegui("INSERT INTO Titoli (Nome, Tipo, Paniere) VALUES ('Beta', 'TITOLI', 'FTSE MIB')")
         Dim f As f_titoli = Forms.f_titoli
         f.Show()
-        Dim c As Control = f.cercatickerms.Parent
-        Do Until TypeOf c Is TabPage
-            c = c.Parent
-        Loop
-        CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
-        Dialoghi(Sub() f.cercatickerms.PerformClick(),
+        Dialoghi(Sub() Clicca(f.cercatickerms),
                  Sub(w)
                      Dim v As ExplorerStyleViewer = TryCast(w, ExplorerStyleViewer)
                      If v Is Nothing Then Return

@@ -214,4 +214,14 @@ Friend Module Programma
         finestra.AcceptButton.PerformClick()
     End Sub
 
+    ' Clicks the button b after choosing the tab page that holds it, as a user does.
+    Sub Clicca(ByVal b As Button)
+        Dim c As Control = b.Parent
+        Do Until TypeOf c Is TabPage
+            c = c.Parent
+        Loop
+        CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
+        b.PerformClick()
+    End Sub
+
 End Module

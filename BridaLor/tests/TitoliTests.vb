@@ -3,16 +3,6 @@
 ''' </summary>
 Public Class TitoliTests
 
-    ' Clicks the button b after choosing the tab page that holds it, as a user does.
-    Private Shared Sub Clicca(ByVal b As Button)
-        Dim c As Control = b.Parent
-        Do Until TypeOf c Is TabPage
-            c = c.Parent
-        Loop
-        CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
-        b.PerformClick()
-    End Sub
-
     <Fact>
     Public Sub LArchivioCreaUnTitoloESalvaLeSeiSchede()
         Avvia()
