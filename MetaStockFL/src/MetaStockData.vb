@@ -55,11 +55,11 @@ Imports System.Math
                 FileOpen(1, s & "\EMASTER", OpenMode.Binary, OpenAccess.Read, OpenShare.Shared, 192)
 
                 FileGet(1, MBuffer)
-                ' The first record is the header; a zero first byte ends ReadData entirely, so
-                ' later folders are not read either.
+                ' The first record is the header; a zero first byte skips this folder, and the
+                ' next folder is read.
                 If MBuffer(0) = 0 Then
                     FileClose(1)
-                    Exit Sub
+                    Continue For
                 End If
                 Do Until EOF(1)
                     FileGet(1, MBuffer)
@@ -92,6 +92,7 @@ Imports System.Math
                     ElseIf Symbols.Count = 0 OrElse (Symbols.Count > 0 AndAlso Symbols.Contains(String.Format("{0} ({1})", MSData.Info.Name, MSData.Info.Symbol.ToUpper))) Then
                         'read the data file
                         Dim ss As String = s & "\F" & CStr(MSData.Info.FileNumber) & ".dat"
+                        MSData.Data = Nothing
                         If IO.File.Exists(ss) Then
                             Dim DBuffer(27) As Byte
 
@@ -128,8 +129,8 @@ Imports System.Math
 
                             FileClose(2)
                         End If 'file F(n).dat exists
-                        ' Added even when the data file is missing, in which case no bars are
-                        ' loaded for this entry.
+                        ' Added even when the data file is missing, in which case Data is Nothing
+                        ' for this entry.
                         MSArray.Add(MSData)
                     End If
                 Loop
@@ -163,6 +164,7 @@ Imports System.Math
                     ElseIf Symbols.Count = 0 OrElse (Symbols.Count > 0 AndAlso Symbols.Contains(String.Format("{0} ({1})", MSData.Info.Name, MSData.Info.Symbol.ToUpper))) Then
                         'read the data file
                         Dim ss As String = s & "\F" & CStr(MSData.Info.FileNumber) & ".mwd"
+                        MSData.Data = Nothing
                         If IO.File.Exists(ss) Then
                             Dim DBuffer(27) As Byte
 
@@ -196,19 +198,16 @@ Imports System.Math
                     End If
                 Loop '! EOF
                 FileClose(1)
-                ' Leaving here means MASTER in this folder and all later folders are never
-                ' read.
-                Exit Sub
             End If
 
             'read old master files
             If Not IO.File.Exists(s & "\EMASTER") And IO.File.Exists(s & "\MASTER") Then
                 FileOpen(1, s & "\MASTER", OpenMode.Binary, OpenAccess.Read, OpenShare.Shared, 52)
                 FileGet(1, XMBuffer)
-                ' As with EMASTER, a zero first byte in the header ends ReadData altogether.
+                ' As with EMASTER, a zero first byte in the header skips this folder.
                 If XMBuffer(0) = 0 Then
                     FileClose(1)
-                    Exit Sub
+                    Continue For
                 End If
                 Do Until EOF(1)
                     FileGet(1, XMBuffer)
@@ -226,6 +225,7 @@ Imports System.Math
                     ElseIf Symbols.Count = 0 OrElse (Symbols.Count > 0 AndAlso Symbols.Contains(String.Format("{0} ({1})", MSData.Info.Name, MSData.Info.Symbol.ToUpper))) Then
                         'read the data file
                         Dim ss As String = s & "\F" & CStr(MSData.Info.FileNumber) & ".dat"
+                        MSData.Data = Nothing
                         If IO.File.Exists(ss) Then
                             Dim DBuffer(27) As Byte
 

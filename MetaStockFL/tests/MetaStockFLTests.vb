@@ -66,7 +66,9 @@ Public Class MetaStockFLTests
 
     Private Shared Function Read(ByVal folder As String, ByVal symbolsOnly As Boolean, ParamArray filter() As String) As ArrayList
         Dim ms As New MetaStockSecurity
-        ms.AddPath(folder.Replace("/", "\"))
+        For Each f As String In folder.Split("|"c)
+            ms.AddPath(f.Replace("/", "\"))
+        Next
         ms.SymbolsOnly = symbolsOnly
         For Each f As String In filter
             ms.AddSymbol(f)
@@ -121,13 +123,26 @@ Public Class MetaStockFLTests
         Put(buf, 150 + 116, BitConverter.GetBytes(20240315))
         File.WriteAllBytes(d & "/XMASTER", buf)
         WriteBars(d & "/F300.mwd", 1240313, 3)
-        Dim l As ArrayList = Read(d, False)
+        ' The folder's old MASTER and the next folder are read after the XMASTER.
+        Dim m(53 * 2 - 1) As Byte
+        m(0) = 1
+        m(53) = 1
+        PutText(m, 53 + 7, "WIDGET SPA")
+        Put(m, 53 + 25, Mbf(1240313))
+        Put(m, 53 + 29, Mbf(1240315))
+        PutText(m, 53 + 36, "WDG")
+        File.WriteAllBytes(d & "/MASTER", m)
+        Dim l As ArrayList = Read(d & "|" & EMasterFolder(), True)
+        Assert.Equal({"BIG", "WDG", "WDG", "acme"}, l.Cast(Of MetaStockFLData).Select(Function(s) s.Info.Symbol))
+        l = Read(d, False)
         Dim x As MetaStockFLData = CType(l(0), MetaStockFLData)
         Assert.Equal(300, x.Info.FileNumber)
         Assert.Equal("Big Holding", x.Info.Name)
         Assert.Equal(New Date(2024, 3, 15), x.Info.LastDate)
         Assert.Equal(3, x.Data.Count)
         Assert.Equal(10.25, CType(x.Data(1), StockData).Close)
+        ' F1.dat is missing: the entry gets no bars, not those of F300.mwd.
+        Assert.Null(CType(l(1), MetaStockFLData).Data)
     End Sub
 
     <Fact>
@@ -152,12 +167,13 @@ Public Class MetaStockFLTests
     End Sub
 
     <Fact>
-    Public Sub AZeroHeaderEndsTheReading()
+    Public Sub AZeroHeaderSkipsItsFolderOnly()
         Dim d As String = EMasterFolder()
         Dim b() As Byte = File.ReadAllBytes(d & "/EMASTER")
         b(0) = 0
         File.WriteAllBytes(d & "/EMASTER", b)
         Assert.Empty(Read(d, True))
+        Assert.Equal(2, Read(d & "|" & EMasterFolder(), True).Count)
     End Sub
 
     Private Shared Function Chars(ParamArray b() As Byte) As String
