@@ -356,7 +356,8 @@ Module MMS2Mom
 
     ''' <summary>
     ''' This reads one daily data file into MSDati2(1 to last_rec - 1) and returns last_rec, which
-    ''' is the record count plus the header slot. It returns 0 when the period is not D, when
+    ''' is the record count plus the header slot; a file that ends sooner returns its own record
+    ''' count plus one. It returns 0 when the period is not D, when
     ''' numfields is below 5, or when the file does not exist. Callers treat 0 as nothing to import.
     ''' </summary>
     Function LeggiDatiMS(ByVal pathname As String, ByVal numfields As Integer, ByVal period As String, ByVal okwarning As Integer) As Short
@@ -441,16 +442,18 @@ Module MMS2Mom
             '****** leggi dati
             Application.DoEvents()
             ' The return value is set from the header before any record is decoded. An early Exit
-            ' Function on a short file still returns last_rec, and callers loop up to last_rec - 1
-            ' even when fewer records were decoded.
+            ' Function on a short file returns i instead, so callers loop up to the last record
+            ' decoded.
             LeggiDatiMS = MSDati1.last_rec
-            ' Record i starts at byte i * 28, because the first 28 bytes are the header. Index 0
-            ' is never filled, and last_rec counts that header slot, so the records are 1 to
-            ' last_rec - 1. For example, record 2 has its date in bytes 56 to 59.
+            ' A record holds 4 bytes a field (28, 24 or 20), and the header takes one record, so
+            ' record i starts at byte i * 28 for 7 fields. Index 0 is never filled, and last_rec
+            ' counts that header slot, so the records are 1 to last_rec - 1. For example, record 2
+            ' of 7 fields has its date in bytes 56 to 59.
             For i = 1 To (MSDati1.last_rec - 1)
                 ' The loop stops as soon as the record's first byte would lie past the end of the
                 ' file.
-                If (i * 28) >= byteData.Length Then
+                If (i * numfields * 4) >= byteData.Length Then
+                    LeggiDatiMS = i
                     Exit Function
                 End If
                 If numfields = 7 Then
@@ -512,30 +515,30 @@ Module MMS2Mom
                         MSDati2(i).optint = 0
                     End If
                 ElseIf numfields = 6 Then
-                    testaDat62(i).date1 = byteData(i * 28)
-                    testaDat62(i).date2 = byteData(i * 28 + 1)
-                    testaDat62(i).date3 = byteData(i * 28 + 2)
-                    testaDat62(i).date4 = byteData(i * 28 + 3)
-                    testaDat62(i).open1 = byteData(i * 28 + 4)
-                    testaDat62(i).open2 = byteData(i * 28 + 5)
-                    testaDat62(i).open3 = byteData(i * 28 + 6)
-                    testaDat62(i).open4 = byteData(i * 28 + 7)
-                    testaDat62(i).high1 = byteData(i * 28 + 8)
-                    testaDat62(i).high2 = byteData(i * 28 + 9)
-                    testaDat62(i).high3 = byteData(i * 28 + 10)
-                    testaDat62(i).high4 = byteData(i * 28 + 11)
-                    testaDat62(i).low1 = byteData(i * 28 + 12)
-                    testaDat62(i).low2 = byteData(i * 28 + 13)
-                    testaDat62(i).low3 = byteData(i * 28 + 14)
-                    testaDat62(i).low4 = byteData(i * 28 + 15)
-                    testaDat62(i).close1 = byteData(i * 28 + 16)
-                    testaDat62(i).close2 = byteData(i * 28 + 17)
-                    testaDat62(i).close3 = byteData(i * 28 + 18)
-                    testaDat62(i).close4 = byteData(i * 28 + 19)
-                    testaDat62(i).volume1 = byteData(i * 28 + 20)
-                    testaDat62(i).volume2 = byteData(i * 28 + 21)
-                    testaDat62(i).volume3 = byteData(i * 28 + 22)
-                    testaDat62(i).volume4 = byteData(i * 28 + 23)
+                    testaDat62(i).date1 = byteData(i * 24)
+                    testaDat62(i).date2 = byteData(i * 24 + 1)
+                    testaDat62(i).date3 = byteData(i * 24 + 2)
+                    testaDat62(i).date4 = byteData(i * 24 + 3)
+                    testaDat62(i).open1 = byteData(i * 24 + 4)
+                    testaDat62(i).open2 = byteData(i * 24 + 5)
+                    testaDat62(i).open3 = byteData(i * 24 + 6)
+                    testaDat62(i).open4 = byteData(i * 24 + 7)
+                    testaDat62(i).high1 = byteData(i * 24 + 8)
+                    testaDat62(i).high2 = byteData(i * 24 + 9)
+                    testaDat62(i).high3 = byteData(i * 24 + 10)
+                    testaDat62(i).high4 = byteData(i * 24 + 11)
+                    testaDat62(i).low1 = byteData(i * 24 + 12)
+                    testaDat62(i).low2 = byteData(i * 24 + 13)
+                    testaDat62(i).low3 = byteData(i * 24 + 14)
+                    testaDat62(i).low4 = byteData(i * 24 + 15)
+                    testaDat62(i).close1 = byteData(i * 24 + 16)
+                    testaDat62(i).close2 = byteData(i * 24 + 17)
+                    testaDat62(i).close3 = byteData(i * 24 + 18)
+                    testaDat62(i).close4 = byteData(i * 24 + 19)
+                    testaDat62(i).volume1 = byteData(i * 24 + 20)
+                    testaDat62(i).volume2 = byteData(i * 24 + 21)
+                    testaDat62(i).volume3 = byteData(i * 24 + 22)
+                    testaDat62(i).volume4 = byteData(i * 24 + 23)
                     Numero = MSByte2Single(testaDat62(i).date1, testaDat62(i).date2, testaDat62(i).date3, testaDat62(i).date4)
                     dataString = MSSingle2Date(Numero)
                     If IsDate(dataString) Then
@@ -560,28 +563,28 @@ Module MMS2Mom
                     End If
                 ElseIf numfields = 5 Then
                     ' Five-field rows are decoded through the ctdata6 slots, leaving the open
-                    ' bytes unused. The fields move up by four bytes because there is no open, but
-                    ' the offsets still step by 28 per record.
-                    testaDat62(i).date1 = byteData(i * 28)
-                    testaDat62(i).date2 = byteData(i * 28 + 1)
-                    testaDat62(i).date3 = byteData(i * 28 + 2)
-                    testaDat62(i).date4 = byteData(i * 28 + 3)
-                    testaDat62(i).high1 = byteData(i * 28 + 4)
-                    testaDat62(i).high2 = byteData(i * 28 + 5)
-                    testaDat62(i).high3 = byteData(i * 28 + 6)
-                    testaDat62(i).high4 = byteData(i * 28 + 7)
-                    testaDat62(i).low1 = byteData(i * 28 + 8)
-                    testaDat62(i).low2 = byteData(i * 28 + 9)
-                    testaDat62(i).low3 = byteData(i * 28 + 10)
-                    testaDat62(i).low4 = byteData(i * 28 + 11)
-                    testaDat62(i).close1 = byteData(i * 28 + 12)
-                    testaDat62(i).close2 = byteData(i * 28 + 13)
-                    testaDat62(i).close3 = byteData(i * 28 + 14)
-                    testaDat62(i).close4 = byteData(i * 28 + 15)
-                    testaDat62(i).volume1 = byteData(i * 28 + 16)
-                    testaDat62(i).volume2 = byteData(i * 28 + 17)
-                    testaDat62(i).volume3 = byteData(i * 28 + 18)
-                    testaDat62(i).volume4 = byteData(i * 28 + 19)
+                    ' bytes unused. The fields move up by four bytes because there is no open, and
+                    ' the offsets step by 20 per record.
+                    testaDat62(i).date1 = byteData(i * 20)
+                    testaDat62(i).date2 = byteData(i * 20 + 1)
+                    testaDat62(i).date3 = byteData(i * 20 + 2)
+                    testaDat62(i).date4 = byteData(i * 20 + 3)
+                    testaDat62(i).high1 = byteData(i * 20 + 4)
+                    testaDat62(i).high2 = byteData(i * 20 + 5)
+                    testaDat62(i).high3 = byteData(i * 20 + 6)
+                    testaDat62(i).high4 = byteData(i * 20 + 7)
+                    testaDat62(i).low1 = byteData(i * 20 + 8)
+                    testaDat62(i).low2 = byteData(i * 20 + 9)
+                    testaDat62(i).low3 = byteData(i * 20 + 10)
+                    testaDat62(i).low4 = byteData(i * 20 + 11)
+                    testaDat62(i).close1 = byteData(i * 20 + 12)
+                    testaDat62(i).close2 = byteData(i * 20 + 13)
+                    testaDat62(i).close3 = byteData(i * 20 + 14)
+                    testaDat62(i).close4 = byteData(i * 20 + 15)
+                    testaDat62(i).volume1 = byteData(i * 20 + 16)
+                    testaDat62(i).volume2 = byteData(i * 20 + 17)
+                    testaDat62(i).volume3 = byteData(i * 20 + 18)
+                    testaDat62(i).volume4 = byteData(i * 20 + 19)
                     Numero = MSByte2Single(testaDat62(i).date1, testaDat62(i).date2, testaDat62(i).date3, testaDat62(i).date4)
                     dataString = MSSingle2Date(Numero)
                     If IsDate(dataString) Then
@@ -915,6 +918,7 @@ Module MMS2Mom
                             .Connection = DBConnessione2
                             .CommandType = CommandType.Text
                             .CommandText = cmdsql
+                            Err.Clear()
                             .ExecuteNonQuery()
                         End With
                         dbCmdIns = Nothing
@@ -924,13 +928,14 @@ Module MMS2Mom
                         dbExeCmd2.CommandType = CommandType.Text
                         ' The new row's RN is taken as the highest RN in Titoli. This holds only
                         ' if RN grows with each insert and no other row is inserted in between.
+                        ' A failed insert leaves rntitolo at 0, so no prices are written.
                         cmdsql = "SELECT RN FROM Titoli ORDER BY RN DESC"
                         dbExeCmd2.CommandText = cmdsql
                         Dim objAdapt2 As New OleDbDataAdapter
                         objAdapt2.SelectCommand = dbExeCmd2
                         Dim dbDataSet2 As New DataSet
                         objAdapt2.Fill(dbDataSet2)
-                        If dbDataSet2.Tables(0).Rows.Count > 0 Then
+                        If dbDataSet2.Tables(0).Rows.Count > 0 And Err.Number = 0 Then
                             rntitolo = CLng(dbDataSet2.Tables(0).Rows(0).Item(0))
                             If rnprimotitolo = 0 Then rnprimotitolo = rntitolo
                         End If
@@ -1299,6 +1304,7 @@ Module MMS2Mom
                                 .Connection = DBConnessione2
                                 .CommandType = CommandType.Text
                                 .CommandText = cmdsql
+                                Err.Clear()
                                 .ExecuteNonQuery()
                             End With
                             dbCmdIns = Nothing
@@ -1312,7 +1318,7 @@ Module MMS2Mom
                             objAdapt2.SelectCommand = dbExeCmd2
                             Dim dbDataSet2 As New DataSet
                             objAdapt2.Fill(dbDataSet2)
-                            If dbDataSet2.Tables(0).Rows.Count > 0 Then
+                            If dbDataSet2.Tables(0).Rows.Count > 0 And Err.Number = 0 Then
                                 rntitolo = CLng(dbDataSet2.Tables(0).Rows(0).Item(0))
                                 If rnprimotitolo = 0 Then rnprimotitolo = rntitolo
                             End If
@@ -1806,6 +1812,7 @@ Module MMS2Mom
                         .Connection = DBConnessione2
                         .CommandType = CommandType.Text
                         .CommandText = cmdsql
+                        Err.Clear()
                         .ExecuteNonQuery()
                     End With
                     dbCmdIns = Nothing
@@ -1819,7 +1826,7 @@ Module MMS2Mom
                     objAdapt2.SelectCommand = dbExeCmd2
                     Dim dbDataSet2 As New DataSet
                     objAdapt2.Fill(dbDataSet2)
-                    If dbDataSet2.Tables(0).Rows.Count > 0 Then
+                    If dbDataSet2.Tables(0).Rows.Count > 0 And Err.Number = 0 Then
                         rntitolo = CLng(dbDataSet2.Tables(0).Rows(0).Item(0))
                         If rnprimotitolo = 0 Then rnprimotitolo = rntitolo
                     End If

@@ -16,20 +16,19 @@ Public Class MetaStockTests
         Metti(buf, at, Text.Encoding.ASCII.GetBytes(s))
     End Sub
 
-    ' A data file F<n>.dat: header (last_rec = bars + 1), then a 28-byte record a day from
-    ' 11/03/2024, oldest first: date, open, high, low, close, volume, open interest.
-    Private Shared Sub Dati(ByVal file As String, ByVal chiusure() As Single)
-        Dim buf(28 * (chiusure.Length + 1) - 1) As Byte
+    ' A data file F<n>.dat: header (last_rec = bars + 1), then a record of 4 bytes a field a day
+    ' from 11/03/2024, oldest first: date, open, high, low, close, volume, open interest (7
+    ' fields); 6 fields leave out the open interest, 5 also the open.
+    Private Shared Sub Dati(ByVal file As String, ByVal chiusure() As Single, Optional ByVal campi As Integer = 7)
+        Dim buf(4 * campi * (chiusure.Length + 1) - 1) As Byte
         buf(0) = CByte(chiusure.Length + 1)
         buf(2) = CByte(chiusure.Length + 1)
         For n As Integer = 0 To chiusure.Length - 1
-            Dim at As Integer = 28 * (n + 1)
-            Metti(buf, at, Mbf(1240311 + n))
-            Metti(buf, at + 4, Mbf(chiusure(n) - 0.5!))
-            Metti(buf, at + 8, Mbf(chiusure(n) + 1))
-            Metti(buf, at + 12, Mbf(chiusure(n) - 1))
-            Metti(buf, at + 16, Mbf(chiusure(n)))
-            Metti(buf, at + 20, Mbf(1000 + n))
+            Dim v As New List(Of Single) From {1240311 + n, chiusure(n) - 0.5!, chiusure(n) + 1, chiusure(n) - 1, chiusure(n), 1000 + n, 0}
+            If campi = 5 Then v.RemoveAt(1)
+            For k As Integer = 0 To campi - 1
+                Metti(buf, 4 * campi * (n + 1) + 4 * k, Mbf(v(k)))
+            Next
         Next
         IO.File.WriteAllBytes(file, buf)
     End Sub
@@ -352,9 +351,20 @@ Public Class MetaStockTests
         Assert.Equal(0!, MSDati2(2).Close)
         ' A missing low takes the close, and a missing open the low.
         Assert.Equal({12.0!, 12.0!}, {MSDati2(3).low, MSDati2(3).Open})
-        ' Five fields: date, high, low, close, volume; the open is the close.
-        Assert.Equal(4S, LeggiDatiMS(d & "/F1.dat", 5, "D", 0))
-        Assert.Equal({9.5!, 11.0!, 9.0!, 9.0!}, {MSDati2(1).high, MSDati2(1).low, MSDati2(1).Close, MSDati2(1).Open})
+        ' Five fields: date, high, low, close, volume; the open is the close. Six: no open interest.
+        Dati(d & "/F5.dat", {10, 11, 12}, 5)
+        Assert.Equal(4S, LeggiDatiMS(d & "/F5.dat", 5, "D", 0))
+        Assert.Equal({12.0!, 10.0!, 12.0!, 12.0!, 1002.0!}, {MSDati2(2).high, MSDati2(2).low, MSDati2(3).Close, MSDati2(3).Open, MSDati2(3).Volume})
+        Dati(d & "/F6.dat", {10, 11, 12}, 6)
+        Assert.Equal(4S, LeggiDatiMS(d & "/F6.dat", 6, "D", 0))
+        Assert.Equal({New Date(2024, 3, 13), 11.5!, 12.0!, 1002.0!}, {MSDati2(3).Data, MSDati2(3).Open, MSDati2(3).Close, MSDati2(3).Volume})
+        ' A file shorter than its header says gives the records it holds, no rows of the file before.
+        Dati(d & "/F7.dat", {20})
+        b = File.ReadAllBytes(d & "/F7.dat")
+        b(2) = 4
+        File.WriteAllBytes(d & "/F7.dat", b)
+        Assert.Equal(2S, LeggiDatiMS(d & "/F7.dat", 7, "D", 0))
+        Assert.Equal(20.0!, MSDati2(1).Close)
         Assert.Equal(0S, LeggiDatiMS(d & "/F1.dat", 7, "W", 0))
         Assert.Equal(0S, LeggiDatiMS(d & "/F1.dat", 4, "D", 0))
         Assert.Equal(0S, LeggiDatiMS(d & "/F9.dat", 7, "D", 0))
@@ -396,6 +406,17 @@ Public Class MetaStockTests
         Assert.Equal({"1|11/03/2024 00:00:00|10|7", "1|12/03/2024 00:00:00|11|10", "1|13/03/2024 00:00:00|12|9.09", "1|14/03/2024 00:00:00|13|8.33", "1|15/03/2024 00:00:00|14|7.69",
                       "2|11/03/2024 00:00:00|10|7", "2|14/03/2024 00:00:00|13|8.33", "2|15/03/2024 00:00:00|14|7.69"},
                      Righe("SELECT RNTitolo, Data, Chiusura, ROUND(Differenza, 2) FROM Valori ORDER BY RNTitolo, Data"))
+    End Sub
+
+    <Fact>
+    Public Sub UnTitoloCheNonSiPuoInserireNonPrendeIPrezziDiUnAltro()
+        Dim d As String = Avvia()
+        CartellaEMaster(d & "/MS/BD", Due, 10, 11)
+        Dati(d & "/MS/BD/F2.dat", {20, 21})
+        ' ACM's insert fails, as a broken constraint or a lost connection would make it.
+        Esegui("CREATE TRIGGER NoAcme BEFORE INSERT ON Titoli WHEN NEW.Ticker1 = 'ACM' BEGIN SELECT RAISE(ABORT, 'vincolo'); END")
+        Assert.Equal(2S, ImportaDirMS(d & "\MS\BD", 1, 1, -1, 0, 0, 0, "", ""))
+        Assert.Equal({"1|10", "1|11"}, Righe("SELECT RNTitolo, Chiusura FROM Valori ORDER BY Data"))
     End Sub
 
     <Fact>
