@@ -227,10 +227,12 @@ Partial Module MMain
     End Function
     Public Function CheckMonth(ByVal stmonth As String) As String
         On Error Resume Next
-        ' Two-character input is passed through as a numeric month. A one-digit month such as "5"
-        ' matches no case and becomes "01", as does any unknown name.
+        ' Two-character input is passed through as a numeric month, and a one-digit month such as
+        ' "5" gets its leading zero. Any unknown name becomes "01".
         If Len(stmonth) = 2 Then
             CheckMonth = stmonth
+        ElseIf Len(stmonth) = 1 Then
+            CheckMonth = "0" & stmonth
         Else
             CheckMonth = "01"
             ' The comparison is upper-cased, so "mar" and "Mar" both match. Italian and English

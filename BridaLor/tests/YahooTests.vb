@@ -223,4 +223,10 @@ Public Class YahooTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub UnaDataGiornoMeseAnnoConIlMeseDiUnaCifraTieneIlMese()
+        Avvia()
+        Assert.Equal(New Date(2021, 5, 7), CDate(ParseDate("7-5-2021")))
+    End Sub
+
 End Class
