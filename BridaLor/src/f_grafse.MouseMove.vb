@@ -357,12 +357,12 @@ Partial Public Class f_grafse
                                             rectsel.Y = velo2.Y
                                             rectsel.Height = velo.Y - velo2.Y
                                         End If
-                                        ' The frame for the current corner and the frame for the
-                                        ' previous corner are both drawn only when a previous
-                                        ' position exists. Both use the dashed style and the same
-                                        ' color so a redraw cancels.
+                                        ' The frame for the current corner is drawn, and the frame
+                                        ' for the previous corner is drawn again, to erase it, only
+                                        ' when a previous position exists. Both use the dashed style
+                                        ' and the same color so a redraw cancels.
+                                        ControlPaint.DrawReversibleFrame(rectsel, Color.FromArgb(0, 255 - ColorButton.ForeColor.R, 255 - ColorButton.ForeColor.G, 255 - ColorButton.ForeColor.B), FrameStyle.Dashed)
                                         If xprec <> -1 Then
-                                            ControlPaint.DrawReversibleFrame(rectsel, Color.FromArgb(0, 255 - ColorButton.ForeColor.R, 255 - ColorButton.ForeColor.G, 255 - ColorButton.ForeColor.B), FrameStyle.Dashed)
                                             velo.X = CInt(linep1x + area.Left)
                                             velo.Y = CInt(linep1y + area.Top)
                                             velo = PointToScreen(velo)
