@@ -29,6 +29,12 @@ Public Class f_split
         Dim Lett As String = ""
         Dim Filtro(1) As String
 
+        ' An empty, non-numeric or zero value would turn every selected price into infinity or 0.
+        If r_split.Checked = True And Val(t_valore.Text) = 0 Then
+            MsgBox("Valore non valido !!!   Digitare un Valore diverso da zero ...", MsgBoxStyle.Exclamation, PGLABEL)
+            Exit Sub
+        End If
+
         If SeiSicuroNo("Vuoi veramente proseguire l'elaborazione con le opzioni selezionate ?") = 0 Then
             Exit Sub
         End If

@@ -265,6 +265,12 @@ Public Class ListeTests
         f.r_alltitoli.Checked = True
         Messaggi(Sub() f.eseguicancellazione.PerformClick(), DialogResult.Yes)
         Assert.Equal({100, 110, 120, 130, 200, 105, 110, 230}, Leggi("SELECT Chiusura FROM Valori ORDER BY RNTitolo, Data").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))))
+        ' A value left empty, not a number or zero is refused before the question, and no price changes.
+        For Each v As String In {"", "due", "0"}
+            f.t_valore.Text = v
+            Assert.Equal({"Valore non valido !!!   Digitare un Valore diverso da zero ..."}, Messaggi(Sub() f.eseguicancellazione.PerformClick(), DialogResult.Yes))
+        Next
+        Assert.Equal({100, 110, 120, 130, 200, 105, 110, 230}, Leggi("SELECT Chiusura FROM Valori ORDER BY RNTitolo, Data").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))))
     End Sub
 
 End Class
