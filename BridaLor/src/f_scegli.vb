@@ -43,7 +43,7 @@ Public Class f_scegli
         index_parent = 0
 
         'SELEZIONE DEL NODO CORRENTE E RITORNO AL CHIAMANTE
-        If (tree.SelectedNode.IsSelected) Then
+        If tree.SelectedNode IsNot Nothing AndAlso tree.SelectedNode.IsSelected Then
             ' Only leaves carry a Tag, holding the security RN. Root, type and basket nodes carry
             ' none, and the rntitolo <> 0 test below is what stops them from being returned.
             rntitolo = tree.SelectedNode.Tag

@@ -313,6 +313,12 @@ Public Class TitoliTests
         rnportafoglio = 7
         Dim s As f_scegli = Forms.f_scegli
         Assert.Empty(Messaggi(Sub() Dialoghi(Sub() s.ShowDialog(), Sub(w)
+                                                                       ' OK with no security chosen, at first or after a refresh, keeps the window open.
+                                                                       s.OK_Button.PerformClick()
+                                                                       s.tree.SelectedNode = s.tree.Nodes(1).Nodes(0)
+                                                                       s.aggalbero.PerformClick()
+                                                                       s.OK_Button.PerformClick()
+                                                                       Assert.True(s.Visible)
                                                                        s.t_cerca.Text = "zeta"
                                                                        s.cerca.PerformClick()
                                                                        s.OK_Button.PerformClick()
