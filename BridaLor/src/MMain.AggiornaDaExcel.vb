@@ -612,11 +612,13 @@ Partial Module MMain
         Dim vTab As OleDbDataAdapter
         Dim bValeVariaz As Boolean
         Dim bTitoloTrovato As Boolean
+        Dim sErrore As String = " "
 
         ' With errors resumed, a cell that cannot be converted leaves its variable at the value
         ' set at the top of the loop. A bad close cell stays 0, so the row is skipped, and a bad
         ' date cell stays Now. The close and the cursor reset at the end are still reached after a
-        ' failing row.
+        ' failing row. A workbook that cannot be read, or a row that cannot be written, leaves its
+        ' error on the status bar at the end: a message box would come back at each tick.
         On Error Resume Next
 
         frmMain.Cursor = Cursors.AppStarting
@@ -634,10 +636,12 @@ Partial Module MMain
         adapter = New OleDbDataAdapter( _
            "select * from [" & Trim(PreferenzeGenerali.ExcelNomeFoglioPerAggiornamento) & "$]", DBExcel)
 
+        Err.Clear()
         DBExcel.Open()
 
         DSExcel = New DataSet
         adapter.Fill(DSExcel)
+        If Err.Number <> 0 Then sErrore = "Errore nella lettura del File Excel: " & Err.Description
 
         If DSExcel.Tables(0).Rows.Count > 0 Then
             'db exports to data table 
@@ -790,7 +794,9 @@ Partial Module MMain
                                 .Connection = DBConnessione2
                                 .CommandType = CommandType.Text
                                 .CommandText = cmdsql
+                                Err.Clear()
                                 .ExecuteNonQuery()
+                                If Err.Number <> 0 Then sErrore = "Errore nell'aggiornamento del Titolo " & CTicker & ": " & Err.Description
                             End With
                             selectCMD = Nothing
 
@@ -806,7 +812,9 @@ Partial Module MMain
                                 .Connection = DBConnessione2
                                 .CommandType = CommandType.Text
                                 .CommandText = cmdsql
+                                Err.Clear()
                                 .ExecuteNonQuery()
+                                If Err.Number <> 0 Then sErrore = "Errore nell'aggiornamento del Titolo " & CTicker & ": " & Err.Description
                             End With
                             selectCMD = Nothing
 
@@ -823,7 +831,7 @@ Partial Module MMain
         adapter = Nothing
         DBExcel.Close()
 
-        frmMain.ToolStripStatusLabel.Text = " "
+        frmMain.ToolStripStatusLabel.Text = sErrore
         frmMain.Cursor = Cursors.Default
     End Sub
 

@@ -294,19 +294,24 @@ Public Class DatiTests
                  New Object() {"Vuota", #12/15/2026#, 7},
                  New Object() {"Intesa", #12/15/2026#, 3.2, 3.1, 3.1, 3.2, 100, 1, "ISP"})
         PreferenzeGenerali.ExcelFilePerAggiornamento = xls
-        ' A sheet that is not in the workbook writes nothing.
+        ' A sheet that is not in the workbook writes nothing, and the status bar says so.
         PreferenzeGenerali.ExcelNomeFoglioPerAggiornamento = "Foglio2"
         EseguiAggiornaDaExcel()
         Assert.Equal(0, Leggi("SELECT * FROM Valori").Rows.Count)
+        Assert.StartsWith("Errore nella lettura del File Excel: ", Forms.frmMain.ToolStripStatusLabel.Text)
         PreferenzeGenerali.ExcelNomeFoglioPerAggiornamento = "Foglio1"
         EseguiAggiornaDaExcel()
+        Assert.Equal(" ", Forms.frmMain.ToolStripStatusLabel.Text)
         ' Open, low and high missing take the close; read again, the day is updated in place.
         Dim valori = Function() Leggi("SELECT RNTitolo, Apertura, Minimo, Massimo, Chiusura FROM Valori").Rows.Cast(Of DataRow).Select(
                         Function(r) String.Join("|", r.ItemArray.Select(Function(x) Math.Round(CDbl(x), 2).ToString(CultureInfo.InvariantCulture)))).ToArray()
         Assert.Equal({"1|6.8|6.8|6.8|6.8"}, valori())
-        Cartella(xls, "Foglio1", Intestazione, New Object() {"Enel", #12/15/2026#, 6.9, 6.7, 6.6, 7, 100, 1, "ENEL"})
+        ' A row that cannot be written, here for its empty date, is named on the status bar.
+        Cartella(xls, "Foglio1", Intestazione, New Object() {"Enel", #12/15/2026#, 6.9, 6.7, 6.6, 7, 100, 1, "ENEL"},
+                 New Object() {"Intesa", Nothing, 3.3, 3.2, 3.2, 3.3, 100, 1, "ISP"})
         EseguiAggiornaDaExcel()
         Assert.Equal({"1|6.7|6.6|7|6.9"}, valori())
+        Assert.StartsWith("Errore nell'aggiornamento del Titolo ISP: ", Forms.frmMain.ToolStripStatusLabel.Text)
     End Sub
 
     <Fact>
