@@ -15,7 +15,8 @@ Public Class f_split
 
     Private Sub eseguicancellazione_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles eseguicancellazione.Click
         ' With On Error Resume Next, a failing statement is skipped, so the cursor restore at the
-        ' end is still reached.
+        ' end is still reached; an empty price stays empty. A read or write of the database that
+        ' fails is shown after the adapter update.
         On Error Resume Next
         Dim daValori As OleDbDataAdapter
         Dim cmd As OleDbCommand
@@ -119,7 +120,9 @@ Public Class f_split
             End If
 
             'aggiornamento con metodo automatic della class Adapter
+            Err.Clear()
             daValori.Update(dsValori, "Valori")
+            If Err.Number <> 0 Then MsgBox("Errore durante le Elaborazioni sul DataBase di Miroto: " & Err.Description, MsgBoxStyle.Critical, PGLABEL)
             dsValori = Nothing
             daValori = Nothing
             cmd = Nothing
@@ -185,7 +188,9 @@ Public Class f_split
             End If
 
             'aggiornamento con metodo automatic della class Adapter
+            Err.Clear()
             daValori.Update(dsValori, "Valori")
+            If Err.Number <> 0 Then MsgBox("Errore durante le Elaborazioni sul DataBase di Miroto: " & Err.Description, MsgBoxStyle.Critical, PGLABEL)
             dsValori = Nothing
             daValori = Nothing
             cmd = Nothing

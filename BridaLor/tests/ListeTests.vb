@@ -271,6 +271,16 @@ Public Class ListeTests
             Assert.Equal({"Valore non valido !!!   Digitare un Valore diverso da zero ..."}, Messaggi(Sub() f.eseguicancellazione.PerformClick(), DialogResult.Yes))
         Next
         Assert.Equal({100, 110, 120, 130, 200, 105, 110, 230}, Leggi("SELECT Chiusura FROM Valori ORDER BY RNTitolo, Data").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))))
+        ' An empty opening stays empty and the rest is divided; an update that the database refuses is shown.
+        Esegui("UPDATE Valori SET Apertura = NULL WHERE RNTitolo = 2 AND Data = ?", #3/6/2024#)
+        f.r_dividi.Checked = True
+        f.t_valore.Text = "10"
+        Assert.Single(Messaggi(Sub() f.eseguicancellazione.PerformClick(), DialogResult.Yes))
+        Assert.Equal({10, 11, 12, 13, 20, 10.5, 11, 23}, Leggi("SELECT Chiusura FROM Valori ORDER BY RNTitolo, Data").Rows.Cast(Of DataRow).Select(Function(r) CDbl(r(0))))
+        Esegui("CREATE TRIGGER Bloccato BEFORE UPDATE ON Valori BEGIN SELECT RAISE(ABORT, 'database bloccato'); END")
+        Dim testi As List(Of String) = Messaggi(Sub() f.eseguicancellazione.PerformClick(), DialogResult.Yes)
+        Assert.Equal(2, testi.Count)
+        Assert.StartsWith("Errore durante le Elaborazioni sul DataBase di Miroto: ", testi(1))
     End Sub
 
 End Class
